@@ -1,0 +1,65 @@
+Partial Class MainFrm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents AnsprechpartnerTextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents OrtTextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents PLZTextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents StrasseTextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents WieeigentümerCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents MessortnameTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Betriebsdruck_GasTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Leitungsvolumen_GasComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents Leitungsart_GasComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents Öldruck_ÖlTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Sprühwinkel_ÖlTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Düsengröße_ÖlTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents BrennstoffComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents WerksnummerTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents ZählernummerTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Kessel_HerstellungsjahrTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Kessel_Leistung_EinheitComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents Kessel_LeistungTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Kessel_TypTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Kessel_HerstellerTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Brenner_Leistung_EinheitComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents Brenner_ArtikelnummerTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Brenner_SeriennummerTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Brenner_HerstellungsjahrTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Brenner_LeistungTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Brenner_TypTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Brenner_HerstellerTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents MessungenTabPage As System.Windows.Forms.TabPage
+    Friend WithEvents MessungenTabControl As System.Windows.Forms.TabControl
+    Friend WithEvents MessungenGesamtTabPage As System.Windows.Forms.TabPage
+    Friend WithEvents MessungenBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents MessungenTableAdapter As DAS51.DAS5DatabaseDataSetTableAdapters.MessungenTableAdapter
+    Friend WithEvents MessungenDataGridView As System.Windows.Forms.DataGridView
+    Friend WithEvents MessungenBindingNavigator As System.Windows.Forms.BindingNavigator
+    Friend WithEvents BindingNavigatorAddNewItem1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BindingNavigatorCountItem1 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents MessungenBindingNavigatorDeleteItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BindingNavigatorMoveFirstItem1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BindingNavigatorMovePreviousItem1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BindingNavigatorSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BindingNavigatorPositionItem1 As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents BindingNavigatorSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BindingNavigatorMoveNextItem1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BindingNavigatorMoveLastItem1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BindingNavigatorSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MessdatenTabpage As System.Windows.Forms.TabPage
+    Friend WithEvents MessdatenBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents MessdatenTableAdapter As DAS51.DAS5DatabaseDataSetTableAdapters.MessdatenTableAdapter
+    Friend WithEvents SekundenTimer As System.Windows.Forms.Timer
+    Friend WithEvents InformationToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EigeneDatenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NeueMessungButton As System.Windows.Forms.Button
+    Friend WithEvents MessorteInfoLabel As System.Windows.Forms.Label
+    Friend WithEvents MessungenInfoLabel As System.Windows.Forms.Label
+    Friend WithEvents MessdatenInfoLabel As System.Windows.Forms.Label
+    Friend WithEvents MessdatenTabControl As System.Windows.Forms.TabControl
+    Friend WithEvents MessdatenNumerischTabPage As System.Windows.Forms.TabPage
+    Friend WithEvents MessdatenDataGridView As System.Windows.Forms.DataGridView
+    Friend WithEvents MessdatenGrafischTabPage As System.Windows.Forms.TabPage
+
+End Class
