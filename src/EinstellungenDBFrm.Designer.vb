@@ -89,7 +89,6 @@ Partial Class EinstellungenDBFrm
         'DatensicherungTabPage
         '
         resources.ApplyResources(Me.DatensicherungTabPage, "DatensicherungTabPage")
-        Me.DatensicherungTabPage.ImageKey = My.Resources.Resources.Value00
         Me.DatensicherungTabPage.Name = "DatensicherungTabPage"
         Me.ToolTip.SetToolTip(Me.DatensicherungTabPage, My.Resources.Resources.Value00)
         Me.DatensicherungTabPage.ToolTipText = My.Resources.Resources.Value00
@@ -104,7 +103,6 @@ Partial Class EinstellungenDBFrm
         Me.ImportExportTabPage.Controls.Add(Me.Label2)
         Me.ImportExportTabPage.Controls.Add(Me.GroupBox2)
         Me.ImportExportTabPage.Controls.Add(Me.SelGroupBox)
-        Me.ImportExportTabPage.ImageKey = My.Resources.Resources.Value00
         Me.ImportExportTabPage.Name = "ImportExportTabPage"
         Me.ToolTip.SetToolTip(Me.ImportExportTabPage, My.Resources.Resources.Value00)
         Me.ImportExportTabPage.ToolTipText = My.Resources.Resources.Value00
@@ -226,7 +224,6 @@ Partial Class EinstellungenDBFrm
         Me.SQLTabPage.Controls.Add(Me.DBSQLCommandButton)
         Me.SQLTabPage.Controls.Add(Me.DBDisconnectButton)
         Me.SQLTabPage.Controls.Add(Me.DBConnectButton)
-        Me.SQLTabPage.ImageKey = My.Resources.Resources.Value00
         Me.SQLTabPage.Name = "SQLTabPage"
         Me.ToolTip.SetToolTip(Me.SQLTabPage, My.Resources.Resources.Value00)
         Me.SQLTabPage.ToolTipText = My.Resources.Resources.Value00

@@ -146,10 +146,12 @@ Public Class EinstellungenDBFrm
         Meldung("DISCONNECT " & con.State.ToString)
 
         ' Datasets neu laden
+        MainFrm.DAS5DatabaseDataSet.EnforceConstraints = False
         MainFrm.MessdatenTableAdapter.Fill(MainFrm.DAS5DatabaseDataSet.Messdaten)
         MainFrm.MessungenTableAdapter.Fill(MainFrm.DAS5DatabaseDataSet.Messungen)
         MainFrm.MessorteTableAdapter.Fill(MainFrm.DAS5DatabaseDataSet.Messorte)
         MainFrm.KundenTableAdapter.Fill(MainFrm.DAS5DatabaseDataSet.Kunden)
+        MainFrm.DAS5DatabaseDataSet.EnforceConstraints = True
 
     End Sub
 
@@ -767,10 +769,14 @@ Public Class EinstellungenDBFrm
         Dim s As String
 
         ' The database file name from settings is joined to the per-user application data path;
-        ' Explorer opens the containing folder.
+        ' Explorer opens the containing folder; where it can't be started, the folder is named.
         s = Application.LocalUserAppDataPath + "\" + My.Settings.DBFilename
 
-        System.Diagnostics.Process.Start("explorer.exe", System.IO.Path.GetDirectoryName(s))
+        Try
+            System.Diagnostics.Process.Start("explorer.exe", System.IO.Path.GetDirectoryName(s))
+        Catch ex As Exception
+            Meldung(System.IO.Path.GetDirectoryName(s))
+        End Try
 
     End Sub
 

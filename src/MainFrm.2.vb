@@ -192,6 +192,7 @@ Partial Public Class MainFrm
     End Function
     Private Sub ZeigeChart()
         Try
+            If My.Settings.DiagramCheckSettings Is Nothing Then My.Settings.DiagramCheckSettings = New Specialized.StringCollection
             If (MessdatenDataGridView.RowCount = 0) Then
                 MeasurementsChart.Series.Clear()
                 Exit Sub
@@ -320,6 +321,7 @@ Partial Public Class MainFrm
         If MessdatenTabControl.SelectedIndex = 1 Then
             Call ZeigeChart()
             ButtonPdfExport.Visible = True
+            btnMedianvalue.Visible = True
             ButtonPdfExportPunkt.Visible = False
         Else
             chkAllPoints.Visible = False
@@ -351,7 +353,7 @@ Partial Public Class MainFrm
                 PrintDocument2.Print()
             End If
         End If
-        If (MainTabControl.SelectedTab.Name = "MesungenTabPage") Then
+        If (MainTabControl.SelectedTab.Name = "MessungenTabPage") Then
             If SetupThePrinting(MessungenDataGridView) Then
                 PrintDocument2.Print()
             End If

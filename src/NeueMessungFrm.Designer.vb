@@ -98,7 +98,6 @@ Partial Class NeueMessungFrm
         Me.OnlineTabPage.Controls.Add(Me.VerlaufOnlineStartButton)
         Me.OnlineTabPage.Controls.Add(Me.PunktOnlineDataEndButton)
         Me.OnlineTabPage.Controls.Add(Me.PunktOnlineDataAddButton)
-        Me.OnlineTabPage.ImageKey = My.Resources.Value00
         Me.OnlineTabPage.Name = "OnlineTabPage"
         Me.ToolTip.SetToolTip(Me.OnlineTabPage, My.Resources.Value00)
         Me.OnlineTabPage.ToolTipText = My.Resources.Value00

@@ -1,0 +1,155 @@
+Imports System.Reflection
+Imports System.Threading
+
+''' <summary>
+''' Test harness: starts DAS51 once through its own entry point on a UI thread of its own and lets the tests
+''' act on it as a user would, answering the dialogs that the program opens.
+''' </summary>
+Friend Module App
+
+    Private UiThread As Thread
+    Private Shown As New ManualResetEvent(False)
+    Private StartError As Exception
+
+    ''' <summary>The running program's main form (the default instance); starts the program when none runs.</summary>
+    Function Main() As DAS51.MainFrm
+        SyncLock Shown
+            If UiThread Is Nothing OrElse Not UiThread.IsAlive Then
+                Shown.Reset()
+                StartError = Nothing
+                UiThread = New Thread(AddressOf RunProgram)
+                UiThread.SetApartmentState(ApartmentState.STA)
+                UiThread.IsBackground = True
+                UiThread.Start()
+                If Not Shown.WaitOne(TimeSpan.FromSeconds(60)) Then Throw New TimeoutException("DAS51 did not show its main window")
+                If StartError IsNot Nothing Then Throw New Exception("DAS51 failed to start", StartError)
+            End If
+        End SyncLock
+        Return Form()
+    End Function
+
+    Private Sub RunProgram()
+        AddHandler Application.Idle, AddressOf OnIdle
+        Try
+            GetType(DAS51.MainFrm).Assembly.EntryPoint.Invoke(Nothing, New Object() {New String() {}})
+        Catch ex As Exception
+            StartError = If(ex.InnerException, ex)
+            Shown.Set()
+        End Try
+    End Sub
+
+    Private Sub OnIdle(sender As Object, e As EventArgs)
+        Dim f = Form()
+        If f IsNot Nothing AndAlso f.Visible Then
+            RemoveHandler Application.Idle, AddressOf OnIdle
+            Shown.Set()
+        End If
+    End Sub
+
+    Private Function Form() As DAS51.MainFrm
+        Return Application.OpenForms.OfType(Of DAS51.MainFrm)().FirstOrDefault()
+    End Function
+
+    ''' <summary>Runs code on the program's UI thread.</summary>
+    Sub UI(action As Action)
+        Main().Invoke(action)
+    End Sub
+
+    Function UI(Of T)(f As Func(Of T)) As T
+        Return DirectCast(Main().Invoke(f), T)
+    End Function
+
+    ''' <summary>Polls the condition on the UI thread until it holds.</summary>
+    Sub WaitFor(condition As Func(Of Boolean), Optional seconds As Double = 20)
+        Dim deadline = DateTime.Now.AddSeconds(seconds)
+        Do Until UI(condition)
+            If DateTime.Now > deadline Then Throw New TimeoutException("condition not met within " & seconds & " s")
+            Thread.Sleep(50)
+        Loop
+    End Sub
+
+    ''' <summary>
+    ''' Runs the action on the UI thread and answers each modal dialog that opens meanwhile with the next answer:
+    ''' "Yes", "No", "OK", "Cancel", "Abort", "Retry", "Ignore" press that button; "close" closes any form; for an
+    ''' input box the text to enter; for a file or folder dialog the path; an Action(Of Form) acts on the dialog itself.
+    ''' Returns the texts that the dialogs showed.
+    ''' </summary>
+    Function Answering(action As Action, ParamArray answers As Object()) As List(Of String)
+        Dim texts As New List(Of String)
+        Dim done As New List(Of Form)
+        Dim frm = Main()
+        Dim ar = frm.BeginInvoke(action)
+        Dim i = 0
+        Dim deadline = DateTime.Now.AddSeconds(30)
+        Do Until ar.IsCompleted
+            Dim dlg = UI(Function() Application.OpenForms.Cast(Of Form)().LastOrDefault(
+                Function(f) f.Modal AndAlso f.Visible AndAlso Not done.Contains(f)))
+            If dlg IsNot Nothing Then
+                Dim text = UI(Function() DialogText(dlg))
+                texts.Add(text)
+                If i >= answers.Length Then
+                    UI(Sub() dlg.DialogResult = DialogResult.Cancel)
+                    Throw New InvalidOperationException("unexpected dialog: " & dlg.Text & ": " & text)
+                End If
+                Dim reply = answers(i)
+                i += 1
+                done.Add(dlg)
+                UI(Sub() Answer(dlg, reply))
+                deadline = DateTime.Now.AddSeconds(30)
+            ElseIf DateTime.Now > deadline Then
+                Throw New TimeoutException("the action neither ended nor opened a dialog; answered " & i & " of " & answers.Length)
+            End If
+            Thread.Sleep(50)
+        Loop
+        frm.EndInvoke(ar)
+        If i < answers.Length Then Throw New InvalidOperationException("only " & i & " of " & answers.Length & " dialogs opened: " & String.Join(" | ", texts))
+        Return texts
+    End Function
+
+    Private Function Owner(dlg As Form) As CommonDialog
+        Dim t = dlg.GetType()
+        Do While t IsNot Nothing
+            For Each fi In t.GetFields(BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
+                If GetType(CommonDialog).IsAssignableFrom(fi.FieldType) Then Return TryCast(fi.GetValue(dlg), CommonDialog)
+            Next
+            t = t.BaseType
+        Loop
+        Return Nothing
+    End Function
+
+    Private Function DialogText(dlg As Form) As String
+        Dim f = dlg.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+        If f IsNot Nothing Then Return CStr(f.GetValue(dlg))
+        Dim lbl = All(dlg).OfType(Of Label)().FirstOrDefault()
+        Return If(lbl IsNot Nothing, lbl.Text, dlg.Text)
+    End Function
+
+    Private Function All(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(All(x)))
+    End Function
+
+    Private Sub Answer(dlg As Form, answer As Object)
+        If TypeOf answer Is Action(Of Form) Then
+            DirectCast(answer, Action(Of Form)).Invoke(dlg)
+            Return
+        End If
+        Dim s = CStr(answer)
+        Dim result As DialogResult
+        If s = "close" Then
+            dlg.Close()
+        ElseIf [Enum].TryParse(s, result) AndAlso s <> "None" Then
+            dlg.DialogResult = result
+        Else
+            Dim cd = Owner(dlg)
+            If TypeOf cd Is FileDialog Then
+                DirectCast(cd, FileDialog).FileName = s
+            ElseIf TypeOf cd Is FolderBrowserDialog Then
+                DirectCast(cd, FolderBrowserDialog).SelectedPath = s
+            Else
+                All(dlg).OfType(Of TextBox)().First().Text = s
+            End If
+            dlg.DialogResult = DialogResult.OK
+        End If
+    End Sub
+
+End Module
