@@ -7,18 +7,17 @@ Partial Public Class MainFrm
     ''' restores what SaveGridSettings, SaveGlobalVars, ChangeLanguage and FormClosing kept.
     ''' </summary>
     Private Sub MainFrm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        LoadDatabase()
-
         ' Mono saves a setting that was never assigned as empty, so each one is assigned its own value.
         For Each Eigenschaft As System.Configuration.SettingsProperty In My.Settings.Properties
             My.Settings.Item(Eigenschaft.Name) = My.Settings.Item(Eigenschaft.Name)
         Next
+        LoadDatabase()
+        KundenBindingSource.ResetBindings(False)
         GlobalModule.Techniker = My.Settings.MyTechniker
         MessgeraetName = My.Settings.Messgeraet
         Messungstyp = My.Settings.Messungstyp
         ImportMessungPath = My.Settings.ImportMPath
         Date.TryParse(My.Settings.LastBackup, dtLetzteSicherung)
-        If My.Settings.DiagramCheckSettings Is Nothing Then My.Settings.DiagramCheckSettings = New StringCollection
 
         LadeGridSettings(KundenDataGridView, My.Settings.KundenGridViewSetting)
         LadeGridSettings(MessorteDataGridView, My.Settings.MessorteGridViewSetting)
@@ -68,7 +67,7 @@ Partial Public Class MainFrm
     End Sub
 
     ''' <summary>
-    ''' Keeps each grid's column order and widths, one "name;display index;width" entry per column.
+    ''' Keeps each grid's column widths, one "name;width" entry per column.
     ''' </summary>
     Sub SaveGridSettings()
         My.Settings.KundenGridViewSetting = GridSettings(KundenDataGridView)
@@ -79,9 +78,8 @@ Partial Public Class MainFrm
 
     Private Function GridSettings(Grid As DataGridView) As StringCollection
         Dim Liste As New StringCollection
-        ' In display order, so that setting DisplayIndex one after another restores it.
-        For Each Spalte In Grid.Columns.Cast(Of DataGridViewColumn)().OrderBy(Function(c) c.DisplayIndex)
-            Liste.Add(Spalte.Name & ";" & Spalte.DisplayIndex & ";" & Spalte.Width)
+        For Each Spalte As DataGridViewColumn In Grid.Columns
+            Liste.Add(Spalte.Name & ";" & Spalte.Width)
         Next
         Return Liste
     End Function
@@ -96,10 +94,7 @@ Partial Public Class MainFrm
         If Liste Is Nothing Then Exit Sub
         For Each Eintrag In Liste
             Dim Teile = Eintrag.Split(";"c)
-            If Grid.Columns.Contains(Teile(0)) Then
-                Grid.Columns(Teile(0)).DisplayIndex = CInt(Teile(1))
-                Grid.Columns(Teile(0)).Width = CInt(Teile(2))
-            End If
+            If Grid.Columns.Contains(Teile(0)) Then Grid.Columns(Teile(0)).Width = CInt(Teile(1))
         Next
     End Sub
 
@@ -127,11 +122,10 @@ Partial Public Class MainFrm
     End Function
 
     ''' <summary>
-    ''' Customer data can be edited and deleted, and sites added, only while a customer exists.
+    ''' A customer can be deleted, and sites added, only while one exists.
     ''' </summary>
     Sub PrüfeEingabefreigabeKunden()
         Dim KundeDa As Boolean = KundenBindingSource.Count > 0
-        KundenEinzelnTabPage.Enabled = KundeDa
         KundenBindingNavigatorOwnDeleteItem.Enabled = KundeDa
         BtnAddMeasurementplace.Enabled = KundeDa
         MessorteBindingNavigator.AddNewItem.Enabled = KundeDa
@@ -141,12 +135,17 @@ Partial Public Class MainFrm
     ''' Site data can be edited and deleted only while a site exists; its address only when it is not the owner's.
     ''' </summary>
     Sub PrüfeEingabefreigabeMessorte()
-        Dim MessortDa As Boolean = MessorteBindingSource.Count > 0
-        MessorteEinzelnTabControl.Enabled = MessortDa
-        MessorteBindingNavigatorMessorteDelete.Enabled = MessortDa
+        Dim Messort = TryCast(MessorteBindingSource.Current, DataRowView)
+        MessorteEinzelnTabControl.Enabled = Messort IsNot Nothing
+        MessorteBindingNavigatorMessorteDelete.Enabled = Messort IsNot Nothing
         For Each Eingabe In New Control() {AnsprechpartnerTextBox1, StrasseTextBox1, PLZTextBox1, OrtTextBox1, TelefonTextBox1, TelefaxTextBox1, EmailTextBox1, MobiltelefonTextBox1}
-            Eingabe.Enabled = Not WieeigentümerCheckBox.Checked
+            Eingabe.Enabled = Messort IsNot Nothing AndAlso Not True.Equals(Messort("Wieeigentümer"))
         Next
+    End Sub
+
+    Private Sub WieeigentümerCheckBox_Click(sender As Object, e As EventArgs) Handles WieeigentümerCheckBox.Click
+        WieeigentümerCheckBox.DataBindings("Checked").WriteValue()
+        PrüfeEingabefreigabeMessorte()
     End Sub
 
     Private Sub KundenBindingSource_CurrentChanged(sender As Object, e As EventArgs) Handles KundenBindingSource.CurrentChanged
@@ -202,7 +201,8 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub InformationToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles InformationToolStripMenuItem.Click
-        MessageBox.Show(My.Application.Info.Title & " " & My.Application.Info.Version.ToString, My.Resources.Information, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Dim Programm = GetType(MainFrm).Assembly.GetName()
+        MessageBox.Show(Programm.Name & " " & Programm.Version.ToString, My.Resources.Information, MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
 
     Private Sub NeueMessungButton_Click(sender As Object, e As EventArgs) Handles NeueMessungButton.Click

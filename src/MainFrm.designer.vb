@@ -78,10 +78,10 @@ Partial Class MainFrm
         Dim OnlineButtonPanel As System.Windows.Forms.Panel
         Dim MessungenButtonPanel As System.Windows.Forms.FlowLayoutPanel
         Me.DAS5DatabaseDataSet = New DAS51.DAS5DatabaseDataSet()
-        Me.KundenBindingSource = New System.Windows.Forms.BindingSource(Me.components)
-        Me.MessorteBindingSource = New System.Windows.Forms.BindingSource(Me.components)
-        Me.MessungenBindingSource = New System.Windows.Forms.BindingSource(Me.components)
-        Me.MessdatenBindingSource = New System.Windows.Forms.BindingSource(Me.components)
+        Me.KundenBindingSource = New DAS51.DAS5BindingSource(Me.components)
+        Me.MessorteBindingSource = New DAS51.DAS5BindingSource(Me.components)
+        Me.MessungenBindingSource = New DAS51.DAS5BindingSource(Me.components)
+        Me.MessdatenBindingSource = New DAS51.DAS5BindingSource(Me.components)
         Me.KundenTableAdapter = New DAS51.DAS5DatabaseDataSetTableAdapters.KundenTableAdapter()
         Me.MessorteTableAdapter = New DAS51.DAS5DatabaseDataSetTableAdapters.MessorteTableAdapter()
         Me.MessungenTableAdapter = New DAS51.DAS5DatabaseDataSetTableAdapters.MessungenTableAdapter()
@@ -718,7 +718,8 @@ Partial Class MainFrm
         '
         'KundenSucheToolStripTextBox
         '
-        Me.KundenSucheToolStripTextBox.Size = New System.Drawing.Size(150, 25)
+        Me.KundenSucheToolStripTextBox.AutoSize = False
+        Me.KundenSucheToolStripTextBox.Size = New System.Drawing.Size(150, 23)
         Me.KundenSucheToolStripTextBox.ToolTipText = My.Resources.TTCustomerSearch
         Me.KundenSucheToolStripTextBox.Name = "KundenSucheToolStripTextBox"
         '
@@ -3145,7 +3146,7 @@ Partial Class MainFrm
         Me.MessungenTabPage.Location = New System.Drawing.Point(4, 22)
         Me.MessungenTabPage.Padding = New System.Windows.Forms.Padding(3)
         Me.MessungenTabPage.Size = New System.Drawing.Size(1092, 626)
-        Me.MessungenTabPage.Text = My.Resources.Measurements
+        Me.MessungenTabPage.Text = My.Resources.TabMeasurements
         Me.MessungenTabPage.UseVisualStyleBackColor = True
         Me.MessungenTabPage.Name = "MessungenTabPage"
         Me.MessungenTabPage.Controls.Add(Me.MessungenTabControl)
@@ -3183,7 +3184,7 @@ Partial Class MainFrm
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(1100, 720)
+        Me.ClientSize = New System.Drawing.Size(1000, 660)
         Me.Controls.Add(Me.MainTabControl)
         Me.Controls.Add(Me.MainStatusStrip)
         Me.Controls.Add(Me.MainProgramMenuStrip)

@@ -1546,6 +1546,12 @@ Namespace My.Resources
             End Get
         End Property
 
+        Friend ReadOnly Property TabMeasurements() As String
+            Get
+                Return ResourceManager.GetString("TabMeasurements", resourceCulture)
+            End Get
+        End Property
+
         Friend ReadOnly Property TabNumeric() As String
             Get
                 Return ResourceManager.GetString("TabNumeric", resourceCulture)

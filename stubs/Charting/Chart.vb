@@ -60,6 +60,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             Dim r As New HitTestResult
             Dim best = 36.0F
             For Each h In mHits
+                If Not Series.Contains(h.Item1) OrElse h.Item2 >= h.Item1.Points.Count Then Continue For
                 Dim d = (h.Item3.X - e.X) ^ 2 + (h.Item3.Y - e.Y) ^ 2
                 If d <= best Then
                     best = d
@@ -68,7 +69,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                     r.PointIndex = h.Item2
                 End If
             Next
-            Dim args As New ToolTipEventArgs(e.X, e.Y, "", r)
+            Dim args As New ToolTipEventArgs(r)
             RaiseEvent GetToolTipText(Me, args)
             If args.Text <> mTipText Then
                 mTipText = args.Text
@@ -85,12 +86,14 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             g.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
             g.FillRectangle(New SolidBrush(BackColor), bounds)
             Dim top = bounds.Top + 4
-            For Each t In Titles
-                If t.Text = "" Then Continue For
-                Dim sz = g.MeasureString(t.Text, t.Font, bounds.Width)
-                g.DrawString(t.Text, t.Font, New SolidBrush(t.ForeColor), New RectangleF(bounds.Left, top, bounds.Width, sz.Height), New StringFormat With {.Alignment = StringAlignment.Center})
-                top += CInt(sz.Height) + 2
-            Next
+            Using tf As New Font(Font, FontStyle.Bold)
+                For Each t In Titles
+                    If t.Text = "" Then Continue For
+                    Dim sz = g.MeasureString(t.Text, tf, bounds.Width)
+                    g.DrawString(t.Text, tf, Brushes.Black, New RectangleF(bounds.Left, top, bounds.Width, sz.Height), New StringFormat With {.Alignment = StringAlignment.Center})
+                    top += CInt(sz.Height) + 2
+                Next
+            End Using
 
             Dim shown As New List(Of Series)
             For Each s In Series
@@ -124,12 +127,11 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             If plot.Width < 10 OrElse plot.Height < 10 Then Return
             Dim xr = a.Range(a.AxisX), yr = a.Range(a.AxisY)
             Dim list = a.SeriesIn()
-            Dim isTime = list.Count > 0 AndAlso list(0).XValueType >= ChartValueType.DateTime
-            g.FillRectangle(New SolidBrush(a.BackColor), plot)
-            For k = 0 To 4
+            Dim isTime = list.Count > 0 AndAlso list(0).XValueType = ChartValueType.Time
+                        For k = 0 To 4
                 Dim fy = plot.Bottom - plot.Height * k / 4.0F, fx = plot.Left + plot.Width * k / 4.0F
-                If a.AxisY.MajorGrid.Enabled Then g.DrawLine(Pens.LightGray, plot.Left, fy, plot.Right, fy)
-                If a.AxisX.MajorGrid.Enabled Then g.DrawLine(Pens.LightGray, fx, plot.Top, fx, plot.Bottom)
+                g.DrawLine(Pens.LightGray, plot.Left, fy, plot.Right, fy)
+                g.DrawLine(Pens.LightGray, fx, plot.Top, fx, plot.Bottom)
                 If a.AxisY.LabelStyle.Enabled Then
                     Dim v = yr(0) + (yr(1) - yr(0)) * k / 4
                     g.DrawString(v.ToString(If(a.AxisY.LabelStyle.Format = "", "G5", a.AxisY.LabelStyle.Format)), Font, Brushes.Black,

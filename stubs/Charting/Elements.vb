@@ -5,25 +5,13 @@ Imports System.Collections.ObjectModel
 Namespace System.Windows.Forms.DataVisualization.Charting
 
     Public Enum SeriesChartType
-        Point = 0
-        FastPoint = 1
         Line = 3
-        Spline = 4
-        FastLine = 6
     End Enum
     Public Enum ChartValueType
         Auto
         [Double]
         [Single]
-        Int32
-        Int64
-        UInt32
-        UInt64
-        [String]
-        DateTime
-        [Date]
-        Time
-        DateTimeOffset
+        Time = 10
     End Enum
     Public Enum AxisType
         Primary
@@ -31,16 +19,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
     End Enum
     Public Enum DateTimeIntervalType
         Auto
-        Number
-        Years
-        Months
-        Weeks
-        Days
-        Hours
-        Minutes
-        Seconds
-        Milliseconds
-        NotSet
+        Seconds = 8
     End Enum
     Public Enum IntervalAutoMode
         FixedCount
@@ -49,13 +28,9 @@ Namespace System.Windows.Forms.DataVisualization.Charting
     Public Enum LightStyle
         None
         Simplistic
-        Realistic
     End Enum
     Public Enum BorderSkinStyle
         None
-        Emboss
-        Raised
-        Sunken
     End Enum
     Public Enum ChartElementType
         [Nothing]
@@ -102,8 +77,6 @@ Namespace System.Windows.Forms.DataVisualization.Charting
     Public Class Title
         Inherits ChartNamedElement
         Private mText As String = ""
-        Public Property Font As New Font("Microsoft Sans Serif", 10.0F, FontStyle.Bold)
-        Public Property ForeColor As Color = Color.Black
         Public Property Text As String
             Get
                 Return mText
@@ -166,14 +139,10 @@ Namespace System.Windows.Forms.DataVisualization.Charting
     Public Class Series
         Inherits ChartNamedElement
         Private mEnabled As Boolean = True, mInLegend As Boolean = True, mLegendText As String = ""
-        Public Sub New()
-        End Sub
         Public Sub New(name As String)
             Me.Name = name
         End Sub
         Public ReadOnly Property Points As New DataPointCollection(Me)
-        Public Property ChartArea As String = ""
-        Public Property Legend As String = ""
         Public Property ChartType As SeriesChartType = SeriesChartType.Line
         Public Property BorderWidth As Integer = 1
         Public Property Color As Color = Color.Empty
@@ -213,7 +182,6 @@ Namespace System.Windows.Forms.DataVisualization.Charting
 
     Public Class Grid
         Public Property Enabled As Boolean
-        Public Property LineColor As Color = Color.LightGray
     End Class
 
     Public Class LabelStyle
@@ -233,9 +201,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Public Property IsMarginVisible As Boolean = True
         Public Property IsStartedFromZero As Boolean = True
         Public Property LabelStyle As New LabelStyle
-        Public Property MajorGrid As New Grid With {.Enabled = True}
         Public Property MinorGrid As New Grid
-        Public Property Title As String = ""
 
         ' Minimum and Maximum read back the drawn range while they are on auto (NaN), as after drawing.
         Public Property Minimum As Double
@@ -282,7 +248,6 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Friend Area As ChartArea
         Private mEnable As Boolean
         Public Property Rotation As Integer = 30
-        Public Property Inclination As Integer = 30
         Public Property Perspective As Integer
         Public Property PointDepth As Integer = 100
         Public Property PointGapDepth As Integer = 100
@@ -306,21 +271,11 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Public ReadOnly Property CursorX As New Cursor
         Public ReadOnly Property CursorY As New Cursor
         Public ReadOnly Property Area3DStyle As New ChartArea3DStyle With {.Area = Me}
-        Public Property BackColor As Color = Color.White
 
-        Public Sub New()
-        End Sub
-        Public Sub New(name As String)
-            Me.Name = name
-        End Sub
-
+        ' The enabled series; they all belong to the first area.
         Friend Function SeriesIn() As List(Of Series)
-            Dim list As New List(Of Series)
-            If Chart Is Nothing Then Return list
-            For Each s In Chart.Series
-                If s.Enabled AndAlso (s.ChartArea = Name OrElse (s.ChartArea = "" AndAlso Chart.ChartAreas.IndexOf(Me) = 0)) Then list.Add(s)
-            Next
-            Return list
+            If Chart Is Nothing OrElse Chart.ChartAreas.IndexOf(Me) <> 0 Then Return New List(Of Series)
+            Return Chart.Series.Where(Function(s) s.Enabled).ToList()
         End Function
 
         ' The axis range: set ends stay, open ends follow the data of the area's enabled series.
@@ -360,15 +315,10 @@ Namespace System.Windows.Forms.DataVisualization.Charting
 
     Public Class ToolTipEventArgs
         Inherits EventArgs
-        Public Sub New(x As Integer, y As Integer, text As String, result As HitTestResult)
-            Me.X = x
-            Me.Y = y
-            Me.Text = text
+        Public Sub New(result As HitTestResult)
             HitTestResult = result
         End Sub
-        Public ReadOnly Property X As Integer
-        Public ReadOnly Property Y As Integer
-        Public Property Text As String
+        Public Property Text As String = ""
         Public ReadOnly Property HitTestResult As HitTestResult
     End Class
 

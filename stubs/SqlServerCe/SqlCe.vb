@@ -123,7 +123,7 @@ Namespace System.Data.SqlServerCe
         Public Sub Repair(connectionString As String, options As RepairOption)
             Dim objekte As New List(Of String())
             Datei.Open()
-            Using r = New SqliteCommand("SELECT type, name, sql FROM sqlite_master WHERE sql IS NOT NULL AND name NOT LIKE 'sqlite_%' ORDER BY type <> 'table'", Datei.Sqlite).ExecuteReader()
+            Using r = New SqliteCommand("SELECT type, name, sql FROM sqlite_master WHERE sql IS NOT NULL AND name NOT LIKE 'sqlite_%'", Datei.Sqlite).ExecuteReader()
                 While r.Read()
                     objekte.Add({r.GetString(0), r.GetString(1), r.GetString(2)})
                 End While

@@ -14,6 +14,8 @@ Friend Module App
     ''' <summary>The running program's main form (the default instance); starts the program when none runs.</summary>
     Function Main() As DAS51.MainFrm
         SyncLock Shown
+            ' A program that a test closed ends its UI thread before it is started again.
+            If UiThread IsNot Nothing AndAlso Form() Is Nothing Then UiThread.Join(TimeSpan.FromSeconds(30))
             If UiThread Is Nothing OrElse Not UiThread.IsAlive Then
                 Shown.Reset()
                 StartError = Nothing
@@ -118,6 +120,7 @@ Friend Module App
     End Function
 
     Private Function DialogText(dlg As Form) As String
+        If Owner(dlg) IsNot Nothing Then Return dlg.Text
         Dim f = dlg.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
         If f IsNot Nothing Then Return CStr(f.GetValue(dlg))
         Dim lbl = All(dlg).OfType(Of Label)().FirstOrDefault()
