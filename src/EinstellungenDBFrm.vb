@@ -491,11 +491,8 @@ Public Class EinstellungenDBFrm
             'Datagrid leeren
             If ImportMode = ImportModus.OVERWRITE Then
                 dg.SelectAll()
-                ' The last grid row is kept out of the removal; when the grid shows its
-                ' uncommitted new-row line, that row cannot be removed and Remove would throw.
-                dg.Rows(dg.Rows.Count - 1).Selected = False
                 For Each row In dg.SelectedRows
-                    dg.Rows.Remove(row)
+                    bs.Remove(row.DataBoundItem)
                 Next
             End If
             'header lesen

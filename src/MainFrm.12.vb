@@ -30,7 +30,7 @@ Partial Public Class MainFrm
     'Neue Funktionen 2015
     Dim IsPause As Boolean = False
 
-    Private Sub MessdatenDataGridView_RowsAdded(sender As System.Object, e As System.Windows.Forms.DataGridViewRowsAddedEventArgs) Handles MessdatenDataGridView.RowsAdded
+    Private Sub MessdatenDataGridView_RowsAdded(sender As System.Object, e As System.EventArgs) Handles MessdatenDataGridView.RowsAdded, MessdatenDataGridView.RowsRemoved
         ' With more than one measurement selected and more than one data row, the
         ' point-measurement PDF export is disabled. The warning shows once per selection.
         If MessungenDataGridView.SelectedRows.Count > 1 Then

@@ -308,7 +308,7 @@ Partial Public Class MainFrm
         rec.Size = MeasurementsChart.Size
         MeasurementsChart.DrawToBitmap(memoryImage, rec)
         ' Both diagram methods write to the same path, so each call overwrites the previous image.
-        memoryImage.Save(Application.StartupPath & "\Diagramm.Bmp")
+        memoryImage.Save(IO.Path.Combine(Application.StartupPath, "Diagramm.Bmp"))
 
     End Sub
 
@@ -317,7 +317,7 @@ Partial Public Class MainFrm
         Dim rec As New System.Drawing.Rectangle
         rec.Size = OnlineChart.Size
         OnlineChart.DrawToBitmap(memoryImage, rec)
-        memoryImage.Save(Application.StartupPath & "\Diagramm.Bmp")
+        memoryImage.Save(IO.Path.Combine(Application.StartupPath, "Diagramm.Bmp"))
     End Sub
 
 End Class

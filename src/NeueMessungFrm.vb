@@ -841,6 +841,7 @@ Public Class NeueMessungFrm
             CSVHeader = sPart.Split(CChar(","))
             ' A line with fewer than five fields ends the import, and later lines are not read.
             If CSVHeader.Length < AnzMinVorgabeFelder Then
+                bdsq.CancelEdit()
                 Exit Do 'Keine wertvollen daten mehr
             End If
             If CSVHeader.Count > 0 Then VDatum = CSVHeader(0)

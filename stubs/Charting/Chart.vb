@@ -73,7 +73,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             RaiseEvent GetToolTipText(Me, args)
             If args.Text <> mTipText Then
                 mTipText = args.Text
-                mTip.SetToolTip(Me, mTipText)
+                If mTipText = "" Then mTip.Hide(Me) Else mTip.Show(mTipText, Me, e.X + 12, e.Y + 12)
             End If
         End Sub
 
@@ -127,8 +127,8 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             If plot.Width < 10 OrElse plot.Height < 10 Then Return
             Dim xr = a.Range(a.AxisX), yr = a.Range(a.AxisY)
             Dim list = a.SeriesIn()
-            Dim isTime = list.Count > 0 AndAlso list(0).XValueType = ChartValueType.Time
-                        For k = 0 To 4
+            Dim isTime = Series.Any(Function(s) s.XValueType = ChartValueType.Time)
+            For k = 0 To 4
                 Dim fy = plot.Bottom - plot.Height * k / 4.0F, fx = plot.Left + plot.Width * k / 4.0F
                 g.DrawLine(Pens.LightGray, plot.Left, fy, plot.Right, fy)
                 g.DrawLine(Pens.LightGray, fx, plot.Top, fx, plot.Bottom)

@@ -278,7 +278,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             Return Chart.Series.Where(Function(s) s.Enabled).ToList()
         End Function
 
-        ' The axis range: set ends stay, open ends follow the data of the area's enabled series.
+        ' The axis range: set ends stay, open ends follow the data of the area's enabled series (Y rounded out).
         Friend Function Range(ax As Axis) As Double()
             Dim lo = Double.MaxValue, hi = Double.MinValue
             For Each s In SeriesIn()
@@ -291,8 +291,9 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             If lo > hi Then lo = 0 : hi = 1
             If Not ax.IsX AndAlso ax.IsStartedFromZero Then lo = Math.Min(lo, 0) : hi = Math.Max(hi, 0)
             If hi = lo Then lo -= 1 : hi += 1
-            If ax.Rounded Then
+            If ax.Rounded OrElse Not ax.IsX Then
                 Dim st = Math.Pow(10, Math.Floor(Math.Log10(hi - lo)))
+                If (hi - lo) / st < 3 Then st /= 2
                 lo = Math.Floor(lo / st) * st
                 hi = Math.Ceiling(hi / st) * st
             End If

@@ -78,8 +78,8 @@ Friend Module App
     ''' </summary>
     Function Answering(action As Action, ParamArray answers As Object()) As List(Of String)
         Dim texts As New List(Of String)
-        Dim done As New List(Of Form)
         Dim frm = Main()
+        Dim done = UI(Function() Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList())
         Dim ar = frm.BeginInvoke(action)
         Dim i = 0
         Dim deadline = DateTime.Now.AddSeconds(30)
@@ -112,7 +112,7 @@ Friend Module App
         Dim t = dlg.GetType()
         Do While t IsNot Nothing
             For Each fi In t.GetFields(BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
-                If GetType(CommonDialog).IsAssignableFrom(fi.FieldType) Then Return TryCast(fi.GetValue(dlg), CommonDialog)
+                If Not fi.FieldType.IsValueType AndAlso TypeOf fi.GetValue(dlg) Is CommonDialog Then Return DirectCast(fi.GetValue(dlg), CommonDialog)
             Next
             t = t.BaseType
         Loop
@@ -145,7 +145,10 @@ Friend Module App
         Else
             Dim cd = Owner(dlg)
             If TypeOf cd Is FileDialog Then
-                DirectCast(cd, FileDialog).FileName = s
+                ' Typed into the dialog's file name box and accepted with its Open or Save button, as a user does.
+                All(dlg).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = s
+                All(dlg).OfType(Of Button)().First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
+                Return
             ElseIf TypeOf cd Is FolderBrowserDialog Then
                 DirectCast(cd, FolderBrowserDialog).SelectedPath = s
             Else

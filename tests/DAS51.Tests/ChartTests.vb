@@ -38,8 +38,6 @@ Public Class ChartTests
 
     ' Selects the measurement and opens the graphic tab, which builds the chart.
     Private Sub Zeige(m As DataRow)
-        ' Under Mono the chained sources follow the customers added here only after a reset.
-        F.KundenBindingSource.ResetBindings(False)
         For Each b In {(F.KundenBindingSource, "KUNDENID"), (F.MessorteBindingSource, "MESSORTID"), (F.MessungenBindingSource, "MESSUNGID")}
             b.Item1.Position = b.Item1.List.Cast(Of DataRowView).ToList().FindIndex(Function(r) r(b.Item2).Equals(m(b.Item2)))
         Next
@@ -120,6 +118,7 @@ Public Class ChartTests
         App.UI(Sub()
                    Dim co = F.MessdatenDataGridView.Columns("CODataGridViewTextBoxColumn").HeaderText
                    Dim o2 = F.MessdatenDataGridView.Columns("O2DataGridViewTextBoxColumn").HeaderText
+                   Assert.True(F.btnMedianvalue.Visible)
                    For n = 1 To 2
                        F.btnMedianvalue.PerformClick()
                        Assert.Equal(String.Format("{0} M: {1:N2}", co, 175.0), Box("CO").Text)
