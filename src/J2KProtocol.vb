@@ -82,7 +82,7 @@ Public Class J2KProtocol
             Dim Zeile As String
             Do
                 Dim Lesen = Reader.ReadLineAsync()
-                If Not Lesen.Wait(2000) OrElse Lesen.Result Is Nothing Then Throw New IOException(Befehl)
+                If Not Lesen.Wait(1000) OrElse Lesen.Result Is Nothing Then Throw New IOException(Befehl)
                 Zeile = Lesen.Result
             Loop Until Zeile.StartsWith(Befehl & ";")
             Return Zeile.Substring(Befehl.Length + 1)

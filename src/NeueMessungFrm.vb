@@ -355,6 +355,7 @@ Public Class NeueMessungFrm
     End Sub
 
     Private Sub NeueMessungFrm_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        PrecisionTimer.Stop()
         CSVCloseDemoFile()
         My.Settings.OnlineOfflineTabControlIndex = OnlineOfflineTabControl.SelectedIndex
         Me.Dispose()
@@ -517,7 +518,7 @@ Public Class NeueMessungFrm
     Private Sub EndeMessung()
         With MainFrm.MessungenBindingSource
             Try
-                .Current("EndeMessung") = dtGeschrieben
+                If Not NeueMessung Then .Current("EndeMessung") = dtGeschrieben
                 .EndEdit()      'letzte Daten stehen
 
                 MainFrm.MessdatenBindingSource.EndEdit()

@@ -30,7 +30,7 @@ Public Class clsDigitalClock
     End Sub
 
     Private Function Breite(c As Char, h As Single) As Single
-        Return If(c = "."c Or c = ","c, h / 4, h * 0.75F)
+        Return If(c = "."c Or c = ","c, h / 4, h * 0.6F)
     End Function
 
     Public Function MeasureString(Text As String, Font As Font) As SizeF
@@ -38,7 +38,7 @@ Public Class clsDigitalClock
     End Function
 
     Public Sub DrawSegmentString(Text As String, Font As Font, Brush As Brush, X As Single, Y As Single)
-        Dim h = Font.Size, w = h / 2, t = h / 10
+        Dim h = Font.Size, w = h * 0.45F, t = h / 10
         Using Stift As New Pen(Brush, t) With {.StartCap = LineCap.Round, .EndCap = LineCap.Round}
             For Each c In Text
                 If c = "."c Or c = ","c Then

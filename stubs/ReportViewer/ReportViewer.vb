@@ -14,7 +14,7 @@ Namespace Microsoft.Reporting.WinForms
     End Class
 
     Public Class LocalReport
-        Public Const LinesPerPage As Integer = 60
+        Private Const LinesPerPage As Integer = 60
         Public Property ReportPath As String
         Public Property EnableExternalImages As Boolean
         Public ReadOnly Property DataSources As New List(Of ReportDataSource)
@@ -67,7 +67,7 @@ Namespace Microsoft.Reporting.WinForms
         End Function
 
         Public Function GetDocumentMap() As DocumentMapNode
-            Return New DocumentMapNode With {.Label = ReportPath}
+            Return New DocumentMapNode
         End Function
 
         Public Sub ReleaseSandboxAppDomain()
@@ -122,8 +122,6 @@ Namespace Microsoft.Reporting.WinForms
     End Class
 
     Public Class DocumentMapNode
-        Public Property Label As String
-        Public ReadOnly Property Children As New List(Of DocumentMapNode)
     End Class
 
 End Namespace

@@ -1,6 +1,7 @@
 /* Stands in for winmm.dll (timeSetEvent, timeKillEvent as MediaTimer calls them) under Mono on Linux.
    The one non-VB part of DAS51: Windows DLLs are not to be had. Built into libwinmm.so beside DAS51.exe.
-   One timer thread, as in winmm, calls each due event's callback; TIME_PERIODIC (1) re-arms, else one-shot. */
+   One timer thread, as in winmm, calls each due event's callback; TIME_PERIODIC (1) re-arms, else one-shot.
+   The thread ends when no event is left, as Mono waits at exit for a native thread that has called into it. */
 #include <pthread.h>
 #include <stdint.h>
 #include <stdlib.h>
@@ -18,7 +19,7 @@ typedef struct Event {
 
 static pthread_mutex_t lock = PTHREAD_MUTEX_INITIALIZER;
 static pthread_cond_t wake;
-static pthread_once_t once = PTHREAD_ONCE_INIT;
+static int running;
 static Event *events;
 static uint32_t lastId;
 
@@ -35,7 +36,7 @@ static void *run(void *arg) {
         Event *e, *first = NULL;
         for (e = events; e; e = e->next)
             if (!first || e->due < first->due) first = e;
-        if (!first) { pthread_cond_wait(&wake, &lock); continue; }
+        if (!first) break;
         uint64_t now = now_us();
         if (first->due > now) {
             struct timespec t;
@@ -61,24 +62,22 @@ static void *run(void *arg) {
         proc(id, 0, user, 0, 0);
         pthread_mutex_lock(&lock);
     }
+    running = 0;
+    pthread_mutex_unlock(&lock);
     return NULL;
 }
 
-static void start(void) {
+__attribute__((constructor)) static void init(void) {
     pthread_condattr_t a;
-    pthread_t t;
     pthread_condattr_init(&a);
     pthread_condattr_setclock(&a, CLOCK_MONOTONIC);
     pthread_cond_init(&wake, &a);
-    pthread_create(&t, NULL, run, NULL);
-    pthread_detach(t);
 }
 
 uint32_t timeSetEvent(uint32_t delay, uint32_t resolution, TimeProc proc, intptr_t user, uint32_t mode) {
     (void)resolution;
     Event *e = malloc(sizeof *e);
     if (!e) return 0;
-    pthread_once(&once, start);
     pthread_mutex_lock(&lock);
     if (++lastId == 0) lastId = 1;
     uint32_t id = e->id = lastId;
@@ -88,6 +87,11 @@ uint32_t timeSetEvent(uint32_t delay, uint32_t resolution, TimeProc proc, intptr
     e->user = user;
     e->next = events;
     events = e;
+    if (!running) {
+        pthread_t t;
+        running = pthread_create(&t, NULL, run, NULL) == 0;
+        if (running) pthread_detach(t);
+    }
     pthread_cond_signal(&wake);
     pthread_mutex_unlock(&lock);
     return id;

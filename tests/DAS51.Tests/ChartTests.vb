@@ -104,6 +104,7 @@ Public Class ChartTests
     <Fact>
     Public Sub AllPointsTicksEveryBox()
         App.UI(Sub()
+                   F.chkAllPoints.Checked = False
                    F.chkAllPoints.Checked = True
                    Assert.All(F.PanelPoints.Controls.Cast(Of CheckBox), Sub(c) Assert.True(c.Checked))
                    Assert.All(F.MeasurementsChart.Series, Sub(s) Assert.True(s.Enabled))

@@ -1,0 +1,270 @@
+Imports System.IO.Compression
+Imports System.Reflection
+Imports System.Drawing.Printing
+Imports DAS51
+
+''' <summary>Reports (through the ReportViewer stand-in), printing and the Word export, on measurements made here.</summary>
+Public Class ReportTests
+    Implements IDisposable
+
+    Private ReadOnly Dir As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+    Private ReadOnly F As MainFrm = App.Main()
+    Private ReadOnly Ds As DataSet = F.DAS5DatabaseDataSet
+    Private Kunde, Messort As DataRow
+
+    Public Sub New()
+        App.UI(Sub()
+                   Kunde = Zeile(Ds.Tables("Kunden"), "Kundennummer", "R-" & Dir.GetHashCode(), "Name", "Report Kunde", "Ort", "Hamburg")
+                   Messort = Zeile(Ds.Tables("Messorte"), "KUNDENID", Kunde("KUNDENID"), "Anlagennummer", "Kessel 7", "Kessel_Hersteller", "Kesselbau AG")
+                   Wähle(F.KundenBindingSource, Kunde)
+                   Wähle(F.MessorteBindingSource, Messort)
+               End Sub)
+    End Sub
+
+    Private Shared Function Zeile(t As DataTable, ParamArray werte As Object()) As DataRow
+        Dim r = t.NewRow()
+        For i = 0 To werte.Length - 1 Step 2
+            r(CStr(werte(i))) = werte(i + 1)
+        Next
+        t.Rows.Add(r)
+        Return r
+    End Function
+
+    Private Shared Function Wähle(bs As BindingSource, r As DataRow) As Integer
+        bs.Position = bs.List.Cast(Of DataRowView)().ToList().FindIndex(Function(v) v.Row Is r)
+        Return bs.Position
+    End Function
+
+    ' A measurement of the selected site with one data row per CO value, selected; returns its index in the grid.
+    Private Function Messung(typ As String, bemerkung As String, ParamArray co As Double()) As Integer
+        Return App.UI(Function()
+                          Dim m = Zeile(Ds.Tables("Messungen"), "KUNDENID", Kunde("KUNDENID"), "MESSORTID", Messort("MESSORTID"),
+                                        "TypMessung", typ, "Bemerkung", bemerkung, "StartMessung", Now, "Techniker", "Meier")
+                          For i = 0 To co.Length - 1
+                              Zeile(Ds.Tables("Messdaten"), "MESSUNGID", m("MESSUNGID"), "MESSORTID", m("MESSORTID"), "KUNDENID", m("KUNDENID"),
+                                    "DatumUhrzeit", Now.AddSeconds(i), "O2", 5.5, "CO", co(i), "Einheit1_Index", 0, "Brennstoff_Text", "Erdgas")
+                          Next
+                          Return Wähle(F.MessungenBindingSource, m)
+                      End Function)
+    End Function
+
+    ' Shows the tab pages holding the control, so that PerformClick reaches it.
+    Private Shared Sub Zeige(c As Control)
+        Do While c IsNot Nothing
+            If TypeOf c Is TabPage Then CType(c.Parent, TabControl).SelectedTab = CType(c, TabPage)
+            c = c.Parent
+        Loop
+    End Sub
+
+    Private Shared Sub Klick(b As Button)
+        Zeige(b)
+        b.PerformClick()
+    End Sub
+
+    ' Answers a file dialog as a user does (Mono's dialog reads the name from its box), keeping the filter that it offered.
+    Private Shared Function Datei(pfad As String, Optional filter As List(Of String) = Nothing) As Action(Of Form)
+        Return Sub(dlg)
+                   filter?.Add(dlg.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).Select(Function(x) x.GetValue(dlg)).OfType(Of FileDialog)().First().Filter)
+                   Dim alle As Func(Of Control, IEnumerable(Of Control)) = Function(c) c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(alle(x)))
+                   alle(dlg).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = pfad
+                   dlg.AcceptButton.PerformClick()
+               End Sub
+    End Function
+
+    ' Exports through the button into a new file with the extension; the file has no program to open it here,
+    ' which the export says (answered). Returns the rendered text.
+    Private Function Export(b As Button, ext As String, Optional filter As List(Of String) = Nothing) As String
+        Dim pfad = Path.Combine(Dir, Path.GetRandomFileName() & "." & ext)
+        App.Answering(Sub() Klick(b), Datei(pfad, filter), "OK")
+        Return File.ReadAllText(pfad)
+    End Function
+
+    ' The report that the text was rendered from (Report1, Report3, Messung), whatever the language.
+    Private Shared Function Bericht(text As String) As String
+        Return text.Split({vbLf}, StringSplitOptions.None)(1).Split("\"c).Last().Split("_"c, "."c)(0)
+    End Function
+
+    <Fact>
+    Public Sub PdfOfMeasurementWithDiagram()
+        Dim diagramm = Path.Combine(Application.StartupPath, "Diagramm.Bmp")
+        File.Delete(diagramm)
+        Messung(My.Resources.ContinousMeasurement, "Bemerkung 1", 12, 15, 18)
+        App.UI(Sub()
+                   Zeige(F.MessdatenTabControl)
+                   F.MessdatenTabControl.SelectedIndex = 1
+               End Sub)
+        Dim pdf = Export(F.ButtonPdfExport, "pdf")
+        Assert.Equal("Report1", Bericht(pdf))
+        Assert.Contains("Parameter txtBemerkung = Bemerkung 1", pdf)
+        Assert.Contains("Parameter txtKundeName = Report Kunde", pdf)
+        Assert.Contains("Parameter txtMessortNummer = Kessel 7", pdf)
+        Assert.Contains("Parameter txtAnzahlMessdaten = 3", pdf)
+        Assert.Contains("DataSource Gasmessung", pdf)
+        Assert.Equal(3, pdf.Split({vbLf}, StringSplitOptions.None).Count(Function(l) l.Contains(vbTab & "Erdgas" & vbTab)))
+        Assert.Contains("Parameter txtDiagramm = " & New Uri(diagramm).AbsoluteUri, pdf)
+        Assert.True(File.Exists(diagramm))
+    End Sub
+
+    ' Selects these rows of the grid.
+    Private Shared Sub Markiere(grid As DataGridView, ParamArray zeilen As Integer())
+        App.UI(Sub()
+                   grid.ClearSelection()
+                   For Each i In zeilen
+                       grid.Rows(i).Selected = True
+                   Next
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SelectedMessdatenRowsExport()
+        Messung(My.Resources.ContinousMeasurement, "Elf", 1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11)
+        App.UI(Sub() Zeige(F.MessdatenDataGridView))
+        Dim filter As New List(Of String)
+        Markiere(F.MessdatenDataGridView, 0, 1, 2)
+        Dim pdf = Export(F.ButtonPdfExportPunkt, "pdf", filter)
+        Assert.Equal("Report3", Bericht(pdf))
+        Assert.Contains(vbLf & "Erdgas" & vbTab & "Erdgas" & vbTab & "Erdgas" & vbTab & vbTab, pdf)
+        Dim xls = Export(F.ButtonPdfExportPunkt, "xls", filter)
+        Assert.Equal("Messung", Bericht(xls))
+        Assert.StartsWith("Format: " & My.Resources.EXCEL, xls)
+        Assert.Contains("DataSource Daten", xls)
+        Markiere(F.MessdatenDataGridView, Enumerable.Range(0, 11).ToArray())
+        Export(F.ButtonPdfExportPunkt, "xls", filter)
+        Assert.Equal({My.Resources.PdfExcelAllFilesFilter, My.Resources.PdfExcelAllFilesFilter, My.Resources.ExcelAllFilesFilter}, filter)
+    End Sub
+
+    <Fact>
+    Public Sub SelectedMeasurementsExportAndTheWarningForMixedTypes()
+        Dim punkte = Enumerable.Range(1, 11).Select(Function(i) Messung(My.Resources.PointMeasurement, "P" & i, i)).ToArray()
+        App.UI(Sub() Zeige(F.MessungenDataGridView))
+        Dim filter As New List(Of String)
+        Markiere(F.MessungenDataGridView, punkte(0), punkte(1))
+        Dim pdf = Export(F.ButtonPdfExportPunktMessungen, "pdf", filter)
+        Assert.Equal("Report3", Bericht(pdf))
+        Assert.Contains("Parameter Messung2Name = ", pdf)
+        Markiere(F.MessungenDataGridView, punkte)
+        Dim xls = Export(F.ButtonPdfExportPunktMessungen, "xls", filter)
+        Assert.Equal("Messung", Bericht(xls))
+        Assert.Equal({My.Resources.PdfExcelAllFilesFilter, My.Resources.ExcelAllFilesFilter}, filter)
+
+        Dim verlauf = Messung(My.Resources.ContinousMeasurement, "V", 1, 2)
+        App.UI(Sub() F.MessungenBindingSource.Position = punkte(0))
+        Markiere(F.MessungenDataGridView, punkte(0), verlauf)
+        ' Ctrl+click on the continuous measurement: it becomes the current row, the selection stays.
+        Dim texte = App.Answering(Sub() GetType(DataGridView).GetMethod("SetCurrentCellAddressCore", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(
+                                      F.MessungenDataGridView, {0, verlauf, True, False, True}), "OK")
+        Assert.Equal({My.Resources.WarningExportContinuousMeasurementAndPointMeasurement}, texte)
+        Assert.False(App.UI(Function() F.ButtonPdfExportPunktMessungen.Enabled))
+        App.UI(Sub() F.MessungenBindingSource.Position = punkte(1))
+        Assert.True(App.UI(Function() F.ButtonPdfExportPunktMessungen.Enabled))
+    End Sub
+
+    <Fact>
+    Public Sub OnlineValuesAndPointMeasurementExport()
+        Dim werte = Path.Combine(Dir, "readings.txt")
+        File.WriteAllLines(werte, {"03=5.5", "C3=30", "C4=0", "SN=4711"}.Concat(
+            {"04", "21", "05", "28", "06", "29", "4E", "07", "2A", "2F", "4F", "30", "50", "08", "0B", "0A", "4D", "0F", "0D", "3D", "0E", "4C", "09", "2E", "0C", "24", "27", "49", "4A"}.Select(Function(c) c & "=10")))
+        Dim analyzer = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "J2KNAnalyzer.exe") & """ """ & werte & """") With {.UseShellExecute = False})
+        Try
+            App.WaitFor(Function()
+                            Try
+                                Using c As New Net.Sockets.TcpClient("127.0.0.1", 4000)
+                                End Using
+                                Return True
+                            Catch ex As Net.Sockets.SocketException
+                                Return False
+                            End Try
+                        End Function)
+            App.UI(Sub()
+                       F.chkNetworkConnection.Checked = True
+                       F.txtIpAddress.Text = "127.0.0.1"
+                       Klick(F.btnVerbinden)
+                   End Sub)
+            App.WaitFor(Function() F.OnlineDataGrid.RowCount > 24 AndAlso F.OnlineChart.Titles.Count > 0)
+            Dim pdf = Export(F.ButtonOnlinePdfExport, "pdf")
+            Assert.Equal("Report1", Bericht(pdf))
+            Assert.Contains("Parameter txtReportTitle = " & App.UI(Function() F.OnlineChart.Titles(0).Text), pdf)
+            Dim punkt = Export(F.ButtonPunktPdfExport, "pdf")
+            Assert.Equal("Report3", Bericht(punkt))
+            Assert.Contains("Parameter txtValueCOppm = 10" & My.Resources.Ppm, punkt)
+            Assert.Contains("Parameter txtValueCOmg = " & (12.5).ToString & My.Resources.MgM3, punkt)
+        Finally
+            If App.UI(Function() F.Protocol.IsOpen) Then
+                App.Answering(Sub()
+                                  Klick(F.btnVerbinden)
+                                  Do Until F.ToolStripStatusLabel1.Text = My.Resources.Disconnected
+                                      Application.DoEvents()
+                                  Loop
+                              End Sub, "OK")
+            End If
+            analyzer.Kill()
+            analyzer.WaitForExit()
+        End Try
+    End Sub
+
+    ' The pages that the print engine would ask the document for, drawn on A4 bitmaps at 100 dpi.
+    Private Shared Function Seiten(doc As PrintDocument) As List(Of Bitmap)
+        Return App.UI(Function()
+                          Dim l As New List(Of Bitmap)
+                          Dim druckeSeite = GetType(PrintDocument).GetMethod("OnPrintPage", BindingFlags.Instance Or BindingFlags.NonPublic)
+                          Dim e As PrintPageEventArgs
+                          Do
+                              l.Add(New Bitmap(827, 1169))
+                              Dim g = Graphics.FromImage(l.Last())
+                              g.Clear(Color.White)
+                              e = New PrintPageEventArgs(g, New Rectangle(100, 100, 627, 969), New Rectangle(0, 0, 827, 1169), New PageSettings())
+                              druckeSeite.Invoke(doc, {e})
+                          Loop While e.HasMorePages AndAlso l.Count < 50
+                          Return l
+                      End Function)
+    End Function
+
+    ' Drucken on the shown tab, its print dialog answered by OK. There is no printer here, so printing stops where
+    ' the printer is asked for; returns the document that was to be printed.
+    Private Function Drucken() As PrintDocument
+        Dim doc As PrintDocument = Nothing
+        Dim ok As Action(Of Form) = Sub(dlg)
+                                        doc = dlg.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).Select(Function(x) x.GetValue(dlg)).OfType(Of PrintDialog)().First().Document
+                                        dlg.DialogResult = DialogResult.OK
+                                    End Sub
+        Dim ex = Record.Exception(Sub() App.Answering(Sub() F.DruckenToolStripMenuItem.PerformClick(), ok))
+        Assert.IsType(Of InvalidPrinterException)(If(ex?.InnerException, ex))
+        Return doc
+    End Function
+
+    <Fact>
+    Public Sub DruckenPrintsTheGridOrTheChartOfTheSelectedTab()
+        Dim kunden = App.UI(Function() Enumerable.Range(1, 80).Select(Function(i) Zeile(Ds.Tables("Kunden"), "Kundennummer", "D" & i, "Name", "Druck " & i)).ToList())
+        App.UI(Sub() Zeige(F.KundenDataGridView))
+        Drucken()
+        Dim s = Seiten(F.PrintDocument2)
+        Assert.InRange(s.Count, 2, 49)
+        App.UI(Sub() kunden.ForEach(Sub(k) k.Delete()))
+
+        Messung(My.Resources.ContinousMeasurement, "Druck", 12, 30, 18)
+        App.UI(Sub()
+                   Zeige(F.MessdatenTabControl)
+                   F.MessdatenTabControl.SelectedIndex = 1
+                   F.chkAllPoints.Checked = True
+               End Sub)
+        s = Seiten(Drucken())
+        Assert.Equal(1, s.Count)
+    End Sub
+
+    <Fact>
+    Public Sub WordExportPutsTheValueInPlaceOfThePlaceholder()
+        Dim docx = Path.Combine(Dir, "Vorlage.docx")
+        Using z = ZipFile.Open(docx, ZipArchiveMode.Create), w As New StreamWriter(z.CreateEntry("word/document.xml").Open())
+            w.Write("<w:document xmlns:w=""http://schemas.openxmlformats.org/wordprocessingml/2006/main""><w:body><w:p><w:r><w:t>CO: Value1 ppm</w:t></w:r></w:p></w:body></w:document>")
+        End Using
+        App.Answering(Sub() Klick(F.ButtonWordExport), docx)
+        Using z = ZipFile.OpenRead(docx), r As New StreamReader(z.GetEntry("word/document.xml").Open())
+            Assert.Contains("<w:t>CO: 1234 ppm</w:t>", r.ReadToEnd())
+        End Using
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        App.UI(Sub() Kunde.Delete())
+        Directory.Delete(Dir, True)
+    End Sub
+End Class
