@@ -33,7 +33,7 @@ Public Class J2KProtocol
         CloseConnection()
         Try
             Try
-                Me.Port = New SerialPort(Port, Baud, Parity.None, 8, StopBits.One)
+                Me.Port = New SerialPort(Port, Baud, Parity.None, 8, StopBits.One) With {.ReadTimeout = 1000}
                 Me.Port.Open()
                 Strom = Me.Port.BaseStream
             Catch ex As IOException When File.Exists(Port)
@@ -82,7 +82,7 @@ Public Class J2KProtocol
             Dim Zeile As String
             Do
                 Dim Lesen = Reader.ReadLineAsync()
-                If Not Lesen.Wait(1000) OrElse Lesen.Result Is Nothing Then Throw New IOException(Befehl)
+                If Not Lesen.Wait(2000) OrElse Lesen.Result Is Nothing Then Throw New IOException(Befehl)
                 Zeile = Lesen.Result
             Loop Until Zeile.StartsWith(Befehl & ";")
             Return Zeile.Substring(Befehl.Length + 1)

@@ -9,20 +9,27 @@ Friend Module App
 
     Private UiThread As Thread
     Private Shown As New ManualResetEvent(False)
+    Private Ended As New ManualResetEvent(False)
+    Private Again As New AutoResetEvent(False)
     Private StartError As Exception
 
     ''' <summary>The running program's main form (the default instance); starts the program when none runs.</summary>
     Function Main() As DAS51.MainFrm
         SyncLock Shown
-            ' A program that a test closed ends its UI thread before it is started again.
-            If UiThread IsNot Nothing AndAlso Form() Is Nothing Then UiThread.Join(TimeSpan.FromSeconds(30))
-            If UiThread Is Nothing OrElse Not UiThread.IsAlive Then
+            If UiThread Is Nothing OrElse Form() Is Nothing Then
                 Shown.Reset()
                 StartError = Nothing
-                UiThread = New Thread(AddressOf RunProgram)
-                UiThread.SetApartmentState(ApartmentState.STA)
-                UiThread.IsBackground = True
-                UiThread.Start()
+                If UiThread Is Nothing Then
+                    UiThread = New Thread(AddressOf RunProgram)
+                    UiThread.SetApartmentState(ApartmentState.STA)
+                    UiThread.IsBackground = True
+                    UiThread.Start()
+                Else
+                    ' A program that a test closed is started again on the same UI thread, which Mono's
+                    ' BackgroundWorker keeps posting its completions to.
+                    Ended.WaitOne(TimeSpan.FromSeconds(30))
+                    Again.Set()
+                End If
                 If Not Shown.WaitOne(TimeSpan.FromSeconds(60)) Then Throw New TimeoutException("DAS51 did not show its main window")
                 If StartError IsNot Nothing Then Throw New Exception("DAS51 failed to start", StartError)
             End If
@@ -31,13 +38,18 @@ Friend Module App
     End Function
 
     Private Sub RunProgram()
-        AddHandler Application.Idle, AddressOf OnIdle
-        Try
-            GetType(DAS51.MainFrm).Assembly.EntryPoint.Invoke(Nothing, New Object() {New String() {}})
-        Catch ex As Exception
-            StartError = If(ex.InnerException, ex)
-            Shown.Set()
-        End Try
+        Do
+            Ended.Reset()
+            AddHandler Application.Idle, AddressOf OnIdle
+            Try
+                GetType(DAS51.MainFrm).Assembly.EntryPoint.Invoke(Nothing, New Object() {New String() {}})
+            Catch ex As Exception
+                StartError = If(ex.InnerException, ex)
+                Shown.Set()
+            End Try
+            Ended.Set()
+            Again.WaitOne()
+        Loop
     End Sub
 
     Private Sub OnIdle(sender As Object, e As EventArgs)
@@ -137,11 +149,10 @@ Friend Module App
             Return
         End If
         Dim s = CStr(answer)
-        Dim result As DialogResult
         If s = "close" Then
             dlg.Close()
-        ElseIf [Enum].TryParse(s, result) AndAlso s <> "None" Then
-            dlg.DialogResult = result
+        ElseIf s <> "None" AndAlso [Enum].IsDefined(GetType(DialogResult), s) Then
+            dlg.DialogResult = CType([Enum].Parse(GetType(DialogResult), s), DialogResult)
         Else
             Dim cd = Owner(dlg)
             If TypeOf cd Is FileDialog Then
@@ -153,6 +164,11 @@ Friend Module App
                 DirectCast(cd, FolderBrowserDialog).SelectedPath = s
             Else
                 All(dlg).OfType(Of TextBox)().First().Text = s
+                Dim ok = All(dlg).OfType(Of Button)().FirstOrDefault(Function(b) b.Text = "OK")
+                If ok IsNot Nothing Then
+                    ok.PerformClick()
+                    Return
+                End If
             End If
             dlg.DialogResult = DialogResult.OK
         End If
