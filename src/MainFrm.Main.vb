@@ -37,6 +37,7 @@ Partial Public Class MainFrm
         PrüfeEingabefreigabeMessorte()
         RefreshEinheit1()
         UpdateInfofelder()
+        MainFrm_LoadOnline()
     End Sub
 
     Private Sub MainFrm_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing

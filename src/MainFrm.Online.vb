@@ -1,7 +1,8 @@
 Partial Public Class MainFrm
     Inherits System.Windows.Forms.Form
 
-    Private Sub MainFrm_LoadOnline(sender As Object, e As EventArgs) Handles Me.Load
+    ' Called by MainFrm_Load, which ChangeLanguage runs again after the rebuild.
+    Private Sub MainFrm_LoadOnline()
         If My.Settings.ChartValueSettings Is Nothing Then My.Settings.ChartValueSettings = New Specialized.StringCollection
         If My.Settings.BigDisplaySettings Is Nothing Then My.Settings.BigDisplaySettings = New Specialized.StringCollection
         chkNetworkConnection.Checked = My.Settings.UseTCPIP

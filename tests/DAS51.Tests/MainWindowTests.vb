@@ -183,11 +183,15 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub LanguageSwitchKeepsDataAndSelection()
-        App.UI(Sub() F.KundenBindingSource.Position = 1)
+        App.UI(Sub()
+                   F.KundenBindingSource.Position = 1
+                   F.txtIpAddress.Text = "127.0.0.1"
+               End Sub)
         Assert.Equal({Res.ReallyWantToChangeLanguage}, App.Answering(Sub() F.EnglishToolStripMenuItem.PerformClick(), "Yes"))
         Assert.Equal(Res.ResourceManager.GetString("MenuExit", New CultureInfo("en-US")), App.UI(Function() F.BeendenToolStripMenuItem.Text))
         Assert.Equal({"1001", "1002"}, Spalte(F.KundenDataGridView, "Kundennummer"))
         Assert.Equal("1002", App.UI(Function() F.KundenBindingSource.Current("Kundennummer")))
+        Assert.Equal("127.0.0.1", App.UI(Function() F.txtIpAddress.Text))
 
         App.Answering(Sub() F.DeutschToolStripMenuItem.PerformClick(), "Yes")
         Assert.Equal(Res.ResourceManager.GetString("MenuExit", New CultureInfo("de-DE")), App.UI(Function() F.BeendenToolStripMenuItem.Text))
