@@ -56,11 +56,7 @@ Public Class AnalyzerTests
 
     ' Shows the tab pages holding the control, so that PerformClick reaches it.
     Private Sub Click(b As Button)
-        Dim c As Control = b
-        Do While c IsNot Nothing
-            If TypeOf c Is TabPage Then CType(c.Parent, TabControl).SelectedTab = CType(c, TabPage)
-            c = c.Parent
-        Loop
+        Zeige(b)
         b.PerformClick()
     End Sub
 

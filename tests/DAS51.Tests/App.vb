@@ -139,7 +139,8 @@ Friend Module App
         Return If(lbl IsNot Nothing, lbl.Text, dlg.Text)
     End Function
 
-    Private Function All(c As Control) As IEnumerable(Of Control)
+    ''' <summary>The control and all the controls inside it.</summary>
+    Function All(c As Control) As IEnumerable(Of Control)
         Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(All(x)))
     End Function
 
@@ -173,5 +174,24 @@ Friend Module App
             dlg.DialogResult = DialogResult.OK
         End If
     End Sub
+
+    ''' <summary>Shows the tab pages that hold the control, as a user does before using it (Mono's PerformClick
+    ''' does nothing on a hidden tab).</summary>
+    Sub Zeige(c As Control)
+        Do While c IsNot Nothing
+            If TypeOf c Is TabPage Then CType(c.Parent, TabControl).SelectedTab = CType(c, TabPage)
+            c = c.Parent
+        Loop
+    End Sub
+
+    ''' <summary>Adds a row to the table, with the values given as column name and value pairs.</summary>
+    Function Zeile(t As DataTable, ParamArray werte As Object()) As DataRow
+        Dim r = t.NewRow()
+        For i = 0 To werte.Length - 1 Step 2
+            r(CStr(werte(i))) = werte(i + 1)
+        Next
+        t.Rows.Add(r)
+        Return r
+    End Function
 
 End Module

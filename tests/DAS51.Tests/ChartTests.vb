@@ -22,12 +22,7 @@ Public Class ChartTests
     End Sub
 
     Private Function Zeile(table As String, ParamArray values As Object()) As DataRow
-        Dim r = F.DAS5DatabaseDataSet.Tables(table).NewRow()
-        For i = 0 To values.Length - 1 Step 2
-            r(CStr(values(i))) = values(i + 1)
-        Next
-        F.DAS5DatabaseDataSet.Tables(table).Rows.Add(r)
-        Return r
+        Return App.Zeile(F.DAS5DatabaseDataSet.Tables(table), values)
     End Function
 
     Private Function Messung() As DataRow

@@ -46,23 +46,10 @@ Public Class DatabaseTests
     ' Answers a file dialog as a user does: types the path into its file name box and presses Open or Save.
     Private Shared Function Dateidialog(pfad As String) As Action(Of Form)
         Return Sub(dlg)
-                   Dim alle = Steuerelemente(dlg)
+                   Dim alle = All(dlg)
                    alle.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = pfad
                    alle.OfType(Of Button)().First(Function(c) c.Text = "Open" OrElse c.Text = "Save").PerformClick()
                End Sub
-    End Function
-
-    Private Shared Function Steuerelemente(c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(Steuerelemente(x)))
-    End Function
-
-    Private Shared Function Zeile(t As DataTable, ParamArray werte As Object()) As DataRow
-        Dim r = t.NewRow()
-        For i = 0 To werte.Length - 1 Step 2
-            r(CStr(werte(i))) = werte(i + 1)
-        Next
-        t.Rows.Add(r)
-        Return r
     End Function
 
     ' A customer with one site, one measurement and one data row, selected in the main window.

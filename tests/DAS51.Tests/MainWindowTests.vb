@@ -64,14 +64,6 @@ Public Class MainWindowTests
         Return neu
     End Function
 
-    ' Shows the tab pages that hold the control, as a user would before using it.
-    Private Shared Sub Zeige(c As Control)
-        Do While c IsNot Nothing
-            If TypeOf c Is TabPage Then CType(c.Parent, TabControl).SelectedTab = CType(c, TabPage)
-            c = c.Parent
-        Loop
-    End Sub
-
     ' Types the text into a bound box and leaves it.
     Private Shared Sub Tippe(box As TextBox, text As String)
         Zeige(box)

@@ -21,15 +21,6 @@ Public Class ReportTests
                End Sub)
     End Sub
 
-    Private Shared Function Zeile(t As DataTable, ParamArray werte As Object()) As DataRow
-        Dim r = t.NewRow()
-        For i = 0 To werte.Length - 1 Step 2
-            r(CStr(werte(i))) = werte(i + 1)
-        Next
-        t.Rows.Add(r)
-        Return r
-    End Function
-
     Private Shared Function Wähle(bs As BindingSource, r As DataRow) As Integer
         bs.Position = bs.List.Cast(Of DataRowView)().ToList().FindIndex(Function(v) v.Row Is r)
         Return bs.Position
@@ -47,14 +38,6 @@ Public Class ReportTests
                           Return Wähle(F.MessungenBindingSource, m)
                       End Function)
     End Function
-
-    ' Shows the tab pages holding the control, so that PerformClick reaches it.
-    Private Shared Sub Zeige(c As Control)
-        Do While c IsNot Nothing
-            If TypeOf c Is TabPage Then CType(c.Parent, TabControl).SelectedTab = CType(c, TabPage)
-            c = c.Parent
-        Loop
-    End Sub
 
     Private Shared Sub Klick(b As Button)
         Zeige(b)
