@@ -55,17 +55,12 @@ Public Class AnalyzerTests
     End Function
 
     ' Shows the tab pages holding the control, so that PerformClick reaches it.
-    Private Sub Click(b As Button)
-        Zeige(b)
-        b.PerformClick()
-    End Sub
-
     Private Sub ConnectTcp()
         StartAnalyzer(4000)
         App.UI(Sub()
                    F.chkNetworkConnection.Checked = True
                    F.txtIpAddress.Text = "127.0.0.1"
-                   Click(F.btnVerbinden)
+                   Klick(F.btnVerbinden)
                End Sub)
         App.WaitFor(Function() F.Protocol.IsOpen AndAlso F.OnlineDataGrid.RowCount > 20)
     End Sub
@@ -73,7 +68,7 @@ Public Class AnalyzerTests
     ' Disconnecting ends in the message Disconnected, answered here.
     Private Sub Disconnect()
         App.Answering(Sub()
-                          Click(F.btnVerbinden)
+                          Klick(F.btnVerbinden)
                           Dim deadline = Date.Now.AddSeconds(20)
                           Do Until F.ToolStripStatusLabel1.Text = Res.Disconnected OrElse Date.Now > deadline
                               Application.DoEvents()
@@ -109,7 +104,7 @@ Public Class AnalyzerTests
         Assert.False(App.UI(Function() F.Protocol.IsOpen))
         Assert.Equal(T("Connect"), App.UI(Function() F.btnVerbinden.Text))
         Assert.True(App.UI(Function() F.chkNetworkConnection.Enabled))
-        App.UI(Sub() Click(F.btnClear))
+        App.UI(Sub() Klick(F.btnClear))
         Assert.Equal(0, App.UI(Function() F.OnlineDataGrid.RowCount))
     End Sub
 
@@ -122,7 +117,7 @@ Public Class AnalyzerTests
                    F.chkNetworkConnection.Checked = False
                    Settings.MessgeraetCOM = tty
                    Settings.MessgeraetBaudRate = "9600"
-                   Click(F.btnVerbinden)
+                   Klick(F.btnVerbinden)
                End Sub)
         App.WaitFor(Function() F.OnlineDataGrid.RowCount > 20)
         Assert.Equal(T("ConnectedOn") & tty & T("WithString") & "9600" & T("Baud"), App.UI(Function() F.ToolStripStatusLabel1.Text))
@@ -136,7 +131,7 @@ Public Class AnalyzerTests
         Dim texts = App.Answering(Sub()
                                       F.chkNetworkConnection.Checked = False
                                       Settings.MessgeraetCOM = ""
-                                      Click(F.btnVerbinden)
+                                      Klick(F.btnVerbinden)
                                   End Sub, "OK")
         Assert.Equal({T("NoCOM")}, texts)
         Assert.False(App.UI(Function() F.Protocol.IsOpen))
@@ -148,7 +143,7 @@ Public Class AnalyzerTests
                    F.chkNetworkConnection.Checked = False
                    Settings.MessgeraetCOM = Path.Combine(Dir, "none")
                End Sub)
-        Dim scan = F.BeginInvoke(New Action(Sub() Click(F.btnVerbinden)))
+        Dim scan = F.BeginInvoke(New Action(Sub() Klick(F.btnVerbinden)))
         Dim progress = Function() Application.OpenForms.OfType(Of FortschrittFrm)().FirstOrDefault()
         App.WaitFor(Function() scan.IsCompleted OrElse progress() IsNot Nothing, 30)
         App.UI(Sub() progress()?.Button.PerformClick())
@@ -178,14 +173,14 @@ Public Class AnalyzerTests
         Assert.Contains(Enumerable.Range(0, tile.Width).SelectMany(Function(x) Enumerable.Range(0, tile.Height).Select(Function(y) tile.GetPixel(x, y))),
                         Function(c) c.R > 200 AndAlso c.G < 50 AndAlso c.B < 50)
 
-        App.UI(Sub() Click(F.btnBreak))
+        App.UI(Sub() Klick(F.btnBreak))
         Threading.Thread.Sleep(500)
         Dim count = App.UI(Function() F.OnlineChart.Series(0).Points.Count)
         Threading.Thread.Sleep(500)
         Assert.Equal(count, App.UI(Function() F.OnlineChart.Series(0).Points.Count))
         Assert.Equal(T("ContinueString"), App.UI(Function() F.btnBreak.Text))
 
-        Assert.Equal({T("ClearOnlinedisplayQuestion")}, App.Answering(Sub() Click(F.btnBreak), "OK"))
+        Assert.Equal({T("ClearOnlinedisplayQuestion")}, App.Answering(Sub() Klick(F.btnBreak), "OK"))
         Assert.True(App.UI(Function() F.OnlineChart.Series(0).Points.Count) < count)
         App.WaitFor(Function() F.OnlineChart.Series(0).Points.Count >= 2)
         Disconnect()

@@ -184,6 +184,12 @@ Friend Module App
         Loop
     End Sub
 
+    ''' <summary>Clicks the button with its tab pages shown.</summary>
+    Sub Klick(b As Button)
+        Zeige(b)
+        b.PerformClick()
+    End Sub
+
     ''' <summary>Adds a row to the table, with the values given as column name and value pairs.</summary>
     Function Zeile(t As DataTable, ParamArray werte As Object()) As DataRow
         Dim r = t.NewRow()

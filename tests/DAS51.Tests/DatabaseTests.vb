@@ -43,15 +43,6 @@ Public Class DatabaseTests
         End Sub)
     End Sub
 
-    ' Answers a file dialog as a user does: types the path into its file name box and presses Open or Save.
-    Private Shared Function Dateidialog(pfad As String) As Action(Of Form)
-        Return Sub(dlg)
-                   Dim alle = All(dlg)
-                   alle.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = pfad
-                   alle.OfType(Of Button)().First(Function(c) c.Text = "Open" OrElse c.Text = "Save").PerformClick()
-               End Sub
-    End Function
-
     ' A customer with one site, one measurement and one data row, selected in the main window.
     Private Sub Kunde(nummer As String)
         App.UI(Sub()
@@ -153,7 +144,7 @@ Public Class DatabaseTests
                                D.SelComboBox.SelectedIndex = modus
                                D.ExportSeparatorComboBox.SelectedIndex = trenner
                            End Sub)
-                    App.Answering(Sub() D.ExportCSVButton.PerformClick(), Dateidialog(datei), "OK")
+                    App.Answering(Sub() D.ExportCSVButton.PerformClick(), datei, "OK")
                     Dim zeichen = {",", ";", "|", vbTab}(trenner)
                     Dim grid = {F.KundenDataGridView, F.MessorteDataGridView, F.MessungenDataGridView, F.MessdatenDataGridView}(Array.IndexOf(tabellen, tabelle))
                     Dim erwartet = App.UI(Function()
@@ -181,14 +172,14 @@ Public Class DatabaseTests
                    D.ModComboBox.SelectedIndex = 1
                End Sub)
         Dim vorher = App.UI(Function() F.KundenDataGridView.RowCount)
-        App.Answering(Sub() D.ImportCSVButton.PerformClick(), Dateidialog(datei), "OK")
+        App.Answering(Sub() D.ImportCSVButton.PerformClick(), datei, "OK")
         Assert.Equal(vorher + 2, App.UI(Function() F.KundenDataGridView.RowCount))
         Assert.Equal("Zwei", App.UI(Function() F.DAS5DatabaseDataSet.Kunden.Select("Kundennummer = 'IMP-2'")(0)("Name")))
 
         App.UI(Sub() D.ModComboBox.SelectedIndex = 0)
-        App.Answering(Sub() D.ImportCSVButton.PerformClick(), Dateidialog(datei), "Cancel")
+        App.Answering(Sub() D.ImportCSVButton.PerformClick(), datei, "Cancel")
         Assert.Equal(vorher + 2, App.UI(Function() F.KundenDataGridView.RowCount))
-        App.Answering(Sub() D.ImportCSVButton.PerformClick(), Dateidialog(datei), "OK", "OK")
+        App.Answering(Sub() D.ImportCSVButton.PerformClick(), datei, "OK", "OK")
         Assert.Equal({"IMP-1", "IMP-2"}, App.UI(Function() F.KundenDataGridView.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)).ToArray()))
     End Sub
 

@@ -39,17 +39,11 @@ Public Class ReportTests
                       End Function)
     End Function
 
-    Private Shared Sub Klick(b As Button)
-        Zeige(b)
-        b.PerformClick()
-    End Sub
-
     ' Answers a file dialog as a user does (Mono's dialog reads the name from its box), keeping the filter that it offered.
     Private Shared Function Datei(pfad As String, Optional filter As List(Of String) = Nothing) As Action(Of Form)
         Return Sub(dlg)
                    filter?.Add(dlg.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).Select(Function(x) x.GetValue(dlg)).OfType(Of FileDialog)().First().Filter)
-                   Dim alle As Func(Of Control, IEnumerable(Of Control)) = Function(c) c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(alle(x)))
-                   alle(dlg).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = pfad
+                   All(dlg).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = pfad
                    dlg.AcceptButton.PerformClick()
                End Sub
     End Function
