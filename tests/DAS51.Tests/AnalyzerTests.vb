@@ -54,7 +54,7 @@ Public Class AnalyzerTests
         l.Stop()
     End Function
 
-    ' Shows the tab pages holding the control, so that PerformClick reaches it.
+    ' Connects over TCP on the Online tab, as a user does, to the stand-in on the port that the code names.
     Private Sub ConnectTcp()
         StartAnalyzer(4000)
         App.UI(Sub()

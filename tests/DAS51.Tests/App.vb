@@ -86,7 +86,7 @@ Friend Module App
     ''' Runs the action on the UI thread and answers each modal dialog that opens meanwhile with the next answer:
     ''' "Yes", "No", "OK", "Cancel", "Abort", "Retry", "Ignore" press that button; "close" closes any form; for an
     ''' input box the text to enter; for a file or folder dialog the path; an Action(Of Form) acts on the dialog itself.
-    ''' Returns the texts that the dialogs showed.
+    ''' Returns the texts that the dialogs showed (of a file dialog, its filter).
     ''' </summary>
     Function Answering(action As Action, ParamArray answers As Object()) As List(Of String)
         Dim texts As New List(Of String)
@@ -132,7 +132,9 @@ Friend Module App
     End Function
 
     Private Function DialogText(dlg As Form) As String
-        If Owner(dlg) IsNot Nothing Then Return dlg.Text
+        Dim cd = Owner(dlg)
+        If TypeOf cd Is FileDialog Then Return DirectCast(cd, FileDialog).Filter
+        If cd IsNot Nothing Then Return dlg.Text
         Dim f = dlg.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
         If f IsNot Nothing Then Return CStr(f.GetValue(dlg))
         Dim lbl = All(dlg).OfType(Of Label)().FirstOrDefault()

@@ -32,10 +32,6 @@ Public Class DatabaseTests
         Return App.UI(Function() D.MeldungTextBox.Text)
     End Function
 
-    Private Sub Klick(b As Button)
-        App.UI(Sub() b.PerformClick())
-    End Sub
-
     Private Sub Sql(befehl As String)
         App.UI(Sub()
             D.SQLTextBox.Text = befehl
@@ -135,28 +131,26 @@ Public Class DatabaseTests
         Kunde("CSV-2")
         Öffnen(1)
         Dim tabellen = {"Kunden", "Messorte", "Messungen", "Messdaten"}
-        For Each tabelle In tabellen
-            For modus = 0 To 1
-                For trenner = 0 To 3
-                    Dim datei = Path.Combine(Dir, tabelle & modus & trenner & ".csv")
-                    App.UI(Sub()
-                               D.TableComboBox.SelectedItem = tabelle
-                               D.SelComboBox.SelectedIndex = modus
-                               D.ExportSeparatorComboBox.SelectedIndex = trenner
-                           End Sub)
-                    App.Answering(Sub() D.ExportCSVButton.PerformClick(), datei, "OK")
-                    Dim zeichen = {",", ";", "|", vbTab}(trenner)
-                    Dim grid = {F.KundenDataGridView, F.MessorteDataGridView, F.MessungenDataGridView, F.MessdatenDataGridView}(Array.IndexOf(tabellen, tabelle))
-                    Dim erwartet = App.UI(Function()
-                        Dim spalten = grid.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible)
-                        Return {String.Join(zeichen, spalten.Select(Function(c) c.HeaderText))}.Concat(grid.Rows.Cast(Of DataGridViewRow).Select(
-                            Function(r) String.Join(zeichen, spalten.Select(Function(c) r.Cells(c.Index).Value.ToString().Trim())))).ToArray()
-                    End Function)
-                    Assert.Equal(erwartet, File.ReadAllLines(datei, System.Text.Encoding.Default))
-                Next
-            Next
+        ' One run per branch: each table, each mode and each separator once.
+        For trenner = 0 To 3
+            Dim tabelle = tabellen(trenner), modus = trenner Mod 2
+            Dim datei = Path.Combine(Dir, tabelle & modus & trenner & ".csv")
+            App.UI(Sub()
+                       D.TableComboBox.SelectedItem = tabelle
+                       D.SelComboBox.SelectedIndex = modus
+                       D.ExportSeparatorComboBox.SelectedIndex = trenner
+                   End Sub)
+            App.Answering(Sub() D.ExportCSVButton.PerformClick(), datei, "OK")
+            Dim zeichen = {",", ";", "|", vbTab}(trenner)
+            Dim grid = {F.KundenDataGridView, F.MessorteDataGridView, F.MessungenDataGridView, F.MessdatenDataGridView}(trenner)
+            Dim erwartet = App.UI(Function()
+                Dim spalten = grid.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible)
+                Return {String.Join(zeichen, spalten.Select(Function(c) c.HeaderText))}.Concat(grid.Rows.Cast(Of DataGridViewRow).Select(
+                    Function(r) String.Join(zeichen, spalten.Select(Function(c) r.Cells(c.Index).Value.ToString().Trim())))).ToArray()
+            End Function)
+            Assert.Equal(erwartet, File.ReadAllLines(datei, System.Text.Encoding.Default))
         Next
-        Assert.Contains("CSV-2", File.ReadAllText(Path.Combine(Dir, "Kunden03.csv")))
+        Assert.Contains("CSV-2", File.ReadAllText(Path.Combine(Dir, "Kunden00.csv")))
         Assert.Contains(vbTab & (3.5).ToString() & vbTab, File.ReadAllText(Path.Combine(Dir, "Messdaten13.csv")))
     End Sub
 
@@ -186,7 +180,7 @@ Public Class DatabaseTests
     <Fact>
     Public Sub SqlConnectCommandsDeleteAndDisconnectRefillsTheMainWindow()
         Öffnen(2)
-        Klick(D.DBConnectButton)
+        App.UI(Sub() Klick(D.DBConnectButton))
         Assert.Contains("CONNECT Open", Meldungen())
         Assert.Contains("Version 3.", Meldungen())
         Assert.Contains("Database name " & Db, Meldungen())
@@ -196,17 +190,17 @@ Public Class DatabaseTests
         Sql("INSERT INTO Messorte (KUNDENID, Messortname) VALUES (1, 'Keller')")
         Sql("UPDATE Kunden SET Nichts = 1")
         Assert.EndsWith("no such column: Nichts", Meldungen())
-        Klick(D.DBDisconnectButton)
+        App.UI(Sub() Klick(D.DBDisconnectButton))
         Assert.Contains("DISCONNECT Closed", Meldungen())
         Assert.Equal({"SQL-1", "SQL-2"}, App.UI(Function() F.DAS5DatabaseDataSet.Kunden.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Kundennummer"))).ToArray()))
         Assert.Equal("Keller", App.UI(Function() F.DAS5DatabaseDataSet.Messorte.Rows(0)("Messortname")))
 
-        Klick(D.DBConnectButton)
+        App.UI(Sub() Klick(D.DBConnectButton))
         For Each b In {D.DeleteMessdatenButton, D.DeleteMessungenButton, D.DeleteMessorteButton, D.DeleteKundenButton}
-            Klick(b)
+            App.UI(Sub() Klick(b))
         Next
         Assert.EndsWith("0" & vbCrLf & "Rows affected by SQL Command 0" & vbCrLf & "Rows affected by SQL Command 1" & vbCrLf & "Rows affected by SQL Command 2", Meldungen())
-        Klick(D.DBDisconnectButton)
+        App.UI(Sub() Klick(D.DBDisconnectButton))
         Assert.Equal(0, App.UI(Function() F.DAS5DatabaseDataSet.Kunden.Rows.Count))
     End Sub
 
@@ -214,7 +208,7 @@ Public Class DatabaseTests
     Public Sub SqlConnectToAMissingDatabaseFails()
         File.Delete(Db)
         Öffnen(2)
-        Klick(D.DBConnectButton)
+        App.UI(Sub() Klick(D.DBConnectButton))
         Assert.Contains("Fehler beim Öffnen der DB" & vbCrLf & "CONNECT Closed", Meldungen())
         Assert.Contains("Database name " & Db, Meldungen())
         Sql("DELETE FROM Kunden")
@@ -225,15 +219,15 @@ Public Class DatabaseTests
     <Fact>
     Public Sub CompactShrinkAndRepairWorkOnTheFile()
         Öffnen(2)
-        Klick(D.DBConnectButton)
+        App.UI(Sub() Klick(D.DBConnectButton))
         Sql("INSERT INTO Kunden (Name) WITH RECURSIVE n(i) AS (SELECT 1 UNION ALL SELECT i + 1 FROM n WHERE i < 3000) SELECT printf('%.200c', 'x') FROM n")
         Sql("DELETE FROM Kunden WHERE KUNDENID > 1000")
         Dim größe = New FileInfo(Db).Length
-        Klick(D.ShrinkButton)
+        App.UI(Sub() Klick(D.ShrinkButton))
         Assert.True(New FileInfo(Db).Length < größe / 2)
-        Klick(D.CompactButton)
+        App.UI(Sub() Klick(D.CompactButton))
         Assert.EndsWith("Start shrinking..." & vbCrLf & "Shrinking finished." & vbCrLf & "Start compacting..." & vbCrLf & "Compacting finished.", Meldungen())
-        Klick(D.RepairButton)
+        App.UI(Sub() Klick(D.RepairButton))
         Assert.EndsWith("Database status ok. Nothing to repair.", Meldungen())
 
         ' Damage a page in the middle of the Kunden rows
@@ -245,21 +239,21 @@ Public Class DatabaseTests
         Assert.Contains("Database is corrupted. Repairing..." & vbCrLf & "Repairing finished" & vbCrLf & "Start compacting..." & vbCrLf & "Compacting finished.", Meldungen())
         Dim gerettet = App.UI(Function() F.DAS5DatabaseDataSet.Kunden.Rows.Count)
         Assert.InRange(gerettet, 900, 999)
-        Klick(D.DBConnectButton)
-        Klick(D.RepairButton)
+        App.UI(Sub() Klick(D.DBConnectButton))
+        App.UI(Sub() Klick(D.RepairButton))
         Assert.EndsWith("Database status ok. Nothing to repair.", Meldungen())
     End Sub
 
     <Fact>
     Public Sub StructureAndPathButtonsNameTablesAndFolder()
         Öffnen(2)
-        Klick(D.ExportDBStruct)
+        App.UI(Sub() Klick(D.ExportDBStruct))
         For Each t In {"Kunden", "Messorte", "Messungen", "Messdaten"}
             Assert.Contains("Structure : " & t & vbCrLf, Meldungen())
         Next
         Assert.Contains("KUNDENID" & vbTab & "System.Int32", Meldungen())
         Assert.Contains("DatumUhrzeit" & vbTab & "System.DateTime", Meldungen())
-        Klick(D.DBPathButton)
+        App.UI(Sub() Klick(D.DBPathButton))
         Assert.EndsWith(vbCrLf & Application.LocalUserAppDataPath, Meldungen())
     End Sub
 

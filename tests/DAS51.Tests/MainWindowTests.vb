@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports DAS51
 Imports Res = DAS51.My.Resources.Resources
 
-''' <summary>The main window's jobs on customers, sites and measurements (issue 3), each from a start on a DB.xml made here.</summary>
+''' <summary>The main window's jobs on customers, sites and measurements, each from a start on a DB.xml made here.</summary>
 Public Class MainWindowTests
     Implements IDisposable
 

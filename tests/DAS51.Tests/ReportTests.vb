@@ -39,20 +39,12 @@ Public Class ReportTests
                       End Function)
     End Function
 
-    ' Answers a file dialog as a user does (Mono's dialog reads the name from its box), keeping the filter that it offered.
-    Private Shared Function Datei(pfad As String, Optional filter As List(Of String) = Nothing) As Action(Of Form)
-        Return Sub(dlg)
-                   filter?.Add(dlg.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).Select(Function(x) x.GetValue(dlg)).OfType(Of FileDialog)().First().Filter)
-                   All(dlg).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = pfad
-                   dlg.AcceptButton.PerformClick()
-               End Sub
-    End Function
-
     ' Exports through the button into a new file with the extension; the file has no program to open it here,
-    ' which the export says (answered). Returns the rendered text.
+    ' which the export says (answered). Keeps the filter that the dialog offered; returns the rendered text.
     Private Function Export(b As Button, ext As String, Optional filter As List(Of String) = Nothing) As String
         Dim pfad = Path.Combine(Dir, Path.GetRandomFileName() & "." & ext)
-        App.Answering(Sub() Klick(b), Datei(pfad, filter), "OK")
+        Dim texte = App.Answering(Sub() Klick(b), pfad, "OK")
+        filter?.Add(texte(0))
         Return File.ReadAllText(pfad)
     End Function
 
