@@ -3,10 +3,11 @@ Imports System.Drawing.Printing
 ''' <summary>
 ''' Pages a DataGridView onto a PrintDocument: on each page the title, the header row and the rows that fit;
 ''' columns wider than the page go on to further pages. PrintPage calls DrawDataGridView once per page; the page
-''' is the printable area of its Graphics.
+''' is the area within the margins of the document's page settings.
 ''' </summary>
 Public Class DataGridViewPrinter
     Private ReadOnly Grid As DataGridView
+    Private ReadOnly Dokument As PrintDocument
     Private ReadOnly Zentriert, MitTitel, MitSeitenzahl As Boolean
     Private ReadOnly Titel As String
     Private ReadOnly TitelFont As Font
@@ -19,6 +20,7 @@ Public Class DataGridViewPrinter
                    ByVal WithTitle As Boolean, ByVal aTitleText As String, ByVal aTitleFont As Font, ByVal aTitleColor As Color,
                    ByVal WithPaging As Boolean)
         Grid = aDataGridView
+        Dokument = aPrintDocument
         Zentriert = CenterOnPage
         MitTitel = WithTitle
         Titel = aTitleText
@@ -29,12 +31,18 @@ Public Class DataGridViewPrinter
 
     ''' <summary>Draws the next page; True while pages remain.</summary>
     Public Function DrawDataGridView(ByVal g As Graphics) As Boolean
-        Dim Bereich = g.VisibleClipBounds
-        Bereich.Inflate(-40, -40)
+        ' The page within its margins comes from the document (a printer's Graphics has no clip bounds under Mono), in
+        ' hundredths of an inch; drawn in points, where libgdiplus' printing places text whatever the unit, with the
+        ' columns' pixels taken as points.
+        g.PageUnit = GraphicsUnit.Point
+        Dim Bereich As RectangleF
+        With Dokument.DefaultPageSettings
+            Dim Papier = If(.Landscape, New Size(.PaperSize.Height, .PaperSize.Width), New Size(.PaperSize.Width, .PaperSize.Height))
+            Bereich = RectangleF.FromLTRB(.Margins.Left * 0.72F, .Margins.Top * 0.72F, (Papier.Width - .Margins.Right) * 0.72F, (Papier.Height - .Margins.Bottom) * 0.72F)
+        End With
         If Zeilen Is Nothing Then Vorbereiten(Bereich.Width)
         Dim Schrift = If(Grid.DefaultCellStyle.Font, Grid.Font)
         Dim Kopfschrift As New Font(Schrift, FontStyle.Bold)
-        Dim Format As New StringFormat With {.Trimming = StringTrimming.EllipsisCharacter, .FormatFlags = StringFormatFlags.NoWrap, .LineAlignment = StringAlignment.Center}
         Dim Spalten = Gruppen(Gruppe)
         Dim Breite = Spalten.Sum(Function(c) c.Width)
         Dim x0 = Bereich.Left + If(Zentriert, (Bereich.Width - Breite) / 2, 0)
@@ -51,14 +59,14 @@ Public Class DataGridViewPrinter
         Dim Unten = Bereich.Bottom - If(MitSeitenzahl, Schrift.GetHeight(g) + 10, 0)
 
         Dim Kopfhoehe = Kopfschrift.GetHeight(g) + 6
-        Zeichne(g, Spalten, Function(c) c.HeaderText, Kopfschrift, x0, y, Kopfhoehe, Brushes.LightGray, Format)
+        Zeichne(g, Spalten, Function(c) c.HeaderText, Kopfschrift, x0, y, Kopfhoehe, Brushes.LightGray)
         y += Kopfhoehe
 
         Dim Zeilenhoehe = Schrift.GetHeight(g) + 6
         Dim Erste = True
         Do While Zeile < Zeilen.Count AndAlso (Erste OrElse y + Zeilenhoehe <= Unten)
             Dim r = Zeilen(Zeile)
-            Zeichne(g, Spalten, Function(c) Convert.ToString(r.Cells(c.Index).FormattedValue), Schrift, x0, y, Zeilenhoehe, Brushes.White, Format)
+            Zeichne(g, Spalten, Function(c) Convert.ToString(r.Cells(c.Index).FormattedValue), Schrift, x0, y, Zeilenhoehe, Brushes.White)
             y += Zeilenhoehe
             Zeile += 1
             Erste = False
@@ -92,11 +100,17 @@ Public Class DataGridViewPrinter
     End Sub
 
     Private Sub Zeichne(ByVal g As Graphics, ByVal Spalten As List(Of DataGridViewColumn), ByVal Text As Func(Of DataGridViewColumn, String),
-                        ByVal Schrift As Font, ByVal x As Single, ByVal y As Single, ByVal h As Single, ByVal Grund As Brush, ByVal Format As StringFormat)
+                        ByVal Schrift As Font, ByVal x As Single, ByVal y As Single, ByVal h As Single, ByVal Grund As Brush)
         For Each c In Spalten
             g.FillRectangle(Grund, x, y, c.Width, h)
             g.DrawRectangle(Pens.Black, x, y, c.Width, h)
-            g.DrawString(Text(c), Schrift, Brushes.Black, New RectangleF(x + 2, y, c.Width - 4, h), Format)
+            ' Drawn from a point and shortened to the cell: libgdiplus' printing drops text drawn into a layout
+            ' rectangle or a clip.
+            Dim t = Text(c)
+            Do While t.Length > 1 AndAlso g.MeasureString(t, Schrift).Width > c.Width - 2
+                t = t.Remove(t.Length - 2) & "…"
+            Loop
+            g.DrawString(t, Schrift, Brushes.Black, x + 2, y + 3)
             x += c.Width
         Next
     End Sub

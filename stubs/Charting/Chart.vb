@@ -1,5 +1,6 @@
 ' Plain stand-in for the charting library (System.Windows.Forms.DataVisualization, which Mono cannot run):
-' the Chart control. It draws each enabled series as a line in its area, with the titles and a legend.
+' the Chart control. It draws each enabled series as a line in its area, with the titles and a legend. Texts are
+' drawn from a point: libgdiplus' printing drops text drawn into a layout rectangle.
 Imports System.ComponentModel
 Imports System.Drawing.Printing
 
@@ -89,8 +90,8 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             Using tf As New Font(Font, FontStyle.Bold)
                 For Each t In Titles
                     If t.Text = "" Then Continue For
-                    Dim sz = g.MeasureString(t.Text, tf, bounds.Width)
-                    g.DrawString(t.Text, tf, Brushes.Black, New RectangleF(bounds.Left, top, bounds.Width, sz.Height), New StringFormat With {.Alignment = StringAlignment.Center})
+                    Dim sz = g.MeasureString(t.Text, tf)
+                    g.DrawString(t.Text, tf, Brushes.Black, bounds.Left + bounds.Width / 2.0F, top, New StringFormat With {.Alignment = StringAlignment.Center})
                     top += CInt(sz.Height) + 2
                 Next
             End Using
@@ -135,13 +136,13 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                 If a.AxisY.LabelStyle.Enabled Then
                     Dim v = yr(0) + (yr(1) - yr(0)) * k / 4
                     g.DrawString(v.ToString(If(a.AxisY.LabelStyle.Format = "", "G5", a.AxisY.LabelStyle.Format)), Font, Brushes.Black,
-                                 New RectangleF(r.Left, fy - 8, 56, 16), New StringFormat With {.Alignment = StringAlignment.Far})
+                                 r.Left + 56, fy - 8, New StringFormat With {.Alignment = StringAlignment.Far})
                 End If
                 If a.AxisX.LabelStyle.Enabled Then
                     Dim v = xr(0) + (xr(1) - xr(0)) * k / 4
                     Dim fmt = a.AxisX.LabelStyle.Format
                     Dim txt = If(isTime, Date.FromOADate(v).ToString(If(fmt = "", "HH:mm:ss", fmt)), v.ToString(If(fmt = "", "G5", fmt)))
-                    g.DrawString(txt, Font, Brushes.Black, New RectangleF(fx - 50, plot.Bottom + 3, 100, 34), New StringFormat With {.Alignment = StringAlignment.Center})
+                    g.DrawString(txt, Font, Brushes.Black, fx, plot.Bottom + 3, New StringFormat With {.Alignment = StringAlignment.Center})
                 End If
             Next
             g.DrawRectangle(Pens.Black, plot)
@@ -189,9 +190,18 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             mChart.PaintChart(graphics, position)
         End Sub
 
+        ' The chart scaled to fit within the margins (in hundredths of an inch), drawn in points, where libgdiplus'
+        ' printing places text whatever the unit.
         Public Sub Print(showPrintDialog As Boolean)
             Using doc As New PrintDocument
-                AddHandler doc.PrintPage, Sub(s, e) PrintPaint(e.Graphics, New Rectangle(e.MarginBounds.Location, mChart.Size))
+                AddHandler doc.PrintPage, Sub(s, e)
+                                              Dim m = e.MarginBounds
+                                              Dim f = 0.72F * Math.Min(m.Width / mChart.Width, m.Height / mChart.Height)
+                                              e.Graphics.PageUnit = GraphicsUnit.Point
+                                              e.Graphics.TranslateTransform(m.Left * 0.72F, m.Top * 0.72F)
+                                              e.Graphics.ScaleTransform(f, f)
+                                              PrintPaint(e.Graphics, New Rectangle(Point.Empty, mChart.Size))
+                                          End Sub
                 If showPrintDialog Then
                     Using dlg As New PrintDialog With {.Document = doc}
                         If dlg.ShowDialog() <> DialogResult.OK Then Return

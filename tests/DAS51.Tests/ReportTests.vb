@@ -1,6 +1,5 @@
 Imports System.IO.Compression
 Imports System.Reflection
-Imports System.Drawing.Printing
 Imports DAS51
 
 ''' <summary>Reports (through the ReportViewer stand-in), printing and the Word export, on measurements made here.</summary>
@@ -179,43 +178,31 @@ Public Class ReportTests
         End Try
     End Sub
 
-    ' The pages that the print engine would ask the document for, drawn on A4 bitmaps at 100 dpi.
-    Private Shared Function Seiten(doc As PrintDocument) As List(Of Bitmap)
-        Return App.UI(Function()
-                          Dim l As New List(Of Bitmap)
-                          Dim druckeSeite = GetType(PrintDocument).GetMethod("OnPrintPage", BindingFlags.Instance Or BindingFlags.NonPublic)
-                          Dim e As PrintPageEventArgs
-                          Do
-                              l.Add(New Bitmap(827, 1169))
-                              Dim g = Graphics.FromImage(l.Last())
-                              g.Clear(Color.White)
-                              e = New PrintPageEventArgs(g, New Rectangle(100, 100, 627, 969), New Rectangle(0, 0, 827, 1169), New PageSettings())
-                              druckeSeite.Invoke(doc, {e})
-                          Loop While e.HasMorePages AndAlso l.Count < 50
-                          Return l
-                      End Function)
-    End Function
-
-    ' Drucken on the shown tab, its print dialog answered by OK. There is no printer here, so printing stops where
-    ' the printer is asked for; returns the document that was to be printed.
-    Private Function Drucken() As PrintDocument
-        Dim doc As PrintDocument = Nothing
-        Dim ok As Action(Of Form) = Sub(dlg)
-                                        doc = dlg.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).Select(Function(x) x.GetValue(dlg)).OfType(Of PrintDialog)().First().Document
-                                        dlg.DialogResult = DialogResult.OK
-                                    End Sub
-        Dim ex = Record.Exception(Sub() App.Answering(Sub() F.DruckenToolStripMenuItem.PerformClick(), ok))
-        Assert.IsType(Of InvalidPrinterException)(If(ex?.InnerException, ex))
-        Return doc
+    ' Drucken on the shown tab to the cups-pdf printer "PDF" (README), its print dialog answered by OK; returns the text
+    ' of the PDF that the queue wrote into the user's ~/PDF, a form feed after each page.
+    Private Function Drucken() As String
+        Dim ordner = File.ReadLines("/etc/passwd").First(Function(l) l.StartsWith(Environment.UserName & ":")).Split(":"c)(5) & "/PDF"
+        Dim alt = If(Directory.Exists(ordner), Directory.GetFiles(ordner), {})
+        App.Answering(Sub() F.DruckenToolStripMenuItem.PerformClick(), "OK")
+        Dim text = ""
+        App.WaitFor(Function() If(Directory.Exists(ordner), Directory.GetFiles(ordner), {}).Except(alt).Any(
+                        Function(pdf)
+                            Dim p = Process.Start(New ProcessStartInfo("pdftotext", """" & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                            text = p.StandardOutput.ReadToEnd()
+                            p.WaitForExit()
+                            Return p.ExitCode = 0
+                        End Function), 60)
+        Return text
     End Function
 
     <Fact>
     Public Sub DruckenPrintsTheGridOrTheChartOfTheSelectedTab()
         Dim kunden = App.UI(Function() Enumerable.Range(1, 80).Select(Function(i) Zeile(Ds.Tables("Kunden"), "Kundennummer", "D" & i, "Name", "Druck " & i)).ToList())
         App.UI(Sub() Zeige(F.KundenDataGridView))
-        Drucken()
-        Dim s = Seiten(F.PrintDocument2)
-        Assert.InRange(s.Count, 2, 49)
+        Dim text = Drucken()
+        Assert.Contains("Kundennummer", text)
+        Assert.Contains("Druck 80", text)
+        Assert.InRange(text.Count(Function(c) c = vbFormFeed), 2, 20)
         App.UI(Sub() kunden.ForEach(Sub(k) k.Delete()))
 
         Messung(My.Resources.ContinousMeasurement, "Druck", 12, 30, 18)
@@ -224,8 +211,9 @@ Public Class ReportTests
                    F.MessdatenTabControl.SelectedIndex = 1
                    F.chkAllPoints.Checked = True
                End Sub)
-        s = Seiten(Drucken())
-        Assert.Equal(1, s.Count)
+        text = Drucken()
+        Assert.Contains("Lambda", text)
+        Assert.Equal(1, text.Count(Function(c) c = vbFormFeed))
     End Sub
 
     <Fact>
