@@ -143,9 +143,9 @@ Public Class J2KProtocol
             Case "2E" : Wert.Name = My.Resources.Stroemung : Wert.Unit = "m/s"
             Case "24" : Wert.Name = "Analog 1" : Wert.Unit = "V"
             Case "27" : Wert.Name = "Analog 2" : Wert.Unit = "V"
-            ' Read for the export fields only (HM_TKESSEL, HM_O2_Bezug and the unit code).
+            ' 0C is read for HM_TKESSEL only; C3 is shown last, where the online point report reads it.
             Case "0C" : Wert.Name = My.Resources.TempBoiler : Wert.Unit = "°C" : Wert.Shown = False
-            Case "C3" : Wert.Name = My.Resources.O2Bezug : Wert.Unit = "%" : Wert.Shown = False
+            Case "C3" : Wert.Name = My.Resources.O2Bezug : Wert.Unit = "%"
             Case Else : Wert.Name = Code : Wert.Unit = "" : Wert.Shown = False
         End Select
         Dim Antwort = Anfrage("V" & Code)

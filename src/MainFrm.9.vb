@@ -235,11 +235,11 @@ Partial Public Class MainFrm
         Dim Time As New DateTime
         Time = DateTime.Now
         Parameter(28) = New ReportParameter("txtReportTitle", My.Resources.PointmeasurementFrom & Date.Now.ToString("d") & My.Resources.At & Time.ToString("T") & My.Resources.oClock)
-        ' Ratio that rescales a reading to the reference O2 in row 21: (21 - reference O2) / (21 -
-        ' measured O2 in row 3). For reference 3 and measured 6, it is 18 / 15 = 1.2. A measured
+        ' Ratio that rescales a reading to the reference O2 in row 27: (21 - reference O2) / (21 -
+        ' measured O2 in row 0). For reference 3 and measured 6, it is 18 / 15 = 1.2. A measured
         ' O2 of 21 divides by zero, which gives Infinity in Double. Text that is not a number
         ' throws here, before any error trapping is on.
-        LamdaO2 = ((21 - OnlineDataGrid.Rows.Item(21).Cells(1).Value.ToString) / (21 - OnlineDataGrid.Rows.Item(3).Cells(1).Value.ToString))
+        LamdaO2 = ((21 - OnlineDataGrid.Rows.Item(27).Cells(1).Value.ToString) / (21 - OnlineDataGrid.Rows.Item(0).Cells(1).Value.ToString))
 
         CO = 0
         O2 = 0
@@ -267,34 +267,34 @@ Partial Public Class MainFrm
         On Error GoTo 0
 
         ' From here on, errors are no longer trapped and propagate to the caller.
-        Parameter(32) = New ReportParameter("txtValueO2Proz", OnlineDataGrid.Rows.Item(3).Cells(1).Value.ToString & "%")
-        Parameter(33) = New ReportParameter("txtValueCO2Proz", OnlineDataGrid.Rows.Item(15).Cells(1).Value.ToString & "%")
-        Parameter(34) = New ReportParameter("txtValueLambda", OnlineDataGrid.Rows.Item(13).Cells(1).Value.ToString)
-        Parameter(35) = New ReportParameter("txtValueVerluste", OnlineDataGrid.Rows.Item(14).Cells(1).Value.ToString & "%")
-        Parameter(36) = New ReportParameter("txtValueETA", OnlineDataGrid.Rows.Item(14).Cells(1).Value.ToString & "%")
-        Parameter(37) = New ReportParameter("txtValueCOppm", OnlineDataGrid.Rows.Item(4).Cells(1).Value.ToString & My.Resources.Ppm)
-        Parameter(38) = New ReportParameter("txtValueNOppm", OnlineDataGrid.Rows.Item(5).Cells(1).Value.ToString & My.Resources.Ppm)
-        Parameter(39) = New ReportParameter("txtValueNO2ppm", OnlineDataGrid.Rows.Item(6).Cells(1).Value.ToString & My.Resources.Ppm)
-        Parameter(40) = New ReportParameter("txtValueSO2ppm", OnlineDataGrid.Rows.Item(7).Cells(1).Value.ToString & My.Resources.Ppm)
-        Parameter(41) = New ReportParameter("txtValueCxHyppm", OnlineDataGrid.Rows.Item(8).Cells(1).Value.ToString & My.Resources.Ppm)
-        Parameter(42) = New ReportParameter("txtValueH2ppm", OnlineDataGrid.Rows.Item(19).Cells(1).Value.ToString & My.Resources.Ppm)
-        Parameter(43) = New ReportParameter("txtValueS6ppm", OnlineDataGrid.Rows.Item(20).Cells(1).Value.ToString & My.Resources.Ppm)
+        Parameter(32) = New ReportParameter("txtValueO2Proz", OnlineDataGrid.Rows.Item(0).Cells(1).Value.ToString & "%")
+        Parameter(33) = New ReportParameter("txtValueCO2Proz", OnlineDataGrid.Rows.Item(18).Cells(1).Value.ToString & "%")
+        Parameter(34) = New ReportParameter("txtValueLambda", OnlineDataGrid.Rows.Item(19).Cells(1).Value.ToString)
+        Parameter(35) = New ReportParameter("txtValueVerluste", OnlineDataGrid.Rows.Item(20).Cells(1).Value.ToString & "%")
+        Parameter(36) = New ReportParameter("txtValueETA", OnlineDataGrid.Rows.Item(21).Cells(1).Value.ToString & "%")
+        Parameter(37) = New ReportParameter("txtValueCOppm", OnlineDataGrid.Rows.Item(1).Cells(1).Value.ToString & My.Resources.Ppm)
+        Parameter(38) = New ReportParameter("txtValueNOppm", OnlineDataGrid.Rows.Item(3).Cells(1).Value.ToString & My.Resources.Ppm)
+        Parameter(39) = New ReportParameter("txtValueNO2ppm", OnlineDataGrid.Rows.Item(5).Cells(1).Value.ToString & My.Resources.Ppm)
+        Parameter(40) = New ReportParameter("txtValueSO2ppm", OnlineDataGrid.Rows.Item(8).Cells(1).Value.ToString & My.Resources.Ppm)
+        Parameter(41) = New ReportParameter("txtValueCxHyppm", OnlineDataGrid.Rows.Item(14).Cells(1).Value.ToString & My.Resources.Ppm)
+        Parameter(42) = New ReportParameter("txtValueH2ppm", OnlineDataGrid.Rows.Item(10).Cells(1).Value.ToString & My.Resources.Ppm)
+        Parameter(43) = New ReportParameter("txtValueS6ppm", OnlineDataGrid.Rows.Item(12).Cells(1).Value.ToString & My.Resources.Ppm)
 
         ' Each ppm value is multiplied by a per-gas factor and by LamdaO2. For example, 100 ppm CO
         ' with LamdaO2 1.2 gives 100 * 1.25 * 1.2 = 150 in the computed unit.
-        Parameter(44) = New ReportParameter("txtValueCOmg", ((OnlineDataGrid.Rows.Item(4).Cells(1).Value.ToString) * 1.25 * LamdaO2).ToString & Einheit)
-        Parameter(45) = New ReportParameter("txtValueNOmg", ((OnlineDataGrid.Rows.Item(5).Cells(1).Value.ToString) * 1.34 * LamdaO2).ToString & Einheit)
-        Parameter(46) = New ReportParameter("txtValueNO2mg", ((OnlineDataGrid.Rows.Item(6).Cells(1).Value.ToString) * 2.05 * LamdaO2).ToString & Einheit)
-        Parameter(47) = New ReportParameter("txtValueSO2mg", ((OnlineDataGrid.Rows.Item(7).Cells(1).Value.ToString) * 2.86 * LamdaO2).ToString & Einheit)
-        Parameter(48) = New ReportParameter("txtValueCxHymg", ((OnlineDataGrid.Rows.Item(8).Cells(1).Value.ToString) * 1.96 * LamdaO2).ToString & Einheit)
+        Parameter(44) = New ReportParameter("txtValueCOmg", ((OnlineDataGrid.Rows.Item(1).Cells(1).Value.ToString) * 1.25 * LamdaO2).ToString & Einheit)
+        Parameter(45) = New ReportParameter("txtValueNOmg", ((OnlineDataGrid.Rows.Item(3).Cells(1).Value.ToString) * 1.34 * LamdaO2).ToString & Einheit)
+        Parameter(46) = New ReportParameter("txtValueNO2mg", ((OnlineDataGrid.Rows.Item(5).Cells(1).Value.ToString) * 2.05 * LamdaO2).ToString & Einheit)
+        Parameter(47) = New ReportParameter("txtValueSO2mg", ((OnlineDataGrid.Rows.Item(8).Cells(1).Value.ToString) * 2.86 * LamdaO2).ToString & Einheit)
+        Parameter(48) = New ReportParameter("txtValueCxHymg", ((OnlineDataGrid.Rows.Item(14).Cells(1).Value.ToString) * 1.96 * LamdaO2).ToString & Einheit)
 
-        Parameter(49) = New ReportParameter("txtValueH2mg", OnlineDataGrid.Rows.Item(19).Cells(1).Value.ToString & Einheit)
-        Parameter(50) = New ReportParameter("txtValueS6mg", OnlineDataGrid.Rows.Item(20).Cells(1).Value.ToString & Einheit)
+        Parameter(49) = New ReportParameter("txtValueH2mg", OnlineDataGrid.Rows.Item(10).Cells(1).Value.ToString & Einheit)
+        Parameter(50) = New ReportParameter("txtValueS6mg", OnlineDataGrid.Rows.Item(12).Cells(1).Value.ToString & Einheit)
         ' Column 1 holds the reference O2 value and column 2 holds its unit text, shown together.
-        Parameter(51) = New ReportParameter("txtValueBezugO2proz", OnlineDataGrid.Rows.Item(21).Cells(1).Value.ToString & OnlineDataGrid.Rows.Item(21).Cells(2).Value.ToString)
-        Parameter(52) = New ReportParameter("txtValueZug", OnlineDataGrid.Rows.Item(9).Cells(1).Value.ToString & My.Resources.HPa)
-        Parameter(53) = New ReportParameter("txtValueLuftdruck", OnlineDataGrid.Rows.Item(22).Cells(1).Value.ToString & My.Resources.HPa)
-        Parameter(54) = New ReportParameter("txtValueTaupunkt", OnlineDataGrid.Rows.Item(23).Cells(1).Value.ToString & My.Resources.DegreesC)
+        Parameter(51) = New ReportParameter("txtValueBezugO2proz", OnlineDataGrid.Rows.Item(27).Cells(1).Value.ToString & OnlineDataGrid.Rows.Item(27).Cells(2).Value.ToString)
+        Parameter(52) = New ReportParameter("txtValueZug", OnlineDataGrid.Rows.Item(23).Cells(1).Value.ToString & My.Resources.HPa)
+        Parameter(53) = New ReportParameter("txtValueLuftdruck", OnlineDataGrid.Rows.Item(17).Cells(1).Value.ToString & My.Resources.HPa)
+        Parameter(54) = New ReportParameter("txtValueTaupunkt", OnlineDataGrid.Rows.Item(22).Cells(1).Value.ToString & My.Resources.DegreesC)
         Parameter(55) = New ReportParameter("txtValueFlow", OnlineDataGrid.Rows.Item(24).Cells(1).Value.ToString & My.Resources.MS)
         Parameter(56) = New ReportParameter("txtCxHyEinheit", "[ppm]")
 

@@ -138,8 +138,8 @@ Public Class ReportTests
     <Fact>
     Public Sub OnlineValuesAndPointMeasurementExport()
         Dim werte = Path.Combine(Dir, "readings.txt")
-        File.WriteAllLines(werte, {"03=5.5", "C3=30", "C4=0", "SN=4711"}.Concat(
-            {"04", "21", "05", "28", "06", "29", "4E", "07", "2A", "2F", "4F", "30", "50", "08", "0B", "0A", "4D", "0F", "0D", "3D", "0E", "4C", "09", "2E", "0C", "24", "27", "49", "4A"}.Select(Function(c) c & "=10")))
+        File.WriteAllLines(werte, {"03=6", "C3=3.0", "C4=0", "SN=4711"}.Concat(
+            {"04", "21", "05", "28", "06", "29", "4E", "07", "2A", "2F", "4F", "30", "50", "08", "0B", "0A", "4D", "0F", "0D", "3D", "0E", "4C", "09", "2E", "0C", "24", "27", "49", "4A"}.Select(Function(c, i) c & "=" & (i + 11))))
         Dim analyzer = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "J2KNAnalyzer.exe") & """ """ & werte & """") With {.UseShellExecute = False})
         Try
             App.WaitFor(Function()
@@ -162,8 +162,10 @@ Public Class ReportTests
             Assert.Contains("Parameter txtReportTitle = " & App.UI(Function() F.OnlineChart.Titles(0).Text), pdf)
             Dim punkt = Export(F.ButtonPunktPdfExport, "pdf")
             Assert.Equal("Report3", Bericht(punkt))
-            Assert.Contains("Parameter txtValueCOppm = 10" & My.Resources.Ppm, punkt)
-            Assert.Contains("Parameter txtValueCOmg = " & (12.5).ToString & My.Resources.MgM3, punkt)
+            For Each wert In {"O2Proz = 6%", "COppm = 11" & My.Resources.Ppm, "NOppm = 13" & My.Resources.Ppm, "CO2Proz = 28%", "Lambda = 29", "Verluste = 30%",
+                              "ETA = 31%", "Zug = 33" & My.Resources.HPa, "BezugO2proz = " & (3.0).ToString("F1") & "%", "COmg = " & (16.5).ToString & My.Resources.MgM3}
+                Assert.Contains("Parameter txtValue" & wert, punkt)
+            Next
         Finally
             If App.UI(Function() F.Protocol.IsOpen) Then
                 App.Answering(Sub()
