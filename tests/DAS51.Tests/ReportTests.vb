@@ -1,6 +1,5 @@
 Imports System.IO.Compression
 Imports System.Reflection
-Imports System.Drawing.Printing
 Imports DAS51
 
 ''' <summary>Reports (through the ReportViewer stand-in), printing and the Word export, on measurements made here.</summary>
@@ -131,8 +130,8 @@ Public Class ReportTests
     <Fact>
     Public Sub OnlineValuesAndPointMeasurementExport()
         Dim werte = Path.Combine(Dir, "readings.txt")
-        File.WriteAllLines(werte, {"03=5.5", "C3=30", "C4=0", "SN=4711"}.Concat(
-            {"04", "21", "05", "28", "06", "29", "4E", "07", "2A", "2F", "4F", "30", "50", "08", "0B", "0A", "4D", "0F", "0D", "3D", "0E", "4C", "09", "2E", "0C", "24", "27", "49", "4A"}.Select(Function(c) c & "=10")))
+        File.WriteAllLines(werte, {"03=6", "C3=3.0", "C4=0", "SN=4711"}.Concat(
+            {"04", "21", "05", "28", "06", "29", "4E", "07", "2A", "2F", "4F", "30", "50", "08", "0B", "0A", "4D", "0F", "0D", "3D", "0E", "4C", "09", "2E", "0C", "24", "27", "49", "4A"}.Select(Function(c, i) c & "=" & (i + 11))))
         Dim analyzer = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "J2KNAnalyzer.exe") & """ """ & werte & """") With {.UseShellExecute = False})
         Try
             App.WaitFor(Function()
@@ -155,8 +154,10 @@ Public Class ReportTests
             Assert.Contains("Parameter txtReportTitle = " & App.UI(Function() F.OnlineChart.Titles(0).Text), pdf)
             Dim punkt = Export(F.ButtonPunktPdfExport, "pdf")
             Assert.Equal("Report3", Bericht(punkt))
-            Assert.Contains("Parameter txtValueCOppm = 10" & My.Resources.Ppm, punkt)
-            Assert.Contains("Parameter txtValueCOmg = " & (12.5).ToString & My.Resources.MgM3, punkt)
+            For Each wert In {"O2Proz = 6%", "COppm = 11" & My.Resources.Ppm, "NOppm = 13" & My.Resources.Ppm, "CO2Proz = 28%", "Lambda = 29", "Verluste = 30%",
+                              "ETA = 31%", "Zug = 33" & My.Resources.HPa, "BezugO2proz = " & (3.0).ToString("F1") & "%", "COmg = " & (16.5).ToString & My.Resources.MgM3}
+                Assert.Contains("Parameter txtValue" & wert, punkt)
+            Next
         Finally
             If App.UI(Function() F.Protocol.IsOpen) Then
                 App.Answering(Sub()
@@ -171,43 +172,31 @@ Public Class ReportTests
         End Try
     End Sub
 
-    ' The pages that the print engine would ask the document for, drawn on A4 bitmaps at 100 dpi.
-    Private Shared Function Seiten(doc As PrintDocument) As List(Of Bitmap)
-        Return App.UI(Function()
-                          Dim l As New List(Of Bitmap)
-                          Dim druckeSeite = GetType(PrintDocument).GetMethod("OnPrintPage", BindingFlags.Instance Or BindingFlags.NonPublic)
-                          Dim e As PrintPageEventArgs
-                          Do
-                              l.Add(New Bitmap(827, 1169))
-                              Dim g = Graphics.FromImage(l.Last())
-                              g.Clear(Color.White)
-                              e = New PrintPageEventArgs(g, New Rectangle(100, 100, 627, 969), New Rectangle(0, 0, 827, 1169), New PageSettings())
-                              druckeSeite.Invoke(doc, {e})
-                          Loop While e.HasMorePages AndAlso l.Count < 50
-                          Return l
-                      End Function)
-    End Function
-
-    ' Drucken on the shown tab, its print dialog answered by OK. There is no printer here, so printing stops where
-    ' the printer is asked for; returns the document that was to be printed.
-    Private Function Drucken() As PrintDocument
-        Dim doc As PrintDocument = Nothing
-        Dim ok As Action(Of Form) = Sub(dlg)
-                                        doc = dlg.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).Select(Function(x) x.GetValue(dlg)).OfType(Of PrintDialog)().First().Document
-                                        dlg.DialogResult = DialogResult.OK
-                                    End Sub
-        Dim ex = Record.Exception(Sub() App.Answering(Sub() F.DruckenToolStripMenuItem.PerformClick(), ok))
-        Assert.IsType(Of InvalidPrinterException)(If(ex?.InnerException, ex))
-        Return doc
+    ' Drucken on the shown tab to the cups-pdf printer "PDF" (README), its print dialog answered by OK; returns the text
+    ' of the PDF that the queue wrote into the user's ~/PDF, a form feed after each page.
+    Private Function Drucken() As String
+        Dim ordner = File.ReadLines("/etc/passwd").First(Function(l) l.StartsWith(Environment.UserName & ":")).Split(":"c)(5) & "/PDF"
+        Dim alt = If(Directory.Exists(ordner), Directory.GetFiles(ordner), {})
+        App.Answering(Sub() F.DruckenToolStripMenuItem.PerformClick(), "OK")
+        Dim text = ""
+        App.WaitFor(Function() If(Directory.Exists(ordner), Directory.GetFiles(ordner), {}).Except(alt).Any(
+                        Function(pdf)
+                            Dim p = Process.Start(New ProcessStartInfo("pdftotext", """" & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                            text = p.StandardOutput.ReadToEnd()
+                            p.WaitForExit()
+                            Return p.ExitCode = 0
+                        End Function), 60)
+        Return text
     End Function
 
     <Fact>
     Public Sub DruckenPrintsTheGridOrTheChartOfTheSelectedTab()
         Dim kunden = App.UI(Function() Enumerable.Range(1, 80).Select(Function(i) Zeile(Ds.Tables("Kunden"), "Kundennummer", "D" & i, "Name", "Druck " & i)).ToList())
         App.UI(Sub() Zeige(F.KundenDataGridView))
-        Drucken()
-        Dim s = Seiten(F.PrintDocument2)
-        Assert.InRange(s.Count, 2, 49)
+        Dim text = Drucken()
+        Assert.Contains("Kundennummer", text)
+        Assert.Contains("Druck 80", text)
+        Assert.InRange(text.Count(Function(c) c = vbFormFeed), 2, 20)
         App.UI(Sub() kunden.ForEach(Sub(k) k.Delete()))
 
         Messung(My.Resources.ContinousMeasurement, "Druck", 12, 30, 18)
@@ -216,8 +205,9 @@ Public Class ReportTests
                    F.MessdatenTabControl.SelectedIndex = 1
                    F.chkAllPoints.Checked = True
                End Sub)
-        s = Seiten(Drucken())
-        Assert.Equal(1, s.Count)
+        text = Drucken()
+        Assert.Contains("Lambda", text)
+        Assert.Equal(1, text.Count(Function(c) c = vbFormFeed))
     End Sub
 
     <Fact>
