@@ -11,6 +11,10 @@ Partial Public Class MainFrm
         For Each Eigenschaft As System.Configuration.SettingsProperty In My.Settings.Properties
             My.Settings.Item(Eigenschaft.Name) = My.Settings.Item(Eigenschaft.Name)
         Next
+        ' Mono binds a control's DataBindings and a grid's rows only when its BindingContext changes, which the
+        ' controls that ChangeLanguage rebuilds on the shown form would otherwise never see.
+        BindingContext = New BindingContext()
+        SetzeBindingContext(Me)
         LoadDatabase()
         KundenBindingSource.ResetBindings(False)
         GlobalModule.Techniker = My.Settings.MyTechniker
@@ -24,20 +28,28 @@ Partial Public Class MainFrm
         LadeGridSettings(MessungenDataGridView, My.Settings.MessungenGridViewSetting)
         LadeGridSettings(MessdatenDataGridView, My.Settings.MessdatenGridViewSetting)
 
+        ' The positions come first: a new site or measurement selects the numeric data tab.
+        KundenBindingSource.Position = My.Settings.KundenPosition
+        MessorteBindingSource.Position = My.Settings.MessortePosition
+        MessungenBindingSource.Position = My.Settings.MessungenPosition
         MainTabControl.SelectedIndex = My.Settings.MainTabControlIndex
         KundenTabControl.SelectedIndex = My.Settings.KundenTabControlIndex
         MessorteTabControl.SelectedIndex = My.Settings.MessorteTabControlIndex
         MessungenTabControl.SelectedIndex = My.Settings.MessungenTabControlIndex
         MessdatenTabControl.SelectedIndex = My.Settings.MessdatenTabControlIndex
-        KundenBindingSource.Position = My.Settings.KundenPosition
-        MessorteBindingSource.Position = My.Settings.MessortePosition
-        MessungenBindingSource.Position = My.Settings.MessungenPosition
 
         PrüfeEingabefreigabeKunden()
         PrüfeEingabefreigabeMessorte()
         RefreshEinheit1()
         UpdateInfofelder()
         MainFrm_LoadOnline()
+    End Sub
+
+    Private Sub SetzeBindingContext(Steuerelement As Control)
+        For Each Kind As Control In Steuerelement.Controls
+            Kind.BindingContext = BindingContext
+            SetzeBindingContext(Kind)
+        Next
     End Sub
 
     Private Sub MainFrm_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
@@ -155,6 +167,11 @@ Partial Public Class MainFrm
         UpdateInfofelder()
     End Sub
 
+    ' The chained sources follow the customer after KundenBindingSource_CurrentChanged has run.
+    Private Sub Infofelder_CurrentChanged(sender As Object, e As EventArgs) Handles MessorteBindingSource.CurrentChanged, MessungenBindingSource.CurrentChanged
+        UpdateInfofelder()
+    End Sub
+
     Private Sub KundenBindingNavigatorOwnDeleteItem_Click(sender As Object, e As EventArgs) Handles KundenBindingNavigatorOwnDeleteItem.Click
         LöscheNachFrage(KundenBindingSource)
     End Sub
@@ -204,6 +221,19 @@ Partial Public Class MainFrm
     Private Sub InformationToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles InformationToolStripMenuItem.Click
         Dim Programm = GetType(MainFrm).Assembly.GetName()
         MessageBox.Show(Programm.Name & " " & Programm.Version.ToString, My.Resources.Information, MessageBoxButtons.OK, MessageBoxIcon.Information)
+    End Sub
+
+    ''' <summary>
+    ''' Hilfe starts the manual that the build puts beside DAS51.exe (HilfeToolStripMenuItem_Click). Where no program
+    ''' opens a document (Mono hands it to no viewer), the manual's place is shown instead.
+    ''' </summary>
+    Private Sub Hilfe_Click(sender As Object, e As EventArgs)
+        Try
+            HilfeToolStripMenuItem_Click(sender, e)
+        Catch ex As Exception
+            HilfeToolStripMenuItem.Enabled = True
+            MessageBox.Show(IO.Path.Combine(Application.StartupPath, My.Resources.HELPPDF), My.Resources.MenuHelp.Replace("&", ""), MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
     End Sub
 
     Private Sub NeueMessungButton_Click(sender As Object, e As EventArgs) Handles NeueMessungButton.Click

@@ -720,6 +720,8 @@ Partial Class MainFrm
         '
         Me.KundenSucheToolStripTextBox.AutoSize = False
         Me.KundenSucheToolStripTextBox.Size = New System.Drawing.Size(150, 23)
+        ' Mono sizes a ToolStripTextBox by its text and ignores AutoSize and Size; its box keeps this minimum width.
+        Me.KundenSucheToolStripTextBox.TextBox.MinimumSize = New System.Drawing.Size(150, 0)
         Me.KundenSucheToolStripTextBox.ToolTipText = My.Resources.TTCustomerSearch
         Me.KundenSucheToolStripTextBox.Name = "KundenSucheToolStripTextBox"
         '
@@ -3295,7 +3297,7 @@ Partial Class MainFrm
         AddHandler Me.BtnAddMeasurementplace.Click, AddressOf BtnAddMeasurementplace_Click
         AddHandler Me.BtnDelCustomer.Click, AddressOf BtnDelCustomer_Click
         AddHandler Me.BtnDelMeasurementplace.Click, AddressOf BtnDelMeasurementplace_Click
-        AddHandler Me.HilfeToolStripMenuItem.Click, AddressOf HilfeToolStripMenuItem_Click
+        AddHandler Me.HilfeToolStripMenuItem.Click, AddressOf Hilfe_Click
         AddHandler Me.btnVerbinden.Click, AddressOf btnVerbinden_Click
         AddHandler Me.btnClear.Click, AddressOf btnClear_Click
         AddHandler Me.OnlineDataGrid.CellContentClick, AddressOf OnlineDataGrid_CellContentClick

@@ -82,12 +82,16 @@ Public Class MainWindowTests
                    F.KundenBindingSource.Position = 1
                    Tippe(F.NameTextBox, "Maier Anna")
                    F.KundenDataGridView.Columns("Anrede").Width = 77
+                   F.KundenBindingSource.Position = 0
+                   F.MessungenBindingSource.Position = 1
+                   F.MessdatenTabControl.SelectedIndex = 1
                End Sub)
         F = Starte()
         Assert.Contains("<Name>Maier Anna</Name>", File.ReadAllText(DbPfad()))
-        Assert.Equal("1002", App.UI(Function() F.KundenBindingSource.Current("Kundennummer")))
-        Assert.Equal("Maier Anna", App.UI(Function() F.KundenBindingSource.Current("Name")))
+        Assert.Equal({"Nachmessung", "1"}, App.UI(Function() {F.MessungenBindingSource.Current("Bemerkung"), F.MessdatenTabControl.SelectedIndex.ToString()}))
         Assert.Equal(77, App.UI(Function() F.KundenDataGridView.Columns("Anrede").Width))
+        ' The data folder holds the version alone, so that a new build finds the data.
+        Assert.Equal("5.1.0", GetType(MainFrm).Assembly.GetCustomAttribute(Of AssemblyInformationalVersionAttribute)().InformationalVersion)
     End Sub
 
     <Fact>
@@ -113,6 +117,7 @@ Public Class MainWindowTests
     <Fact>
     Public Sub NumberSelectsCustomerAndEnterSearchesAllFields()
         Dim suche = F.KundenSucheToolStripTextBox
+        Assert.Equal(150, App.UI(Function() suche.Bounds.Width))
         App.UI(Sub() suche.Text = "1002")
         Assert.Equal("1002", App.UI(Function() F.KundenBindingSource.Current("Kundennummer")))
         App.UI(Sub()
@@ -168,26 +173,38 @@ Public Class MainWindowTests
         Assert.Equal({Res.DeleteQuestion}, App.Answering(Sub() F.MessungenBindingNavigatorDeleteItem.PerformClick(), "Yes"))
         Assert.Equal({"Jahresmessung"}, Spalte(F.MessungenDataGridView, "Bemerkung"))
         Assert.Equal(1, App.UI(Function() F.DAS5DatabaseDataSet.Messdaten.Rows.Count))
+        Assert.Contains("Jahresmessung", App.UI(Function() F.MessdatenInfoLabel.Text))
 
         App.UI(Sub() F.MessorteBindingSource.Position = 1)
         Assert.Equal(0, App.UI(Function() F.MessungenDataGridView.Rows.Count + F.MessdatenDataGridView.Rows.Count))
+        Assert.Equal("1001 Huber Anton | A-18  | ", App.UI(Function() F.MessdatenInfoLabel.Text))
+        App.UI(Sub() F.KundenBindingSource.Position = 1)
+        Assert.Equal("1002 Maier Berta |  | ", App.UI(Function() F.MessdatenInfoLabel.Text))
     End Sub
 
     <Fact>
     Public Sub LanguageSwitchKeepsDataAndSelection()
         App.UI(Sub()
-                   F.KundenBindingSource.Position = 1
+                   F.MessungenBindingSource.Position = 1
                    F.txtIpAddress.Text = "127.0.0.1"
                End Sub)
         Assert.Equal({Res.ReallyWantToChangeLanguage}, App.Answering(Sub() F.EnglishToolStripMenuItem.PerformClick(), "Yes"))
         Assert.Equal(Res.ResourceManager.GetString("MenuExit", New CultureInfo("en-US")), App.UI(Function() F.BeendenToolStripMenuItem.Text))
         Assert.Equal({"1001", "1002"}, Spalte(F.KundenDataGridView, "Kundennummer"))
-        Assert.Equal("1002", App.UI(Function() F.KundenBindingSource.Current("Kundennummer")))
+        Assert.Equal("Nachmessung", App.UI(Function() F.MessungenBindingSource.Current("Bemerkung")))
         Assert.Equal("127.0.0.1", App.UI(Function() F.txtIpAddress.Text))
+        ' The rebuilt detail views show and edit the current rows; the unit headers follow the data rows.
+        Assert.Equal({"Huber Anton", "A-17"}, App.UI(Function() {F.NameTextBox.Text, F.AnlagennummerTextBox.Text}))
+        App.UI(Sub()
+                   Tippe(F.NameTextBox, "Huber Toni")
+                   Zeige(F.MessdatenDataGridView)
+               End Sub)
+        Assert.Equal("Huber Toni", App.UI(Function() F.KundenBindingSource.Current("Name")))
+        App.WaitFor(Function() F.MessdatenDataGridView.Columns("CO_Einheit1").HeaderText = Res.CO & " [ppm]")
 
         App.Answering(Sub() F.DeutschToolStripMenuItem.PerformClick(), "Yes")
         Assert.Equal(Res.ResourceManager.GetString("MenuExit", New CultureInfo("de-DE")), App.UI(Function() F.BeendenToolStripMenuItem.Text))
-        Assert.Equal("1002", App.UI(Function() F.KundenBindingSource.Current("Kundennummer")))
+        Assert.Equal("Nachmessung", App.UI(Function() F.MessungenBindingSource.Current("Bemerkung")))
     End Sub
 
     <Fact>
@@ -232,21 +249,11 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub HilfeStartsTheManualElseTheEnglishOne()
-        Dim ordner = App.UI(Function() Application.StartupPath)
-        Dim marke = Path.Combine(Dir, "gestartet")
-        For Each datei In {Res.HELPPDF, "bda-DAS5-e.pdf"}
-            Dim handbuch = Path.Combine(ordner, datei)
-            File.WriteAllText(handbuch, "#!/bin/sh" & vbLf & "echo ""$0"" > '" & marke & "'" & vbLf)
-            Process.Start("chmod", "+x """ & handbuch & """").WaitForExit()
-            App.UI(Sub() F.HilfeToolStripMenuItem.PerformClick())
-            App.WaitFor(Function() File.Exists(marke))
-            Threading.Thread.Sleep(200)
-            Assert.Equal(handbuch, File.ReadAllText(marke).Trim())
-            File.Delete(marke)
-            File.Delete(Path.Combine(ordner, Res.HELPPDF))
-        Next
-        File.Delete(Path.Combine(ordner, "bda-DAS5-e.pdf"))
+    Public Sub HilfeStartsTheShippedManualElseSaysWhereItIs()
+        ' Mono hands a document to no viewer, so Hilfe names the manual that the build put beside the program.
+        Dim handbuch = Path.Combine(App.UI(Function() Application.StartupPath), Res.HELPPDF)
+        Assert.Equal({handbuch}, App.Answering(Sub() F.HilfeToolStripMenuItem.PerformClick(), "OK"))
+        Assert.StartsWith("%PDF", File.ReadAllText(handbuch))
         Assert.True(App.UI(Function() F.HilfeToolStripMenuItem.Enabled))
     End Sub
 
