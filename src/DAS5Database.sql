@@ -22,7 +22,7 @@ CREATE TABLE Messorte (
     KUNDENID INT REFERENCES Kunden(KUNDENID),
     Anlagennummer NVARCHAR(255),
     Messortname NVARCHAR(255),
-    Wieeigentümer BIT,
+    Wieeigentümer BIT DEFAULT 0,
     Ansprechpartner NVARCHAR(255),
     Strasse NVARCHAR(255),
     PLZ NVARCHAR(255),

@@ -37,6 +37,7 @@ Public Class EinstellungenDBFrm
         DatabaseTabControl.SelectedIndex = CInt(My.Settings.DatabaseTabControlIndex)
         SQLTextBox.Text = My.Settings.SQLCommand
         BackupPathTextBox.Text = My.Settings.BackupPath
+        IDCheckBox.Checked = My.Settings.ShowDBID
 
         Dim i As Integer
 
@@ -782,6 +783,7 @@ Public Class EinstellungenDBFrm
         My.Settings.DatabaseTabControlIndex = CStr(DatabaseTabControl.SelectedIndex)
         My.Settings.SQLCommand = SQLTextBox.Text
         My.Settings.BackupPath = BackupPathTextBox.Text
+        My.Settings.ShowDBID = IDCheckBox.Checked
         My.Settings.CSVSelIndex = SelComboBox.SelectedIndex
         My.Settings.CSVModIndex = ModComboBox.SelectedIndex
         My.Settings.AutoBackupIndex = CByte(BackupComboBox.SelectedIndex)

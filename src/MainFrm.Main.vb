@@ -191,8 +191,14 @@ Partial Public Class MainFrm
         Close()
     End Sub
 
+    ''' <summary>
+    ''' The grids then show the ID columns as the dialog's "IDs anzeigen" has left ShowDBID.
+    ''' </summary>
     Private Sub DatenbankToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DatenbankToolStripMenuItem.Click
         EinstellungenDBFrm.ShowDialog(Me)
+        For Each Grid In {KundenDataGridView, MessorteDataGridView, MessungenDataGridView, MessdatenDataGridView}
+            LadeGridSettings(Grid, Nothing)
+        Next
     End Sub
 
     Private Sub EigeneDatenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EigeneDatenToolStripMenuItem.Click

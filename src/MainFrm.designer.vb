@@ -990,73 +990,73 @@ Partial Class MainFrm
         'Kundennummer
         '
         Me.Kundennummer.DataPropertyName = "Kundennummer"
-        Me.Kundennummer.HeaderText = My.Resources.ColKundennummer
+        Me.Kundennummer.HeaderText = "Kundennummer"
         Me.Kundennummer.Name = "Kundennummer"
         '
         'Anrede
         '
         Me.Anrede.DataPropertyName = "Anrede"
-        Me.Anrede.HeaderText = My.Resources.ColAnrede
+        Me.Anrede.HeaderText = "Anrede"
         Me.Anrede.Name = "Anrede"
         '
         'DataGridViewTextBoxColumn1
         '
         Me.DataGridViewTextBoxColumn1.DataPropertyName = "Name"
-        Me.DataGridViewTextBoxColumn1.HeaderText = My.Resources.ColName
+        Me.DataGridViewTextBoxColumn1.HeaderText = "Name"
         Me.DataGridViewTextBoxColumn1.Name = "DataGridViewTextBoxColumn1"
         '
         'DataGridViewTextBoxColumn2
         '
         Me.DataGridViewTextBoxColumn2.DataPropertyName = "PLZ"
-        Me.DataGridViewTextBoxColumn2.HeaderText = My.Resources.ColPLZ
+        Me.DataGridViewTextBoxColumn2.HeaderText = "PLZ"
         Me.DataGridViewTextBoxColumn2.Name = "DataGridViewTextBoxColumn2"
         '
         'DataGridViewTextBoxColumn3
         '
         Me.DataGridViewTextBoxColumn3.DataPropertyName = "Ort"
-        Me.DataGridViewTextBoxColumn3.HeaderText = My.Resources.ColOrt
+        Me.DataGridViewTextBoxColumn3.HeaderText = "Ort"
         Me.DataGridViewTextBoxColumn3.Name = "DataGridViewTextBoxColumn3"
         '
         'DataGridViewTextBoxColumn4
         '
         Me.DataGridViewTextBoxColumn4.DataPropertyName = "Strasse"
-        Me.DataGridViewTextBoxColumn4.HeaderText = My.Resources.ColStrasse
+        Me.DataGridViewTextBoxColumn4.HeaderText = "Strasse"
         Me.DataGridViewTextBoxColumn4.Name = "DataGridViewTextBoxColumn4"
         '
         'DataGridViewTextBoxColumn5
         '
         Me.DataGridViewTextBoxColumn5.DataPropertyName = "Ansprechpartner"
-        Me.DataGridViewTextBoxColumn5.HeaderText = My.Resources.ColAnsprechpartner
+        Me.DataGridViewTextBoxColumn5.HeaderText = "Ansprechpartner"
         Me.DataGridViewTextBoxColumn5.Name = "DataGridViewTextBoxColumn5"
         '
         'DataGridViewTextBoxColumn6
         '
         Me.DataGridViewTextBoxColumn6.DataPropertyName = "Telefon"
-        Me.DataGridViewTextBoxColumn6.HeaderText = My.Resources.ColTelefon
+        Me.DataGridViewTextBoxColumn6.HeaderText = "Telefon"
         Me.DataGridViewTextBoxColumn6.Name = "DataGridViewTextBoxColumn6"
         '
         'DataGridViewTextBoxColumn7
         '
         Me.DataGridViewTextBoxColumn7.DataPropertyName = "Telefax"
-        Me.DataGridViewTextBoxColumn7.HeaderText = My.Resources.ColTelefax
+        Me.DataGridViewTextBoxColumn7.HeaderText = "Telefax"
         Me.DataGridViewTextBoxColumn7.Name = "DataGridViewTextBoxColumn7"
         '
         'Mobiltelefon
         '
         Me.Mobiltelefon.DataPropertyName = "Mobiltelefon"
-        Me.Mobiltelefon.HeaderText = My.Resources.ColMobiltelefon
+        Me.Mobiltelefon.HeaderText = "Mobiltelefon"
         Me.Mobiltelefon.Name = "Mobiltelefon"
         '
         'DataGridViewTextBoxColumn8
         '
         Me.DataGridViewTextBoxColumn8.DataPropertyName = "Email"
-        Me.DataGridViewTextBoxColumn8.HeaderText = My.Resources.ColEmail
+        Me.DataGridViewTextBoxColumn8.HeaderText = "Email"
         Me.DataGridViewTextBoxColumn8.Name = "DataGridViewTextBoxColumn8"
         '
         'DataGridViewTextBoxColumn9
         '
         Me.DataGridViewTextBoxColumn9.DataPropertyName = "Bemerkung"
-        Me.DataGridViewTextBoxColumn9.HeaderText = My.Resources.ColBemerkung
+        Me.DataGridViewTextBoxColumn9.HeaderText = "Bemerkung"
         Me.DataGridViewTextBoxColumn9.Name = "DataGridViewTextBoxColumn9"
         '
         'DataGridViewTextBoxColumn10
@@ -1084,193 +1084,193 @@ Partial Class MainFrm
         'DataGridViewTextBoxColumn11
         '
         Me.DataGridViewTextBoxColumn11.DataPropertyName = "Anlagennummer"
-        Me.DataGridViewTextBoxColumn11.HeaderText = My.Resources.ColAnlagennummer
+        Me.DataGridViewTextBoxColumn11.HeaderText = "Anlagennummer"
         Me.DataGridViewTextBoxColumn11.Name = "DataGridViewTextBoxColumn11"
         '
         'DataGridViewTextBoxColumn12
         '
         Me.DataGridViewTextBoxColumn12.DataPropertyName = "Messortname"
-        Me.DataGridViewTextBoxColumn12.HeaderText = My.Resources.ColMessortname
+        Me.DataGridViewTextBoxColumn12.HeaderText = "Messortname"
         Me.DataGridViewTextBoxColumn12.Name = "DataGridViewTextBoxColumn12"
         '
         'DataGridViewTextBoxColumn13
         '
         Me.DataGridViewTextBoxColumn13.DataPropertyName = "Strasse"
-        Me.DataGridViewTextBoxColumn13.HeaderText = My.Resources.ColStrasse
+        Me.DataGridViewTextBoxColumn13.HeaderText = "Strasse"
         Me.DataGridViewTextBoxColumn13.Name = "DataGridViewTextBoxColumn13"
         '
         'DataGridViewTextBoxColumn14
         '
         Me.DataGridViewTextBoxColumn14.DataPropertyName = "PLZ"
-        Me.DataGridViewTextBoxColumn14.HeaderText = My.Resources.ColPLZ
+        Me.DataGridViewTextBoxColumn14.HeaderText = "PLZ"
         Me.DataGridViewTextBoxColumn14.Name = "DataGridViewTextBoxColumn14"
         '
         'DataGridViewTextBoxColumn15
         '
         Me.DataGridViewTextBoxColumn15.DataPropertyName = "Ort"
-        Me.DataGridViewTextBoxColumn15.HeaderText = My.Resources.ColOrt
+        Me.DataGridViewTextBoxColumn15.HeaderText = "Ort"
         Me.DataGridViewTextBoxColumn15.Name = "DataGridViewTextBoxColumn15"
         '
         'DataGridViewTextBoxColumn16
         '
         Me.DataGridViewTextBoxColumn16.DataPropertyName = "Ansprechpartner"
-        Me.DataGridViewTextBoxColumn16.HeaderText = My.Resources.ColAnsprechpartner
+        Me.DataGridViewTextBoxColumn16.HeaderText = "Ansprechpartner"
         Me.DataGridViewTextBoxColumn16.Name = "DataGridViewTextBoxColumn16"
         '
         'DataGridViewTextBoxColumn17
         '
         Me.DataGridViewTextBoxColumn17.DataPropertyName = "Telefon"
-        Me.DataGridViewTextBoxColumn17.HeaderText = My.Resources.ColTelefon
+        Me.DataGridViewTextBoxColumn17.HeaderText = "Telefon"
         Me.DataGridViewTextBoxColumn17.Name = "DataGridViewTextBoxColumn17"
         '
         'DataGridViewTextBoxColumn18
         '
         Me.DataGridViewTextBoxColumn18.DataPropertyName = "Telefax"
-        Me.DataGridViewTextBoxColumn18.HeaderText = My.Resources.ColTelefax
+        Me.DataGridViewTextBoxColumn18.HeaderText = "Telefax"
         Me.DataGridViewTextBoxColumn18.Name = "DataGridViewTextBoxColumn18"
         '
         'DataGridViewTextBoxColumn19
         '
         Me.DataGridViewTextBoxColumn19.DataPropertyName = "Mobiltelefon"
-        Me.DataGridViewTextBoxColumn19.HeaderText = My.Resources.ColMobiltelefon
+        Me.DataGridViewTextBoxColumn19.HeaderText = "Mobiltelefon"
         Me.DataGridViewTextBoxColumn19.Name = "DataGridViewTextBoxColumn19"
         '
         'DataGridViewTextBoxColumn20
         '
         Me.DataGridViewTextBoxColumn20.DataPropertyName = "Email"
-        Me.DataGridViewTextBoxColumn20.HeaderText = My.Resources.ColEmail
+        Me.DataGridViewTextBoxColumn20.HeaderText = "Email"
         Me.DataGridViewTextBoxColumn20.Name = "DataGridViewTextBoxColumn20"
         '
         'DataGridViewTextBoxColumn21
         '
         Me.DataGridViewTextBoxColumn21.DataPropertyName = "Bemerkung"
-        Me.DataGridViewTextBoxColumn21.HeaderText = My.Resources.ColBemerkung
+        Me.DataGridViewTextBoxColumn21.HeaderText = "Bemerkung"
         Me.DataGridViewTextBoxColumn21.Name = "DataGridViewTextBoxColumn21"
         '
         'DataGridViewTextBoxColumn22
         '
         Me.DataGridViewTextBoxColumn22.DataPropertyName = "Brennstoff"
-        Me.DataGridViewTextBoxColumn22.HeaderText = My.Resources.ColBrennstoff
+        Me.DataGridViewTextBoxColumn22.HeaderText = "Brennstoff"
         Me.DataGridViewTextBoxColumn22.Name = "DataGridViewTextBoxColumn22"
         '
         'DataGridViewTextBoxColumn23
         '
         Me.DataGridViewTextBoxColumn23.DataPropertyName = "Werksnummer"
-        Me.DataGridViewTextBoxColumn23.HeaderText = My.Resources.ColWerksnummer
+        Me.DataGridViewTextBoxColumn23.HeaderText = "Werksnummer"
         Me.DataGridViewTextBoxColumn23.Name = "DataGridViewTextBoxColumn23"
         '
         'DataGridViewTextBoxColumn24
         '
         Me.DataGridViewTextBoxColumn24.DataPropertyName = "Zählernummer"
-        Me.DataGridViewTextBoxColumn24.HeaderText = My.Resources.ColZaehlernummer
+        Me.DataGridViewTextBoxColumn24.HeaderText = "Zählernummer"
         Me.DataGridViewTextBoxColumn24.Name = "DataGridViewTextBoxColumn24"
         '
         'DataGridViewTextBoxColumn25
         '
         Me.DataGridViewTextBoxColumn25.DataPropertyName = "Betriebsdruck_Gas"
-        Me.DataGridViewTextBoxColumn25.HeaderText = My.Resources.ColBetriebsdruck_Gas
+        Me.DataGridViewTextBoxColumn25.HeaderText = "Betriebsdruck_Gas"
         Me.DataGridViewTextBoxColumn25.Name = "DataGridViewTextBoxColumn25"
         '
         'DataGridViewTextBoxColumn26
         '
         Me.DataGridViewTextBoxColumn26.DataPropertyName = "Leitungsvolumen_Gas"
-        Me.DataGridViewTextBoxColumn26.HeaderText = My.Resources.ColLeitungsvolumen_Gas
+        Me.DataGridViewTextBoxColumn26.HeaderText = "Leitungsvolumen_Gas"
         Me.DataGridViewTextBoxColumn26.Name = "DataGridViewTextBoxColumn26"
         '
         'DataGridViewTextBoxColumn27
         '
         Me.DataGridViewTextBoxColumn27.DataPropertyName = "Leitungsart_Gas"
-        Me.DataGridViewTextBoxColumn27.HeaderText = My.Resources.ColLeitungsart_Gas
+        Me.DataGridViewTextBoxColumn27.HeaderText = "Leitungsart_Gas"
         Me.DataGridViewTextBoxColumn27.Name = "DataGridViewTextBoxColumn27"
         '
         'DataGridViewTextBoxColumn28
         '
         Me.DataGridViewTextBoxColumn28.DataPropertyName = "Öldruck_Öl"
-        Me.DataGridViewTextBoxColumn28.HeaderText = My.Resources.ColOeldruck_Oel
+        Me.DataGridViewTextBoxColumn28.HeaderText = "Öldruck_Öl"
         Me.DataGridViewTextBoxColumn28.Name = "DataGridViewTextBoxColumn28"
         '
         'DataGridViewTextBoxColumn29
         '
         Me.DataGridViewTextBoxColumn29.DataPropertyName = "Sprühwinkel_Öl"
-        Me.DataGridViewTextBoxColumn29.HeaderText = My.Resources.ColSpruehwinkel_Oel
+        Me.DataGridViewTextBoxColumn29.HeaderText = "Sprühwinkel_Öl"
         Me.DataGridViewTextBoxColumn29.Name = "DataGridViewTextBoxColumn29"
         '
         'DataGridViewTextBoxColumn30
         '
         Me.DataGridViewTextBoxColumn30.DataPropertyName = "Düsengröße_Öl"
-        Me.DataGridViewTextBoxColumn30.HeaderText = My.Resources.ColDuesengroesse_Oel
+        Me.DataGridViewTextBoxColumn30.HeaderText = "Düsengröße_Öl"
         Me.DataGridViewTextBoxColumn30.Name = "DataGridViewTextBoxColumn30"
         '
         'DataGridViewTextBoxColumn31
         '
         Me.DataGridViewTextBoxColumn31.DataPropertyName = "Kessel_Hersteller"
-        Me.DataGridViewTextBoxColumn31.HeaderText = My.Resources.ColKessel_Hersteller
+        Me.DataGridViewTextBoxColumn31.HeaderText = "Kessel_Hersteller"
         Me.DataGridViewTextBoxColumn31.Name = "DataGridViewTextBoxColumn31"
         '
         'DataGridViewTextBoxColumn32
         '
         Me.DataGridViewTextBoxColumn32.DataPropertyName = "Kessel_Typ"
-        Me.DataGridViewTextBoxColumn32.HeaderText = My.Resources.ColKessel_Typ
+        Me.DataGridViewTextBoxColumn32.HeaderText = "Kessel_Typ"
         Me.DataGridViewTextBoxColumn32.Name = "DataGridViewTextBoxColumn32"
         '
         'DataGridViewTextBoxColumn33
         '
         Me.DataGridViewTextBoxColumn33.DataPropertyName = "Kessel_Leistung"
-        Me.DataGridViewTextBoxColumn33.HeaderText = My.Resources.ColKessel_Leistung
+        Me.DataGridViewTextBoxColumn33.HeaderText = "Kessel_Leistung"
         Me.DataGridViewTextBoxColumn33.Name = "DataGridViewTextBoxColumn33"
         '
         'DataGridViewTextBoxColumn34
         '
         Me.DataGridViewTextBoxColumn34.DataPropertyName = "Kessel_Leistung_Einheit"
-        Me.DataGridViewTextBoxColumn34.HeaderText = My.Resources.ColKessel_Leistung_Einheit
+        Me.DataGridViewTextBoxColumn34.HeaderText = "Kessel_Leistung_Einheit"
         Me.DataGridViewTextBoxColumn34.Name = "DataGridViewTextBoxColumn34"
         '
         'DataGridViewTextBoxColumn35
         '
         Me.DataGridViewTextBoxColumn35.DataPropertyName = "Kessel_Herstellungsjahr"
-        Me.DataGridViewTextBoxColumn35.HeaderText = My.Resources.ColKessel_Herstellungsjahr
+        Me.DataGridViewTextBoxColumn35.HeaderText = "Kessel_Herstellungsjahr"
         Me.DataGridViewTextBoxColumn35.Name = "DataGridViewTextBoxColumn35"
         '
         'DataGridViewTextBoxColumn36
         '
         Me.DataGridViewTextBoxColumn36.DataPropertyName = "Brenner_Hersteller"
-        Me.DataGridViewTextBoxColumn36.HeaderText = My.Resources.ColBrenner_Hersteller
+        Me.DataGridViewTextBoxColumn36.HeaderText = "Brenner_Hersteller"
         Me.DataGridViewTextBoxColumn36.Name = "DataGridViewTextBoxColumn36"
         '
         'DataGridViewTextBoxColumn37
         '
         Me.DataGridViewTextBoxColumn37.DataPropertyName = "Brenner_Typ"
-        Me.DataGridViewTextBoxColumn37.HeaderText = My.Resources.ColBrenner_Typ
+        Me.DataGridViewTextBoxColumn37.HeaderText = "Brenner_Typ"
         Me.DataGridViewTextBoxColumn37.Name = "DataGridViewTextBoxColumn37"
         '
         'DataGridViewTextBoxColumn38
         '
         Me.DataGridViewTextBoxColumn38.DataPropertyName = "Brenner_Leistung"
-        Me.DataGridViewTextBoxColumn38.HeaderText = My.Resources.ColBrenner_Leistung
+        Me.DataGridViewTextBoxColumn38.HeaderText = "Brenner_Leistung"
         Me.DataGridViewTextBoxColumn38.Name = "DataGridViewTextBoxColumn38"
         '
         'DataGridViewTextBoxColumn39
         '
         Me.DataGridViewTextBoxColumn39.DataPropertyName = "Brenner_Leistung_Einheit"
-        Me.DataGridViewTextBoxColumn39.HeaderText = My.Resources.ColBrenner_Leistung_Einheit
+        Me.DataGridViewTextBoxColumn39.HeaderText = "Brenner_Leistung_Einheit"
         Me.DataGridViewTextBoxColumn39.Name = "DataGridViewTextBoxColumn39"
         '
         'DataGridViewTextBoxColumn40
         '
         Me.DataGridViewTextBoxColumn40.DataPropertyName = "Brenner_Herstellungsjahr"
-        Me.DataGridViewTextBoxColumn40.HeaderText = My.Resources.ColBrenner_Herstellungsjahr
+        Me.DataGridViewTextBoxColumn40.HeaderText = "Brenner_Herstellungsjahr"
         Me.DataGridViewTextBoxColumn40.Name = "DataGridViewTextBoxColumn40"
         '
         'DataGridViewTextBoxColumn41
         '
         Me.DataGridViewTextBoxColumn41.DataPropertyName = "Brenner_Artikelnummer"
-        Me.DataGridViewTextBoxColumn41.HeaderText = My.Resources.ColBrenner_Artikelnummer
+        Me.DataGridViewTextBoxColumn41.HeaderText = "Brenner_Artikelnummer"
         Me.DataGridViewTextBoxColumn41.Name = "DataGridViewTextBoxColumn41"
         '
         'DataGridViewTextBoxColumn42
         '
         Me.DataGridViewTextBoxColumn42.DataPropertyName = "Brenner_Seriennummer"
-        Me.DataGridViewTextBoxColumn42.HeaderText = My.Resources.ColBrenner_Seriennummer
+        Me.DataGridViewTextBoxColumn42.HeaderText = "Brenner_Seriennummer"
         Me.DataGridViewTextBoxColumn42.Name = "DataGridViewTextBoxColumn42"
         '
         'DataGridViewTextBoxColumn43
@@ -1304,37 +1304,37 @@ Partial Class MainFrm
         'Bemerkung
         '
         Me.Bemerkung.DataPropertyName = "Bemerkung"
-        Me.Bemerkung.HeaderText = My.Resources.ColBemerkung
+        Me.Bemerkung.HeaderText = "Bemerkung"
         Me.Bemerkung.Name = "Bemerkung"
         '
         'Techniker
         '
         Me.Techniker.DataPropertyName = "Techniker"
-        Me.Techniker.HeaderText = My.Resources.ColTechniker
+        Me.Techniker.HeaderText = "Techniker"
         Me.Techniker.Name = "Techniker"
         '
         'DataGridViewTextBoxColumn45
         '
         Me.DataGridViewTextBoxColumn45.DataPropertyName = "Messgerät"
-        Me.DataGridViewTextBoxColumn45.HeaderText = My.Resources.ColMessgeraet
+        Me.DataGridViewTextBoxColumn45.HeaderText = "Messgerät"
         Me.DataGridViewTextBoxColumn45.Name = "DataGridViewTextBoxColumn45"
         '
         'DataGridViewTextBoxColumn46
         '
         Me.DataGridViewTextBoxColumn46.DataPropertyName = "StartMessung"
-        Me.DataGridViewTextBoxColumn46.HeaderText = My.Resources.ColStartMessung
+        Me.DataGridViewTextBoxColumn46.HeaderText = "StartMessung"
         Me.DataGridViewTextBoxColumn46.Name = "DataGridViewTextBoxColumn46"
         '
         'DataGridViewTextBoxColumn47
         '
         Me.DataGridViewTextBoxColumn47.DataPropertyName = "TypMessung"
-        Me.DataGridViewTextBoxColumn47.HeaderText = My.Resources.ColTypMessung
+        Me.DataGridViewTextBoxColumn47.HeaderText = "TypMessung"
         Me.DataGridViewTextBoxColumn47.Name = "DataGridViewTextBoxColumn47"
         '
         'DataGridViewTextBoxColumn48
         '
         Me.DataGridViewTextBoxColumn48.DataPropertyName = "EndeMessung"
-        Me.DataGridViewTextBoxColumn48.HeaderText = My.Resources.ColEndeMessung
+        Me.DataGridViewTextBoxColumn48.HeaderText = "EndeMessung"
         Me.DataGridViewTextBoxColumn48.Name = "DataGridViewTextBoxColumn48"
         '
         'DataGridViewTextBoxColumn49

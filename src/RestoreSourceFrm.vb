@@ -3,9 +3,10 @@ Public Class RestoreSourceFrm
     Public filename As String
 
     Private Sub RestoreSourceFrm_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
-        ' Sicherungen des Sicherungsordners bei jedem Öffnen neu auflisten
+        ' Sicherungen des Sicherungsordners bei jedem Öffnen neu auflisten; OK erst, wenn eine gewählt ist
         If Not Visible Then Exit Sub
         BackupListBox.Items.Clear()
+        OK_Button.Enabled = False
         If System.IO.Directory.Exists(My.Settings.BackupPath) Then
             For Each f As String In System.IO.Directory.GetFiles(My.Settings.BackupPath, "*.bak")
                 BackupListBox.Items.Add(System.IO.Path.GetFileName(f))

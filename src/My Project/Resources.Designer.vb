@@ -226,48 +226,6 @@ Namespace My.Resources
             End Get
         End Property
 
-        Friend ReadOnly Property ColBrenner_Artikelnummer() As String
-            Get
-                Return ResourceManager.GetString("ColBrenner_Artikelnummer", resourceCulture)
-            End Get
-        End Property
-
-        Friend ReadOnly Property ColBrenner_Hersteller() As String
-            Get
-                Return ResourceManager.GetString("ColBrenner_Hersteller", resourceCulture)
-            End Get
-        End Property
-
-        Friend ReadOnly Property ColBrenner_Herstellungsjahr() As String
-            Get
-                Return ResourceManager.GetString("ColBrenner_Herstellungsjahr", resourceCulture)
-            End Get
-        End Property
-
-        Friend ReadOnly Property ColBrenner_Leistung() As String
-            Get
-                Return ResourceManager.GetString("ColBrenner_Leistung", resourceCulture)
-            End Get
-        End Property
-
-        Friend ReadOnly Property ColBrenner_Leistung_Einheit() As String
-            Get
-                Return ResourceManager.GetString("ColBrenner_Leistung_Einheit", resourceCulture)
-            End Get
-        End Property
-
-        Friend ReadOnly Property ColBrenner_Seriennummer() As String
-            Get
-                Return ResourceManager.GetString("ColBrenner_Seriennummer", resourceCulture)
-            End Get
-        End Property
-
-        Friend ReadOnly Property ColBrenner_Typ() As String
-            Get
-                Return ResourceManager.GetString("ColBrenner_Typ", resourceCulture)
-            End Get
-        End Property
-
         Friend ReadOnly Property ColBrennstoff() As String
             Get
                 Return ResourceManager.GetString("ColBrennstoff", resourceCulture)
@@ -304,45 +262,9 @@ Namespace My.Resources
             End Get
         End Property
 
-        Friend ReadOnly Property ColEndeMessung() As String
-            Get
-                Return ResourceManager.GetString("ColEndeMessung", resourceCulture)
-            End Get
-        End Property
-
         Friend ReadOnly Property ColFlow() As String
             Get
                 Return ResourceManager.GetString("ColFlow", resourceCulture)
-            End Get
-        End Property
-
-        Friend ReadOnly Property ColKessel_Hersteller() As String
-            Get
-                Return ResourceManager.GetString("ColKessel_Hersteller", resourceCulture)
-            End Get
-        End Property
-
-        Friend ReadOnly Property ColKessel_Herstellungsjahr() As String
-            Get
-                Return ResourceManager.GetString("ColKessel_Herstellungsjahr", resourceCulture)
-            End Get
-        End Property
-
-        Friend ReadOnly Property ColKessel_Leistung() As String
-            Get
-                Return ResourceManager.GetString("ColKessel_Leistung", resourceCulture)
-            End Get
-        End Property
-
-        Friend ReadOnly Property ColKessel_Leistung_Einheit() As String
-            Get
-                Return ResourceManager.GetString("ColKessel_Leistung_Einheit", resourceCulture)
-            End Get
-        End Property
-
-        Friend ReadOnly Property ColKessel_Typ() As String
-            Get
-                Return ResourceManager.GetString("ColKessel_Typ", resourceCulture)
             End Get
         End Property
 
@@ -367,12 +289,6 @@ Namespace My.Resources
         Friend ReadOnly Property ColLuftdruck() As String
             Get
                 Return ResourceManager.GetString("ColLuftdruck", resourceCulture)
-            End Get
-        End Property
-
-        Friend ReadOnly Property ColMessgeraet() As String
-            Get
-                Return ResourceManager.GetString("ColMessgeraet", resourceCulture)
             End Get
         End Property
 
@@ -466,21 +382,9 @@ Namespace My.Resources
             End Get
         End Property
 
-        Friend ReadOnly Property ColStartMessung() As String
-            Get
-                Return ResourceManager.GetString("ColStartMessung", resourceCulture)
-            End Get
-        End Property
-
         Friend ReadOnly Property ColStrasse() As String
             Get
                 Return ResourceManager.GetString("ColStrasse", resourceCulture)
-            End Get
-        End Property
-
-        Friend ReadOnly Property ColTechniker() As String
-            Get
-                Return ResourceManager.GetString("ColTechniker", resourceCulture)
             End Get
         End Property
 
@@ -493,12 +397,6 @@ Namespace My.Resources
         Friend ReadOnly Property ColTelefon() As String
             Get
                 Return ResourceManager.GetString("ColTelefon", resourceCulture)
-            End Get
-        End Property
-
-        Friend ReadOnly Property ColTypMessung() As String
-            Get
-                Return ResourceManager.GetString("ColTypMessung", resourceCulture)
             End Get
         End Property
 

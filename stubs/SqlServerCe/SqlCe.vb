@@ -52,10 +52,18 @@ Namespace System.Data.SqlServerCe
         Public Sub Open()
             Sqlite.ConnectionString = "Data Source=" & Database & ";FailIfMissing=True"
             Sqlite.Open()
+            FremdschlüsselPrüfen(Sqlite)
         End Sub
 
         Public Sub Close()
             Sqlite.Close()
+        End Sub
+
+        ' SQLite enforces the schema's foreign keys, as SQL Server Compact does, only on a connection that asks for it.
+        Friend Shared Sub FremdschlüsselPrüfen(con As SqliteConnection)
+            Using c As New SqliteCommand("PRAGMA foreign_keys = ON", con)
+                c.ExecuteNonQuery()
+            End Using
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
@@ -119,7 +127,9 @@ Namespace System.Data.SqlServerCe
             Ausführen("VACUUM")
         End Sub
 
-        ' Only Nothing is passed: rebuilds the file in place from its schema and each row that can still be read.
+        ' Only Nothing is passed: rebuilds the file in place from its schema and each row that can still be read. The damaged
+        ' file is read in rowid order, one statement at a time, and where a page can't be read the reading goes on from the
+        ' first rowid from which it can. A row that breaks a foreign key of the schema is left out, as SQL Server Compact holds none.
         Public Sub Repair(connectionString As String, options As RepairOption)
             Dim objekte As New List(Of String())
             Datei.Open()
@@ -128,45 +138,81 @@ Namespace System.Data.SqlServerCe
                     objekte.Add({r.GetString(0), r.GetString(1), r.GetString(2)})
                 End While
             End Using
-            Datei.Close()
             Dim neu = Datei.Database & ".neu"
             File.Delete(neu)
             Using con As New SqliteConnection("Data Source=" & neu)
                 con.Open()
+                SqlCeConnection.FremdschlüsselPrüfen(con)
                 Dim Befehl = Function(sql As String) New SqliteCommand(sql, con)
                 For Each o In objekte.Where(Function(x) x(0) = "table")
                     Befehl(o(2)).ExecuteNonQuery()
                 Next
-                Dim attach = Befehl("ATTACH DATABASE @datei AS alt")
-                attach.Parameters.AddWithValue("@datei", Datei.Database)
-                attach.ExecuteNonQuery()
                 Befehl("BEGIN").ExecuteNonQuery()
                 For Each o In objekte.Where(Function(x) x(0) = "table")
-                    Dim ids As New HashSet(Of Long)
-                    Try
-                        Using r = Befehl("SELECT rowid FROM alt.[" & o(1) & "] NOT INDEXED").ExecuteReader()
-                            While r.Read()
-                                ids.Add(r.GetInt64(0))
-                            End While
-                        End Using
-                    Catch ex As SqliteException When ex.ErrorCode = SQLiteErrorCode.Corrupt
-                    End Try
-                    Dim kopie = Befehl("INSERT INTO main.[" & o(1) & "] SELECT * FROM alt.[" & o(1) & "] WHERE rowid = @id")
-                    For Each id In ids
-                        kopie.Parameters.Clear()
-                        kopie.Parameters.AddWithValue("@id", id)
-                        Try
-                            kopie.ExecuteNonQuery()
-                        Catch ex As SqliteException When ex.ErrorCode = SQLiteErrorCode.Corrupt
-                        End Try
+                    Dim spalten As New List(Of String)
+                    Using r = Befehl("PRAGMA table_info([" & o(1) & "])").ExecuteReader()
+                        While r.Read()
+                            spalten.Add("[" & r.GetString(1) & "]")
+                        End While
+                    End Using
+                    Dim kopie = Befehl("INSERT INTO [" & o(1) & "] VALUES (" & String.Join(", ", spalten.Select(Function(s, i) "@p" & i)) & ")")
+                    For i = 0 To spalten.Count - 1
+                        kopie.Parameters.Add(New SqliteParameter("@p" & i))
                     Next
+                    ' "+" leaves each value as it is stored, without the conversion that its column's declared type asks for.
+                    Dim Lesen = Function(ab As Decimal, rest As String)
+                                    Dim c As New SqliteCommand("SELECT rowid, +" & String.Join(", +", spalten) & " FROM [" & o(1) & "] WHERE rowid >= @ab ORDER BY rowid" & rest, Datei.Sqlite)
+                                    c.Parameters.AddWithValue("@ab", CLng(ab))
+                                    Return c
+                                End Function
+                    Dim Lesbar = Function(ab As Decimal)
+                                     Try
+                                         Using c = Lesen(ab, " LIMIT 1"), r = c.ExecuteReader()
+                                             r.Read()
+                                         End Using
+                                         Return True
+                                     Catch ex As SqliteException
+                                         Return False
+                                     End Try
+                                 End Function
+                    Dim von As Decimal = Long.MinValue
+                    Do
+                        Try
+                            Using c = Lesen(von, ""), r = c.ExecuteReader()
+                                While r.Read()
+                                    von = r.GetInt64(0) + 1D
+                                    For i = 0 To spalten.Count - 1
+                                        kopie.Parameters(i).Value = r.GetValue(i + 1)
+                                    Next
+                                    Try
+                                        kopie.ExecuteNonQuery()
+                                    Catch ex As SqliteException
+                                    End Try
+                                End While
+                            End Using
+                            Exit Do
+                        Catch ex As SqliteException
+                            ' From von on nothing can be read: the first readable rowid lies between the last two steps.
+                            Dim schritt = 1D
+                            Do Until von + schritt > Long.MaxValue OrElse Lesbar(von + schritt)
+                                schritt *= 2
+                            Loop
+                            If von + schritt > Long.MaxValue Then Exit Do
+                            Dim unten = von + schritt / 2
+                            von += schritt
+                            Do While von - unten > 1
+                                Dim mitte = Math.Floor((unten + von) / 2)
+                                If Lesbar(mitte) Then von = mitte Else unten = mitte
+                            Loop
+                        End Try
+                    Loop
                 Next
                 Befehl("COMMIT").ExecuteNonQuery()
-                Befehl("DETACH DATABASE alt").ExecuteNonQuery()
                 For Each o In objekte.Where(Function(x) x(0) <> "table")
                     Befehl(o(2)).ExecuteNonQuery()
                 Next
             End Using
+            Datei.Close()
             File.Copy(neu, Datei.Database, True)
             File.Delete(neu)
         End Sub

@@ -66,6 +66,7 @@ Public Class DatabaseTests
             e.TableComboBox.SelectedIndex = 1
             e.SelComboBox.SelectedIndex = 1
             e.ModComboBox.SelectedIndex = 1
+            e.IDCheckBox.Checked = True
             e.OK_Button.PerformClick()
         End Sub
         App.Answering(Sub() F.DatenbankToolStripMenuItem.PerformClick(), setzen)
@@ -73,15 +74,17 @@ Public Class DatabaseTests
         Dim ändernUndAbbrechen As Action(Of Form) = Sub(frm)
             Dim e = CType(frm, EinstellungenDBFrm)
             gezeigt = String.Join("|", e.DatabaseTabControl.SelectedIndex, e.SQLTextBox.Text, e.BackupComboBox.SelectedIndex,
-                                  e.ExportSeparatorComboBox.Text, e.TableComboBox.Text, e.SelComboBox.SelectedIndex, e.ModComboBox.SelectedIndex)
+                                  e.ExportSeparatorComboBox.Text, e.TableComboBox.Text, e.SelComboBox.SelectedIndex, e.ModComboBox.SelectedIndex, e.IDCheckBox.Checked)
             e.SQLTextBox.Text = "SELECT 2"
+            e.IDCheckBox.Checked = False
             e.BackupComboBox.SelectedIndex = 0
             e.CANCEL_Button.PerformClick()
         End Sub
         App.Answering(Sub() F.DatenbankToolStripMenuItem.PerformClick(), ändernUndAbbrechen)
-        Assert.Equal("2|SELECT 1|3|TAB|Messorte|1|1", gezeigt)
-        Assert.Equal("2|SELECT 1|3|TAB|Messorte|1|1", App.UI(Function() String.Join("|", My.Settings.DatabaseTabControlIndex, My.Settings.SQLCommand,
-            My.Settings.AutoBackupIndex, My.Settings.CSVSeparator, My.Settings.CSVTablename, My.Settings.CSVSelIndex, My.Settings.CSVModIndex)))
+        Assert.Equal("2|SELECT 1|3|TAB|Messorte|1|1|True", gezeigt)
+        Assert.Equal("2|SELECT 1|3|TAB|Messorte|1|1|True|True", App.UI(Function() String.Join("|", My.Settings.DatabaseTabControlIndex, My.Settings.SQLCommand,
+            My.Settings.AutoBackupIndex, My.Settings.CSVSeparator, My.Settings.CSVTablename, My.Settings.CSVSelIndex, My.Settings.CSVModIndex, My.Settings.ShowDBID,
+            F.MessdatenDataGridView.Columns("KUNDENIDDataGridViewTextBoxColumn").Visible)))
     End Sub
 
     <Fact>
@@ -110,6 +113,8 @@ Public Class DatabaseTests
         Assert.StartsWith(My.Resources.DatabaseRestoredFrom, texte(1))
         Assert.Single(App.UI(Function() F.DAS5DatabaseDataSet.Kunden.Select("Kundennummer = 'BAK-1'")))
         Assert.Equal(zeilen, App.UI(Function() F.DAS5DatabaseDataSet.Messdaten.Rows.Count))
+        App.Answering(Sub() D.RestoreButton.PerformClick(), "Cancel")
+        Assert.False(App.UI(Function() My.MyProject.Forms.RestoreSourceFrm.OK_Button.Enabled))
     End Sub
 
     <Fact>
@@ -162,16 +167,25 @@ Public Class DatabaseTests
 
     <Fact>
     Public Sub CsvImportAppendsAndOverwritesAfterAsking()
+        App.Answering(Sub() F.EnglishToolStripMenuItem.PerformClick(), "Yes")
         Kunde("IMP-0")
-        Dim datei = Path.Combine(Dir, "import.csv")
+        Dim datei = Path.Combine(Dir, "import.CSV")
         File.WriteAllLines(datei, {"Kundennummer;Anrede;Name", "IMP-1;Herr;Eins", "IMP-2;Frau;Zwei"}, System.Text.Encoding.Default)
         Öffnen(1)
         App.UI(Sub()
                    D.TableComboBox.SelectedItem = "Kunden"
                    D.ExportSeparatorComboBox.SelectedIndex = 1
                    D.ModComboBox.SelectedIndex = 1
+                   D.OpenFileDialog.InitialDirectory = Dir
                End Sub)
         Dim vorher = App.UI(Function() F.KundenDataGridView.RowCount)
+        Dim gelistet As ListViewItem = Nothing
+        Dim schauen As Action(Of Form) = Sub(frm)
+            gelistet = App.All(frm).OfType(Of ListView)().Single().FindItemWithText("import.CSV")
+            frm.DialogResult = DialogResult.Cancel
+        End Sub
+        App.Answering(Sub() D.ImportCSVButton.PerformClick(), schauen)
+        Assert.NotNull(gelistet)
         App.Answering(Sub() D.ImportCSVButton.PerformClick(), datei, "OK")
         Assert.Equal(vorher + 2, App.UI(Function() F.KundenDataGridView.RowCount))
         Assert.Equal("Zwei", App.UI(Function() F.DAS5DatabaseDataSet.Kunden.Select("Kundennummer = 'IMP-2'")(0)("Name")))
@@ -181,6 +195,9 @@ Public Class DatabaseTests
         Assert.Equal(vorher + 2, App.UI(Function() F.KundenDataGridView.RowCount))
         App.Answering(Sub() D.ImportCSVButton.PerformClick(), datei, "OK", "OK")
         Assert.Equal({"IMP-1", "IMP-2"}, App.UI(Function() F.KundenDataGridView.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)).ToArray()))
+        App.Answering(Sub() F.DeutschToolStripMenuItem.PerformClick(), "Yes")
+        ' The rebuilt window binds a grid on a hidden tab only once it is shown
+        App.UI(Sub() Array.ForEach(Of Control)({F.MessdatenDataGridView, F.MessungenDataGridView, F.MessorteDataGridView, F.KundenDataGridView}, AddressOf App.Zeige))
     End Sub
 
     <Fact>
@@ -194,12 +211,15 @@ Public Class DatabaseTests
         Sql("INSERT INTO Kunden (Kundennummer) VALUES ('SQL-1'), ('SQL-2')")
         Assert.EndsWith("Rows affected by SQL Command 2", Meldungen())
         Sql("INSERT INTO Messorte (KUNDENID, Messortname) VALUES (1, 'Keller')")
+        App.UI(Sub() App.Klick(D.DeleteKundenButton))
+        Assert.EndsWith("FOREIGN KEY constraint failed", Meldungen())
         Sql("UPDATE Kunden SET Nichts = 1")
         Assert.EndsWith("no such column: Nichts", Meldungen())
         Klick(D.DBDisconnectButton)
         Assert.Contains("DISCONNECT Closed", Meldungen())
         Assert.Equal({"SQL-1", "SQL-2"}, App.UI(Function() F.DAS5DatabaseDataSet.Kunden.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Kundennummer"))).ToArray()))
         Assert.Equal("Keller", App.UI(Function() F.DAS5DatabaseDataSet.Messorte.Rows(0)("Messortname")))
+        Assert.Equal(False, App.UI(Function() F.DAS5DatabaseDataSet.Messorte.Rows(0)("Wieeigentümer")))
 
         Klick(D.DBConnectButton)
         For Each b In {D.DeleteMessdatenButton, D.DeleteMessungenButton, D.DeleteMessorteButton, D.DeleteKundenButton}
@@ -236,18 +256,23 @@ Public Class DatabaseTests
         Klick(D.RepairButton)
         Assert.EndsWith("Database status ok. Nothing to repair.", Meldungen())
 
-        ' Damage a page in the middle of the Kunden rows
-        Using s = File.OpenWrite(Db)
-            s.Position = s.Length \ 2 + 100
-            s.Write(Enumerable.Repeat(CByte(&HFF), 3000).ToArray(), 0, 3000)
-        End Using
-        Assert.Equal({"OK"}, App.Answering(Sub() D.RepairAndCompactButton.PerformClick(), "OK").Select(Function(t) If(t.Contains("komprimiert und repariert"), "OK", t)))
-        Assert.Contains("Database is corrupted. Repairing..." & vbCrLf & "Repairing finished" & vbCrLf & "Start compacting..." & vbCrLf & "Compacting finished.", Meldungen())
-        Dim gerettet = App.UI(Function() F.DAS5DatabaseDataSet.Kunden.Rows.Count)
-        Assert.InRange(gerettet, 900, 999)
-        Klick(D.DBConnectButton)
-        Klick(D.RepairButton)
-        Assert.EndsWith("Database status ok. Nothing to repair.", Meldungen())
+        ' One page in the middle of the Kunden rows overwritten with zeros, then with random bytes
+        Dim zufall(4095) As Byte
+        Call New Random(1).NextBytes(zufall)
+        For Each seite In {New Byte(4095) {}, zufall}
+            App.UI(Sub() D.MeldungTextBox.Clear())
+            Using s = File.OpenWrite(Db)
+                s.Position = (s.Length \ 8192) * 4096
+                s.Write(seite, 0, 4096)
+            End Using
+            Assert.Equal({"OK"}, App.Answering(Sub() D.RepairAndCompactButton.PerformClick(), "OK").Select(Function(t) If(t.Contains("komprimiert und repariert"), "OK", t)))
+            Assert.Contains("Database is corrupted. Repairing..." & vbCrLf & "Repairing finished" & vbCrLf & "Start compacting..." & vbCrLf & "Compacting finished.", Meldungen())
+            Assert.InRange(App.UI(Function() F.DAS5DatabaseDataSet.Kunden.Rows.Count), 900, 999)
+            Assert.False(File.Exists(Db & ".neu"))
+            App.UI(Sub() App.Klick(D.DBConnectButton))
+            App.UI(Sub() App.Klick(D.RepairButton))
+            Assert.EndsWith("Database status ok. Nothing to repair.", Meldungen())
+        Next
     End Sub
 
     <Fact>
