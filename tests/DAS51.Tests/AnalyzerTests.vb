@@ -32,19 +32,8 @@ Public Class AnalyzerTests
     End Function
 
     Private Function StartAnalyzer(port As Integer) As Integer
-        Start("mono", """" & Path.Combine(Path.GetDirectoryName(GetType(AnalyzerTests).Assembly.Location), "J2KNAnalyzer.exe") & """ """ & Readings & """ " & port)
-        App.WaitFor(Function() Listens(port), 20)
+        Processes.Add(App.Analyzer(Readings, port))
         Return port
-    End Function
-
-    Private Shared Function Listens(port As Integer) As Boolean
-        Try
-            Using c As New TcpClient("127.0.0.1", port)
-                Return True
-            End Using
-        Catch ex As SocketException
-            Return False
-        End Try
     End Function
 
     Private Shared Function FreePort() As Integer
@@ -54,26 +43,10 @@ Public Class AnalyzerTests
         l.Stop()
     End Function
 
-    ' Connects over TCP on the Online tab, as a user does, to the stand-in on the port that the code names.
     Private Sub ConnectTcp()
         StartAnalyzer(4000)
-        App.UI(Sub()
-                   F.chkNetworkConnection.Checked = True
-                   F.txtIpAddress.Text = "127.0.0.1"
-                   Klick(F.btnVerbinden)
-               End Sub)
+        App.Verbinde()
         App.WaitFor(Function() F.Protocol.IsOpen AndAlso F.OnlineDataGrid.RowCount > 20)
-    End Sub
-
-    ' Disconnecting ends in the message Disconnected, answered here.
-    Private Sub Disconnect()
-        App.Answering(Sub()
-                          Klick(F.btnVerbinden)
-                          Dim deadline = Date.Now.AddSeconds(20)
-                          Do Until F.ToolStripStatusLabel1.Text = Res.Disconnected OrElse Date.Now > deadline
-                              Application.DoEvents()
-                          Loop
-                      End Sub, "OK")
     End Sub
 
     Private Shared Function T(name As String) As String
@@ -100,11 +73,11 @@ Public Class AnalyzerTests
         WriteReadings("18.5", "SN=4711")
         App.WaitFor(Function() CStr(F.OnlineDataGrid("ValueValue", 0).Value) = "18.5")
 
-        Disconnect()
+        Trenne()
         Assert.False(App.UI(Function() F.Protocol.IsOpen))
         Assert.Equal(T("Connect"), App.UI(Function() F.btnVerbinden.Text))
         Assert.True(App.UI(Function() F.chkNetworkConnection.Enabled))
-        App.UI(Sub() Klick(F.btnClear))
+        Klick(F.btnClear)
         Assert.Equal(0, App.UI(Function() F.OnlineDataGrid.RowCount))
     End Sub
 
@@ -123,7 +96,7 @@ Public Class AnalyzerTests
         Assert.Equal(T("ConnectedOn") & tty & T("WithString") & "9600" & T("Baud"), App.UI(Function() F.ToolStripStatusLabel1.Text))
         Assert.Equal(T("SerialNumberString") & "4711", App.UI(Function() F.lblSetup.Text))
         Assert.Equal("20.9", Cell(0, "ValueValue"))
-        Disconnect()
+        Trenne()
     End Sub
 
     <Fact>
@@ -173,7 +146,7 @@ Public Class AnalyzerTests
         Assert.Contains(Enumerable.Range(0, tile.Width).SelectMany(Function(x) Enumerable.Range(0, tile.Height).Select(Function(y) tile.GetPixel(x, y))),
                         Function(c) c.R > 200 AndAlso c.G < 50 AndAlso c.B < 50)
 
-        App.UI(Sub() Klick(F.btnBreak))
+        Klick(F.btnBreak)
         Threading.Thread.Sleep(500)
         Dim count = App.UI(Function() F.OnlineChart.Series(0).Points.Count)
         Threading.Thread.Sleep(500)
@@ -183,7 +156,7 @@ Public Class AnalyzerTests
         Assert.Equal({T("ClearOnlinedisplayQuestion")}, App.Answering(Sub() Klick(F.btnBreak), "OK"))
         Assert.True(App.UI(Function() F.OnlineChart.Series(0).Points.Count) < count)
         App.WaitFor(Function() F.OnlineChart.Series(0).Points.Count >= 2)
-        Disconnect()
+        Trenne()
     End Sub
 
     <Fact>
@@ -210,7 +183,7 @@ Public Class AnalyzerTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Try
-            If App.UI(Function() F.Protocol.IsOpen) Then Disconnect()
+            If App.UI(Function() F.Protocol.IsOpen) Then Trenne()
         Finally
             For Each p In Processes
                 If Not p.HasExited Then p.Kill()

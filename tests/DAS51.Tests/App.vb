@@ -186,10 +186,49 @@ Friend Module App
         Loop
     End Sub
 
-    ''' <summary>Clicks the button with its tab pages shown.</summary>
+    ''' <summary>Clicks the button with its tab pages shown, on the UI thread.</summary>
     Sub Klick(b As Button)
-        Zeige(b)
-        b.PerformClick()
+        UI(Sub()
+               Zeige(b)
+               b.PerformClick()
+           End Sub)
+    End Sub
+
+    ''' <summary>Starts the analyzer stand-in (stubs/J2KNAnalyzer) on the readings file and waits until it listens.</summary>
+    Function Analyzer(readings As String, Optional port As Integer = 4000) As Process
+        Dim p = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "J2KNAnalyzer.exe") & """ """ & readings & """ " & port) With {.UseShellExecute = False})
+        WaitFor(Function()
+                    Try
+                        Using c As New Net.Sockets.TcpClient("127.0.0.1", port)
+                        End Using
+                        Return True
+                    Catch ex As Net.Sockets.SocketException
+                        Return False
+                    End Try
+                End Function)
+        Return p
+    End Function
+
+    ''' <summary>Connects to the analyzer at 127.0.0.1 over TCP on the Online tab, as a user does.</summary>
+    Sub Verbinde()
+        Dim f = Main()
+        UI(Sub()
+               f.chkNetworkConnection.Checked = True
+               f.txtIpAddress.Text = "127.0.0.1"
+           End Sub)
+        Klick(f.btnVerbinden)
+    End Sub
+
+    ''' <summary>Disconnects on the Online tab, answering the message Disconnected that ends it.</summary>
+    Sub Trenne()
+        Dim f = Main()
+        Answering(Sub()
+                      Klick(f.btnVerbinden)
+                      Dim deadline = Date.Now.AddSeconds(20)
+                      Do Until f.ToolStripStatusLabel1.Text = DAS51.My.Resources.Disconnected OrElse Date.Now > deadline
+                          Application.DoEvents()
+                      Loop
+                  End Sub, "OK")
     End Sub
 
     ''' <summary>Adds a row to the table, with the values given as column name and value pairs.</summary>

@@ -195,7 +195,7 @@ Public Class DatabaseTests
     <Fact>
     Public Sub SqlConnectCommandsDeleteAndDisconnectRefillsTheMainWindow()
         Öffnen(2)
-        App.UI(Sub() Klick(D.DBConnectButton))
+        Klick(D.DBConnectButton)
         Assert.Contains("CONNECT Open", Meldungen())
         Assert.Contains("Version 3.", Meldungen())
         Assert.Contains("Database name " & Db, Meldungen())
@@ -203,22 +203,22 @@ Public Class DatabaseTests
         Sql("INSERT INTO Kunden (Kundennummer) VALUES ('SQL-1'), ('SQL-2')")
         Assert.EndsWith("Rows affected by SQL Command 2", Meldungen())
         Sql("INSERT INTO Messorte (KUNDENID, Messortname) VALUES (1, 'Keller')")
-        App.UI(Sub() Klick(D.DeleteKundenButton))
+        Klick(D.DeleteKundenButton)
         Assert.EndsWith("FOREIGN KEY constraint failed", Meldungen())
         Sql("UPDATE Kunden SET Nichts = 1")
         Assert.EndsWith("no such column: Nichts", Meldungen())
-        App.UI(Sub() Klick(D.DBDisconnectButton))
+        Klick(D.DBDisconnectButton)
         Assert.Contains("DISCONNECT Closed", Meldungen())
         Assert.Equal({"SQL-1", "SQL-2"}, App.UI(Function() F.DAS5DatabaseDataSet.Kunden.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Kundennummer"))).ToArray()))
         Assert.Equal("Keller", App.UI(Function() F.DAS5DatabaseDataSet.Messorte.Rows(0)("Messortname")))
         Assert.Equal(False, App.UI(Function() F.DAS5DatabaseDataSet.Messorte.Rows(0)("Wieeigentümer")))
 
-        App.UI(Sub() Klick(D.DBConnectButton))
+        Klick(D.DBConnectButton)
         For Each b In {D.DeleteMessdatenButton, D.DeleteMessungenButton, D.DeleteMessorteButton, D.DeleteKundenButton}
-            App.UI(Sub() Klick(b))
+            Klick(b)
         Next
         Assert.EndsWith("0" & vbCrLf & "Rows affected by SQL Command 0" & vbCrLf & "Rows affected by SQL Command 1" & vbCrLf & "Rows affected by SQL Command 2", Meldungen())
-        App.UI(Sub() Klick(D.DBDisconnectButton))
+        Klick(D.DBDisconnectButton)
         Assert.Equal(0, App.UI(Function() F.DAS5DatabaseDataSet.Kunden.Rows.Count))
     End Sub
 
@@ -226,7 +226,7 @@ Public Class DatabaseTests
     Public Sub SqlConnectToAMissingDatabaseFails()
         File.Delete(Db)
         Öffnen(2)
-        App.UI(Sub() Klick(D.DBConnectButton))
+        Klick(D.DBConnectButton)
         Assert.Contains("Fehler beim Öffnen der DB" & vbCrLf & "CONNECT Closed", Meldungen())
         Assert.Contains("Database name " & Db, Meldungen())
         Sql("DELETE FROM Kunden")
@@ -237,15 +237,15 @@ Public Class DatabaseTests
     <Fact>
     Public Sub CompactShrinkAndRepairWorkOnTheFile()
         Öffnen(2)
-        App.UI(Sub() Klick(D.DBConnectButton))
+        Klick(D.DBConnectButton)
         Sql("INSERT INTO Kunden (Name) WITH RECURSIVE n(i) AS (SELECT 1 UNION ALL SELECT i + 1 FROM n WHERE i < 3000) SELECT printf('%.200c', 'x') FROM n")
         Sql("DELETE FROM Kunden WHERE KUNDENID > 1000")
         Dim größe = New FileInfo(Db).Length
-        App.UI(Sub() Klick(D.ShrinkButton))
+        Klick(D.ShrinkButton)
         Assert.True(New FileInfo(Db).Length < größe / 2)
-        App.UI(Sub() Klick(D.CompactButton))
+        Klick(D.CompactButton)
         Assert.EndsWith("Start shrinking..." & vbCrLf & "Shrinking finished." & vbCrLf & "Start compacting..." & vbCrLf & "Compacting finished.", Meldungen())
-        App.UI(Sub() Klick(D.RepairButton))
+        Klick(D.RepairButton)
         Assert.EndsWith("Database status ok. Nothing to repair.", Meldungen())
 
         ' One page in the middle of the Kunden rows overwritten with zeros, then with random bytes
@@ -261,8 +261,8 @@ Public Class DatabaseTests
             Assert.Contains("Database is corrupted. Repairing..." & vbCrLf & "Repairing finished" & vbCrLf & "Start compacting..." & vbCrLf & "Compacting finished.", Meldungen())
             Assert.InRange(App.UI(Function() F.DAS5DatabaseDataSet.Kunden.Rows.Count), 900, 999)
             Assert.False(File.Exists(Db & ".neu"))
-            App.UI(Sub() Klick(D.DBConnectButton))
-            App.UI(Sub() Klick(D.RepairButton))
+            Klick(D.DBConnectButton)
+            Klick(D.RepairButton)
             Assert.EndsWith("Database status ok. Nothing to repair.", Meldungen())
         Next
     End Sub
@@ -270,13 +270,13 @@ Public Class DatabaseTests
     <Fact>
     Public Sub StructureAndPathButtonsNameTablesAndFolder()
         Öffnen(2)
-        App.UI(Sub() Klick(D.ExportDBStruct))
+        Klick(D.ExportDBStruct)
         For Each t In {"Kunden", "Messorte", "Messungen", "Messdaten"}
             Assert.Contains("Structure : " & t & vbCrLf, Meldungen())
         Next
         Assert.Contains("KUNDENID" & vbTab & "System.Int32", Meldungen())
         Assert.Contains("DatumUhrzeit" & vbTab & "System.DateTime", Meldungen())
-        App.UI(Sub() Klick(D.DBPathButton))
+        Klick(D.DBPathButton)
         Assert.EndsWith(vbCrLf & Application.LocalUserAppDataPath, Meldungen())
     End Sub
 

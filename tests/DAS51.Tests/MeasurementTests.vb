@@ -88,26 +88,14 @@ Public Class MeasurementTests
         KundeMitMessort()
         Dim werte = Path.Combine(Dir, "werte.txt")
         File.WriteAllLines(werte, {"03=7.5", "SN=4711"})
-        Using analyzer = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "J2KNAnalyzer.exe") & """ """ & werte & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Using analyzer = App.Analyzer(werte)
             Try
-                Assert.StartsWith("J2KN stand-in listening", analyzer.StandardOutput.ReadLine())
-                App.UI(Sub()
-                           GlobalModule.MessgeraetName = ""
-                           F.MainTabControl.SelectedTab = F.OnlineTabpage
-                           F.chkNetworkConnection.Checked = True
-                           F.txtIpAddress.Text = "127.0.0.1"
-                           F.btnVerbinden.PerformClick()
-                       End Sub)
+                App.UI(Sub() GlobalModule.MessgeraetName = "")
+                App.Verbinde()
                 App.WaitFor(Function() F.HM_O2_Value = "7.5")
                 Dim d = Dialog()
                 App.UI(Sub() d.PunktOnlineDataAddButton.PerformClick())
-                App.Answering(Sub()
-                                  F.MainTabControl.SelectedTab = F.OnlineTabpage
-                                  F.btnVerbinden.PerformClick()
-                                  Do Until F.ToolStripStatusLabel1.Text = Res.Disconnected
-                                      Application.DoEvents()
-                                  Loop
-                              End Sub, "OK")
+                App.Trenne()
             Finally
                 analyzer.Kill()
             End Try

@@ -132,22 +132,9 @@ Public Class ReportTests
         Dim werte = Path.Combine(Dir, "readings.txt")
         File.WriteAllLines(werte, {"03=6", "C3=3.0", "C4=0", "SN=4711"}.Concat(
             {"04", "21", "05", "28", "06", "29", "4E", "07", "2A", "2F", "4F", "30", "50", "08", "0B", "0A", "4D", "0F", "0D", "3D", "0E", "4C", "09", "2E", "0C", "24", "27", "49", "4A"}.Select(Function(c, i) c & "=" & (i + 11))))
-        Dim analyzer = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "J2KNAnalyzer.exe") & """ """ & werte & """") With {.UseShellExecute = False})
+        Dim analyzer = App.Analyzer(werte)
         Try
-            App.WaitFor(Function()
-                            Try
-                                Using c As New Net.Sockets.TcpClient("127.0.0.1", 4000)
-                                End Using
-                                Return True
-                            Catch ex As Net.Sockets.SocketException
-                                Return False
-                            End Try
-                        End Function)
-            App.UI(Sub()
-                       F.chkNetworkConnection.Checked = True
-                       F.txtIpAddress.Text = "127.0.0.1"
-                       Klick(F.btnVerbinden)
-                   End Sub)
+            App.Verbinde()
             App.WaitFor(Function() F.OnlineDataGrid.RowCount > 24 AndAlso F.OnlineChart.Titles.Count > 0)
             Dim pdf = Export(F.ButtonOnlinePdfExport, "pdf")
             Assert.Equal("Report1", Bericht(pdf))
@@ -159,14 +146,7 @@ Public Class ReportTests
                 Assert.Contains("Parameter txtValue" & wert, punkt)
             Next
         Finally
-            If App.UI(Function() F.Protocol.IsOpen) Then
-                App.Answering(Sub()
-                                  Klick(F.btnVerbinden)
-                                  Do Until F.ToolStripStatusLabel1.Text = My.Resources.Disconnected
-                                      Application.DoEvents()
-                                  Loop
-                              End Sub, "OK")
-            End If
+            If App.UI(Function() F.Protocol.IsOpen) Then App.Trenne()
             analyzer.Kill()
             analyzer.WaitForExit()
         End Try
