@@ -7,7 +7,7 @@ Imports Res = DAS51.My.Resources
 Public Class AnalyzerTests
     Implements IDisposable
 
-    Private ReadOnly Dir As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+    Private ReadOnly Dir As String = App.NeuerOrdner()
     Private ReadOnly Readings As String = Path.Combine(Dir, "readings.txt")
     Private ReadOnly Processes As New List(Of Process)
     Private ReadOnly F As MainFrm = App.Main()

@@ -231,6 +231,11 @@ Friend Module App
                   End Sub, "OK")
     End Sub
 
+    ''' <summary>A new empty folder of the test's own.</summary>
+    Function NeuerOrdner() As String
+        Return Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+    End Function
+
     ''' <summary>Adds a row to the table, with the values given as column name and value pairs.</summary>
     Function Zeile(t As DataTable, ParamArray werte As Object()) As DataRow
         Dim r = t.NewRow()

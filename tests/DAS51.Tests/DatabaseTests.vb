@@ -4,7 +4,7 @@ Imports DAS51
 Public Class DatabaseTests
     Implements IDisposable
 
-    Private ReadOnly Dir As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+    Private ReadOnly Dir As String = App.NeuerOrdner()
     Private ReadOnly Db As String = Path.Combine(Dir, "DAS5Database.sdf")
     Private ReadOnly F As MainFrm = App.Main()
     Private D As EinstellungenDBFrm

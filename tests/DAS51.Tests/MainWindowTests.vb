@@ -7,7 +7,7 @@ Imports Res = DAS51.My.Resources.Resources
 Public Class MainWindowTests
     Implements IDisposable
 
-    Private ReadOnly Dir As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+    Private ReadOnly Dir As String = App.NeuerOrdner()
     Private F As MainFrm
 
     ' Customer 1001 with sites A-17 (two measurements: one data row in unit 1 normalised to 3 %, two in ppm)

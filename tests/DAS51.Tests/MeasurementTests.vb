@@ -6,7 +6,7 @@ Public Class MeasurementTests
     Implements IDisposable
 
     Private ReadOnly F As MainFrm = App.Main()
-    Private ReadOnly Dir As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+    Private ReadOnly Dir As String = App.NeuerOrdner()
     Private ReadOnly Nr As String = "M" & Path.GetRandomFileName().Substring(0, 6)
     Private Const Karte As String = "/J2KDV.TXT"
 

@@ -6,7 +6,7 @@ Imports DAS51
 Public Class ReportTests
     Implements IDisposable
 
-    Private ReadOnly Dir As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+    Private ReadOnly Dir As String = App.NeuerOrdner()
     Private ReadOnly F As MainFrm = App.Main()
     Private ReadOnly Ds As DataSet = F.DAS5DatabaseDataSet
     Private Kunde, Messort As DataRow
