@@ -154,6 +154,12 @@ Partial Public Class MainFrm
         For Each Eingabe In New Control() {AnsprechpartnerTextBox1, StrasseTextBox1, PLZTextBox1, OrtTextBox1, TelefonTextBox1, TelefaxTextBox1, EmailTextBox1, MobiltelefonTextBox1}
             Eingabe.Enabled = Messort IsNot Nothing AndAlso Not True.Equals(Messort("Wieeigentümer"))
         Next
+        ' Mono's bindings keep the last site's values when the list becomes empty, where .NET's show nothing.
+        If Messort Is Nothing Then
+            For Each Bindung As Binding In BindingContext(MessorteBindingSource).Bindings
+                If TypeOf Bindung.Control Is CheckBox Then CType(Bindung.Control, CheckBox).Checked = False Else Bindung.Control.Text = ""
+            Next
+        End If
     End Sub
 
     Private Sub WieeigentümerCheckBox_Click(sender As Object, e As EventArgs) Handles WieeigentümerCheckBox.Click
@@ -170,6 +176,17 @@ Partial Public Class MainFrm
     ' The chained sources follow the customer after KundenBindingSource_CurrentChanged has run.
     Private Sub Infofelder_CurrentChanged(sender As Object, e As EventArgs) Handles MessorteBindingSource.CurrentChanged, MessungenBindingSource.CurrentChanged
         UpdateInfofelder()
+    End Sub
+
+    ''' <summary>
+    ''' A click on a navigator's button writes what was typed into the focused detail field to its record before the
+    ''' button moves, adds or deletes: Mono's BindingNavigator does not validate the active control first, as .NET's does.
+    ''' </summary>
+    Private Sub Navigator_ItemClicked(sender As Object, e As ToolStripItemClickedEventArgs) Handles KundenBindingNavigator.ItemClicked, MessorteBindingNavigator.ItemClicked, MessungenBindingNavigator.ItemClicked
+        If ActiveControl Is Nothing Then Exit Sub
+        For Each Bindung As Binding In ActiveControl.DataBindings
+            Bindung.WriteValue()
+        Next
     End Sub
 
     Private Sub KundenBindingNavigatorOwnDeleteItem_Click(sender As Object, e As EventArgs) Handles KundenBindingNavigatorOwnDeleteItem.Click

@@ -156,6 +156,41 @@ Public Class MainWindowTests
         Assert.Empty(App.UI(Function() F.DAS5DatabaseDataSet.Messorte.Select("KUNDENID = 2")))
     End Sub
 
+    ' Clicks the navigator's button with the mouse, as a user does (PerformClick bypasses the navigator).
+    Private Shared Sub Maus(knopf As ToolStripItem)
+        Dim mitte = New MouseEventArgs(MouseButtons.Left, 1, knopf.Bounds.X + knopf.Bounds.Width \ 2, knopf.Bounds.Y + knopf.Bounds.Height \ 2, 0)
+        For Each ereignis In {"OnMouseMove", "OnMouseDown", "OnMouseUp"}
+            GetType(ToolStrip).GetMethod(ereignis, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(knopf.Owner, {mitte})
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub DetailEditReachesItsRecordBeforeANavigatorButtonActs()
+        App.UI(Sub()
+                   Zeige(F.StrasseTextBox1)
+                   F.MessorteBindingSource.Position = 1
+                   F.StrasseTextBox1.Focus()
+                   F.StrasseTextBox1.Text = "Hofweg 9"
+                   Maus(F.ToolStripButton1)
+                   Zeige(F.TelefonTextBox)
+                   F.TelefonTextBox.Focus()
+                   F.TelefonTextBox.Text = "040-555"
+                   Maus(F.BindingNavigatorMoveNextItem)
+               End Sub)
+        Assert.Equal({"040-555", "Hofweg 9", "1002"}, App.UI(Function() {F.DAS5DatabaseDataSet.Kunden.Rows(0)("Telefon"), F.DAS5DatabaseDataSet.Messorte.Rows(1)("Strasse"), F.KundenBindingSource.Current("Kundennummer")}))
+    End Sub
+
+    <Fact>
+    Public Sub SiteDetailsShowNothingWhileTheCustomerHasNoSite()
+        App.UI(Sub()
+                   Zeige(F.WieeigentümerCheckBox)
+                   F.KundenBindingSource.Position = 1
+               End Sub)
+        Assert.Equal({"", "False"}, App.UI(Function() {F.AnlagennummerTextBox.Text, F.WieeigentümerCheckBox.Checked.ToString()}))
+        App.UI(Sub() F.KundenBindingSource.Position = 0)
+        Assert.Equal({"A-17", "True"}, App.UI(Function() {F.AnlagennummerTextBox.Text, F.WieeigentümerCheckBox.Checked.ToString()}))
+    End Sub
+
     <Fact>
     Public Sub MeasurementsAndDataRowsFollowTheSelection()
         App.UI(Sub() F.MessungenBindingSource.Position = 0)
