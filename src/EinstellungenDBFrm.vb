@@ -383,8 +383,7 @@ Public Class EinstellungenDBFrm
                 ' Drops the trailing separator, e.g. "Name;Ort;" becomes "Name;Ort".
                 If zeile.EndsWith(csvChar) Then zeile = zeile.Remove(zeile.Length - 1)
                 sw.Write(zeile)
-                ' Holds the visible header names; their count limits the columns written in
-                ' TABELLE mode.
+                ' Holds the visible header names.
                 Dim schluessel As String() = zeile.Split(csvChar)
 
                 sw.Write(sw.NewLine)
@@ -415,10 +414,8 @@ Public Class EinstellungenDBFrm
                     Case ExportModus.TABELLE
                         For Each row In dg.Rows
                             zeile = ""
-                            ' Only the first schluessel.Count grid columns are looked at, one per
-                            ' visible header; with 3 visible headers, columns 0 to 2 are checked
-                            ' and hidden ones among them are skipped.
-                            For i = 0 To schluessel.Count - 1
+                            ' Every visible grid column is written, one field per header.
+                            For i = 0 To dg.Columns.Count - 1
                                 If dg.Columns(i) IsNot Nothing Then
                                     If dg.Columns(i).Visible = True Then
                                         zeile = zeile + row.Cells(i).Value.ToString() + csvChar
@@ -485,10 +482,11 @@ Public Class EinstellungenDBFrm
 
         End If
 
+        Dim sr As System.IO.StreamReader = Nothing
         Try
             Dim myZeile As String
             ' stream aufbauen
-            Dim sr As New System.IO.StreamReader(ImportFile, System.Text.Encoding.Default)
+            sr = New System.IO.StreamReader(ImportFile, System.Text.Encoding.Default)
             'Datagrid leeren
             If ImportMode = ImportModus.OVERWRITE Then
                 dg.SelectAll()
@@ -533,6 +531,8 @@ Public Class EinstellungenDBFrm
         Catch ex As Exception
             MsgBox("Error building datatable: " & ex.Message)
             ok = False
+        Finally
+            If sr IsNot Nothing Then sr.Close()
 
         End Try
 
@@ -557,7 +557,7 @@ Public Class EinstellungenDBFrm
         Dim sDateiname As String
 
         ' Dateinamen aufbauen
-        sDateiname = BackupPathTextBox.Text + "\" + Format(Date.Now, "yyyyddMMhhmm") + ".bak"
+        sDateiname = BackupPathTextBox.Text + "\" + Format(Date.Now, "yyyyddMMHHmm") + ".bak"
 
         DBCONNECT()
 
@@ -580,12 +580,11 @@ Public Class EinstellungenDBFrm
 
         ' settings laden
         BackupPathTextBox.Text = My.Settings.BackupPath
-        ' The name pattern is year, day, month, 12-hour hour, minute, so 14:05 and 02:05 on the
-        ' same day both end in 0205.bak.
+        ' The name pattern is year, day, month, 24-hour hour, minute, e.g. 14:05 ends in 1405.bak.
         Dim sDateiname As String
 
         ' Dateinamen aufbauen
-        sDateiname = BackupPathTextBox.Text + "\" + Format(Date.Now, "yyyyddMMhhmm") + ".bak"
+        sDateiname = BackupPathTextBox.Text + "\" + Format(Date.Now, "yyyyddMMHHmm") + ".bak"
 
         success = False
         ' Exceptions are swallowed here; only the error box below reports a failed write.
@@ -594,14 +593,15 @@ Public Class EinstellungenDBFrm
 
             ' CreateText overwrites an existing file, so a second backup under the same name
             ' replaces the first.
-            Dim sw As System.IO.StreamWriter = System.IO.File.CreateText(sDateiname)
+            Using sw As System.IO.StreamWriter = System.IO.File.CreateText(sDateiname)
 
 
-            ' GetXml writes the data without a schema, so restoring relies on the tables and
-            ' columns already defined in the data set.
-            sw.Write(MainFrm.DAS5DatabaseDataSet.GetXml())
-            sw.Flush()
-            sw.Close()
+                ' GetXml writes the data without a schema, so restoring relies on the tables and
+                ' columns already defined in the data set.
+                sw.Write(MainFrm.DAS5DatabaseDataSet.GetXml())
+                sw.Flush()
+                sw.Close()
+            End Using
 
             success = True
         Catch ex As Exception

@@ -90,7 +90,7 @@ Public Class KundenZumGerätFrm
                             Name = Name.Replace(",", ";")
                             Messort = Messort.Replace(",", ";")
                             Kundennummer = Kundennummer.Replace(",", ";")
-                            Messungenname = MName & " " & n.ToString
+                            Messungenname = Name & " " & n.ToString
 
                             ' 36 leading commas put the measurement name in field 37, site in 38
                             ' and customer number in 39, e.g. ",,,…,Messung 1,A1,K100". Commas are

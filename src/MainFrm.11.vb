@@ -20,112 +20,116 @@ Partial Public Class MainFrm
         Dim Parameter(50) As ReportParameter
         Dim bytes As Byte()
         SekundenTimer.Enabled = False
+        Try
 
-        PrepareExportOnlineMessung(Parameter)
+            PrepareExportOnlineMessung(Parameter)
 
-        Dim saveDlg As New SaveFileDialog()
-        saveDlg.AddExtension = True
-        Dim contMessungVerlauf As Boolean = False
-        For Each row In MessungenDataGridView.SelectedRows
-            If row.Cells(4).Value = My.Resources.ContinousMeasurement Then
-                contMessungVerlauf = True
-            End If
-            If row.Cells(4).Value = "Verlaufsmessung" Then
-                contMessungVerlauf = True
-            End If
-            If row.Cells(4).Value = "Datalogger" Then
-                contMessungVerlauf = True
-            End If
-        Next
-        ' With more than 10 selected rows, or any continuous, Verlaufsmessung or Datalogger row,
-        ' only the Excel filter is offered; otherwise PDF is the default and Excel stays
-        ' available.
-        If MessungenDataGridView.SelectedRows.Count > 10 Or contMessungVerlauf = True Then
-            saveDlg.DefaultExt = My.Resources.ExcelExtension
-            saveDlg.Filter = My.Resources.ExcelAllFilesFilter
-        Else
-            saveDlg.DefaultExt = My.Resources.PdfExtension
-            saveDlg.Filter = My.Resources.PdfExcelAllFilesFilter
-        End If
-        saveDlg.RestoreDirectory = True
-        If (saveDlg.ShowDialog() = Windows.Forms.DialogResult.OK) Then
-            viewer.LocalReport.EnableExternalImages = True
-            ' The format is picked from the chosen file name, not the filter: a name with the
-            ' Excel extension after its first character gets the Excel report, any other name the
-            ' PDF report.
-            If (saveDlg.FileName.IndexOf(My.Resources.ExcelExtension) > 0) Then
-                ' Parameter(29) is read here, before the resize below, because the resize drops
-                ' every element from index 20 upwards.
-                PrepareExcelTableMessungen(Parameter, PunktmessungenTableA, PunktmessungDaten, TableMessort, Parameter(29).Values(0))
-                ' Shrinks the 51-slot array to exactly 20, so the Excel report gets only the
-                ' parameters set below, in slots 0 to 19, and none left over from
-                ' PrepareExportOnlineMessung.
-                Array.Resize(Parameter, 20)
-                Parameter(0) = New ReportParameter("txtTempEinheit", "°" & My.Settings.TemperatureUnit)
-                Parameter(1) = New ReportParameter("txtKessel_HER", MessorteBindingSource.Current("Kessel_Hersteller").ToString())
-                Parameter(2) = New ReportParameter("txtKessel_TYP", MessorteBindingSource.Current("Kessel_Typ").ToString())
-                Parameter(3) = New ReportParameter("txtKessel_LEIST", MessorteBindingSource.Current("Kessel_Leistung").ToString() & " " & MessorteBindingSource.Current("Kessel_Leistung_Einheit").ToString())
-                Parameter(4) = New ReportParameter("txtKessel_JAHR", MessorteBindingSource.Current("Kessel_Herstellungsjahr").ToString())
-                Parameter(5) = New ReportParameter("txtKessel_MN", MessorteBindingSource.Current("Kessel_Modellnummer").ToString())
-                Parameter(6) = New ReportParameter("txtKessel_SN", MessorteBindingSource.Current("Kessel_Seriennummer").ToString())
-                Parameter(7) = New ReportParameter("txtBrenner_HER", MessorteBindingSource.Current("Brenner_Hersteller").ToString())
-                Parameter(8) = New ReportParameter("txtBrenner_TYP", MessorteBindingSource.Current("Brenner_Typ").ToString())
-                Parameter(9) = New ReportParameter("txtBrenner_LEIST", MessorteBindingSource.Current("Brenner_Leistung").ToString() & " " & MessorteBindingSource.Current("Brenner_Leistung_Einheit").ToString())
-                Parameter(10) = New ReportParameter("txtBrenner_JAHR", MessorteBindingSource.Current("Brenner_Herstellungsjahr").ToString())
-                Parameter(11) = New ReportParameter("txtBrenner_MN", MessorteBindingSource.Current("Brenner_Artikelnummer").ToString())
-                Parameter(12) = New ReportParameter("txtBrenner_SN", MessorteBindingSource.Current("Brenner_Seriennummer").ToString())
-                Parameter(13) = New ReportParameter("txtMotor_HER", MessorteBindingSource.Current("Motor_Hersteller").ToString())
-                Parameter(14) = New ReportParameter("txtMotor_TYP", MessorteBindingSource.Current("Motor_Typ").ToString())
-                Dim einheitMotorLeistung = MessorteBindingSource.Current("Motor_Leistung_Einheit").ToString()
-                Parameter(15) = New ReportParameter("txtMotor_LEIST", MessorteBindingSource.Current("Motor_Leistung").ToString() & " " & einheitMotorLeistung)
-                Parameter(16) = New ReportParameter("txtMotor_JAHR", MessorteBindingSource.Current("Motor_Herstellungsjahr").ToString())
-                Parameter(17) = New ReportParameter("txtMotor_MN", MessorteBindingSource.Current("Motor_Modellnummer").ToString())
-                Parameter(18) = New ReportParameter("txtMotor_SN", MessorteBindingSource.Current("Motor_Seriennummer").ToString())
-                Parameter(19) = New ReportParameter("txtCxHyEinheit", "[ppm]")
-
-                viewer.LocalReport.ReportPath = GetFormularFile_Messung()
-                DataSourcePunktMessungen = New ReportDataSource("Messungen", PunktmessungenTableA)
-                DSPunktMessungDaten = New ReportDataSource("Daten", PunktmessungDaten)
-                DSMessort = New ReportDataSource("Messorte", TableMessort)
-                ' These names must match the data set names in the report file.
-                viewer.LocalReport.DataSources.Add(DSMessort)
-                viewer.LocalReport.DataSources.Add(DSPunktMessungDaten)
-                viewer.LocalReport.DataSources.Add(DataSourcePunktMessungen)
-                viewer.LocalReport.SetParameters(Parameter)
-                viewer.LocalReport.Refresh()
-                bytes = viewer.LocalReport.Render(My.Resources.EXCEL)
-
-            Else
-                PrepareExportPunktMessungMessungen(Parameter, PunktmessungenTableA)
-                viewer.LocalReport.ReportPath = GetFormularFile_Report3()
-
-                DataSourcePunktMessungen = New ReportDataSource("Messungen", PunktmessungenTableA)
-                viewer.LocalReport.DataSources.Add(DataSourcePunktMessungen)
-                viewer.LocalReport.SetParameters(Parameter)
-                viewer.LocalReport.Refresh()
-                bytes = viewer.LocalReport.Render(My.Resources.PdfExtension)
-            End If
-
-            Dim documentMap As DocumentMapNode = viewer.LocalReport.GetDocumentMap()
-            Dim pages As Integer = viewer.LocalReport.GetTotalPages()
-            viewer.LocalReport.ReleaseSandboxAppDomain()
-            Dim stream As Stream
-            Try
-                ' Any failure to open, write or launch the file, e.g. a file locked by another
-                ' program, shows the file-already-open message.
-                stream = saveDlg.OpenFile()
-                If (stream IsNot Nothing) Then
-                    stream.Write(bytes, 0, bytes.Length)
-                    stream.Close()
-                    ' Opens the exported file in the program associated with its extension.
-                    System.Diagnostics.Process.Start(saveDlg.FileName)
+            Dim saveDlg As New SaveFileDialog()
+            saveDlg.AddExtension = True
+            Dim contMessungVerlauf As Boolean = False
+            For Each row In MessungenDataGridView.SelectedRows
+                If row.Cells(4).Value = My.Resources.ContinousMeasurement Then
+                    contMessungVerlauf = True
                 End If
-            Catch ex As Exception
-                MessageBox.Show(My.Resources.FileAlreadyOpen, My.Resources.ErrorString, MessageBoxButtons.OK, MessageBoxIcon.Error)
-            End Try
-        End If
-        bytes = Nothing
-        SekundenTimer.Enabled = True
+                If row.Cells(4).Value = "Verlaufsmessung" Then
+                    contMessungVerlauf = True
+                End If
+                If row.Cells(4).Value = "Datalogger" Then
+                    contMessungVerlauf = True
+                End If
+            Next
+            ' With more than 10 selected rows, or any continuous, Verlaufsmessung or Datalogger row,
+            ' only the Excel filter is offered; otherwise PDF is the default and Excel stays
+            ' available.
+            If MessungenDataGridView.SelectedRows.Count > 10 Or contMessungVerlauf = True Then
+                saveDlg.DefaultExt = My.Resources.ExcelExtension
+                saveDlg.Filter = My.Resources.ExcelAllFilesFilter
+            Else
+                saveDlg.DefaultExt = My.Resources.PdfExtension
+                saveDlg.Filter = My.Resources.PdfExcelAllFilesFilter
+            End If
+            saveDlg.RestoreDirectory = True
+            If (saveDlg.ShowDialog() = Windows.Forms.DialogResult.OK) Then
+                viewer.LocalReport.EnableExternalImages = True
+                ' The format is picked from the chosen file name, not the filter: a name ending in the
+                ' Excel extension gets the Excel report, any other name the PDF report.
+                If saveDlg.FileName.ToLower.EndsWith("." & My.Resources.ExcelExtension.ToLower) Then
+                    ' Parameter(29) is read here, before the resize below, because the resize drops
+                    ' every element from index 20 upwards.
+                    PrepareExcelTableMessungen(Parameter, PunktmessungenTableA, PunktmessungDaten, TableMessort, Parameter(29).Values(0))
+                    ' Shrinks the 51-slot array to exactly 20, so the Excel report gets only the
+                    ' parameters set below, in slots 0 to 19, and none left over from
+                    ' PrepareExportOnlineMessung.
+                    Array.Resize(Parameter, 20)
+                    Parameter(0) = New ReportParameter("txtTempEinheit", "°" & My.Settings.TemperatureUnit)
+                    Parameter(1) = New ReportParameter("txtKessel_HER", MessorteBindingSource.Current("Kessel_Hersteller").ToString())
+                    Parameter(2) = New ReportParameter("txtKessel_TYP", MessorteBindingSource.Current("Kessel_Typ").ToString())
+                    Parameter(3) = New ReportParameter("txtKessel_LEIST", MessorteBindingSource.Current("Kessel_Leistung").ToString() & " " & MessorteBindingSource.Current("Kessel_Leistung_Einheit").ToString())
+                    Parameter(4) = New ReportParameter("txtKessel_JAHR", MessorteBindingSource.Current("Kessel_Herstellungsjahr").ToString())
+                    Parameter(5) = New ReportParameter("txtKessel_MN", MessorteBindingSource.Current("Kessel_Modellnummer").ToString())
+                    Parameter(6) = New ReportParameter("txtKessel_SN", MessorteBindingSource.Current("Kessel_Seriennummer").ToString())
+                    Parameter(7) = New ReportParameter("txtBrenner_HER", MessorteBindingSource.Current("Brenner_Hersteller").ToString())
+                    Parameter(8) = New ReportParameter("txtBrenner_TYP", MessorteBindingSource.Current("Brenner_Typ").ToString())
+                    Parameter(9) = New ReportParameter("txtBrenner_LEIST", MessorteBindingSource.Current("Brenner_Leistung").ToString() & " " & MessorteBindingSource.Current("Brenner_Leistung_Einheit").ToString())
+                    Parameter(10) = New ReportParameter("txtBrenner_JAHR", MessorteBindingSource.Current("Brenner_Herstellungsjahr").ToString())
+                    Parameter(11) = New ReportParameter("txtBrenner_MN", MessorteBindingSource.Current("Brenner_Artikelnummer").ToString())
+                    Parameter(12) = New ReportParameter("txtBrenner_SN", MessorteBindingSource.Current("Brenner_Seriennummer").ToString())
+                    Parameter(13) = New ReportParameter("txtMotor_HER", MessorteBindingSource.Current("Motor_Hersteller").ToString())
+                    Parameter(14) = New ReportParameter("txtMotor_TYP", MessorteBindingSource.Current("Motor_Typ").ToString())
+                    Dim einheitMotorLeistung = MessorteBindingSource.Current("Motor_Leistung_Einheit").ToString()
+                    Parameter(15) = New ReportParameter("txtMotor_LEIST", MessorteBindingSource.Current("Motor_Leistung").ToString() & " " & einheitMotorLeistung)
+                    Parameter(16) = New ReportParameter("txtMotor_JAHR", MessorteBindingSource.Current("Motor_Herstellungsjahr").ToString())
+                    Parameter(17) = New ReportParameter("txtMotor_MN", MessorteBindingSource.Current("Motor_Modellnummer").ToString())
+                    Parameter(18) = New ReportParameter("txtMotor_SN", MessorteBindingSource.Current("Motor_Seriennummer").ToString())
+                    Parameter(19) = New ReportParameter("txtCxHyEinheit", "[ppm]")
+
+                    viewer.LocalReport.ReportPath = GetFormularFile_Messung()
+                    DataSourcePunktMessungen = New ReportDataSource("Messungen", PunktmessungenTableA)
+                    DSPunktMessungDaten = New ReportDataSource("Daten", PunktmessungDaten)
+                    DSMessort = New ReportDataSource("Messorte", TableMessort)
+                    ' These names must match the data set names in the report file.
+                    viewer.LocalReport.DataSources.Add(DSMessort)
+                    viewer.LocalReport.DataSources.Add(DSPunktMessungDaten)
+                    viewer.LocalReport.DataSources.Add(DataSourcePunktMessungen)
+                    viewer.LocalReport.SetParameters(Parameter)
+                    viewer.LocalReport.Refresh()
+                    bytes = viewer.LocalReport.Render(My.Resources.EXCEL)
+
+                Else
+                    PrepareExportPunktMessungMessungen(Parameter, PunktmessungenTableA)
+                    viewer.LocalReport.ReportPath = GetFormularFile_Report3()
+
+                    DataSourcePunktMessungen = New ReportDataSource("Messungen", PunktmessungenTableA)
+                    viewer.LocalReport.DataSources.Add(DataSourcePunktMessungen)
+                    viewer.LocalReport.SetParameters(Parameter)
+                    viewer.LocalReport.Refresh()
+                    bytes = viewer.LocalReport.Render(My.Resources.PdfExtension)
+                End If
+
+                Dim documentMap As DocumentMapNode = viewer.LocalReport.GetDocumentMap()
+                Dim pages As Integer = viewer.LocalReport.GetTotalPages()
+                viewer.LocalReport.ReleaseSandboxAppDomain()
+                Dim stream As Stream = Nothing
+                Try
+                    ' Any failure to open, write or launch the file, e.g. a file locked by another
+                    ' program, shows its cause.
+                    stream = saveDlg.OpenFile()
+                    If (stream IsNot Nothing) Then
+                        stream.Write(bytes, 0, bytes.Length)
+                        stream.Close()
+                        ' Opens the exported file in the program associated with its extension.
+                        System.Diagnostics.Process.Start(saveDlg.FileName)
+                    End If
+                Catch ex As Exception
+                    If stream IsNot Nothing Then stream.Close()
+                    MessageBox.Show(ex.Message, My.Resources.ErrorString, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                End Try
+            End If
+            bytes = Nothing
+        Finally
+            SekundenTimer.Enabled = True
+            viewer.Dispose()
+        End Try
     End Sub
 
 
@@ -271,12 +275,12 @@ Partial Public Class MainFrm
             n = 0
             Dim arrChecked As String() = cb.Text.Split(" ")
             Dim SerieName = ""
-            ' A second token of "M:" means the name is one word. Only the first two words are
-            ' kept, so running this again finds the same header text, e.g. "CO [ppm]".
-            If arrChecked.Length > 1 AndAlso arrChecked(1) <> "M:" Then
-                SerieName = arrChecked(0) & " " & arrChecked(1)
+            ' The words before "M:" are the name, so running this again finds the same header
+            ' text, e.g. "CO [ppm]" or "T1 delta T [°C]".
+            If Array.IndexOf(arrChecked, "M:") > 0 Then
+                SerieName = String.Join(" ", arrChecked, 0, Array.IndexOf(arrChecked, "M:"))
             Else
-                SerieName = arrChecked(0)
+                SerieName = cb.Text
             End If
             Dim gCol = -1
             ' If several headers match, the last one is used; if none do, gCol stays -1.

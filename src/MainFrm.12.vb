@@ -101,6 +101,8 @@ Partial Public Class MainFrm
 
     Private Sub ChangeLanguage(lang As String)
         If MessageBox.Show(My.Resources.ReallyWantToChangeLanguage, My.Resources.Warning, MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.No Then
+            ' The language shown stays the one kept for the next start.
+            My.MySettings.Default.Sprache = System.Threading.Thread.CurrentThread.CurrentUICulture.Name
             Exit Sub
         End If
 

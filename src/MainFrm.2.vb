@@ -88,6 +88,8 @@ Partial Public Class MainFrm
                     ' Keeps only the drive root. For example, "E:\data\x.txt" gives "E:\".
                     My.Settings.CSVIOFolder = .FileName.Substring(0, 3)
 
+                Else
+                    Exit Sub
                 End If
             End With
         End If
@@ -101,7 +103,10 @@ Partial Public Class MainFrm
 
     Private Sub ÜbertragenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ÜbertragenToolStripMenuItem.Click
         Dim Msg As String = InputBox(CreateEmptyMeasurements, EmptyMeasurements, EmptyMeasurementCount)
-        Call KundenPerCSV(Msg)
+        ' As for the export: an empty or non-numeric answer means no pre-created measurements.
+        Dim VorbelegteMessungen = 0
+        Integer.TryParse(Msg, VorbelegteMessungen)
+        Call KundenPerCSV(VorbelegteMessungen)
     End Sub
     Private Sub ExportKundenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportKundenToolStripMenuItem.Click
         Dim Msg As String = InputBox(CreateEmptyMeasurements, EmptyMeasurements, EmptyMeasurementCount)
@@ -166,22 +171,23 @@ Partial Public Class MainFrm
         Dim DateFormatString As String = DateTimeFormatInfo.CurrentInfo.ShortDatePattern
 
         Dim valueString As String
-        ' With On Error Resume Next, a failed conversion does not end the loop. The next
-        ' statements run with the variable's previous value.
+        ' With On Error Resume Next, a failed statement does not end the loop; a row whose date
+        ' or value cannot be read is left out of the series.
         On Error Resume Next
         Dim currentValue As Single
         For rowposition As Integer = 0 To MessdatenDataGridView.RowCount - 1
             valueString = MessdatenDataGridView.Rows(rowposition).Cells("DatumUhrzeitDataGridViewTextboxColumn").Value
             ' Dates are read with the current culture's short date pattern followed by "
-            ' HH:mm:ss". Grid text in any other layout fails to parse.
-            CurrentDate = Date.ParseExact(valueString, DateFormatString + " HH:mm:ss", Nothing)
+            ' HH:mm:ss", or alone as a midnight time shows. Grid text in any other layout fails to
+            ' parse.
+            If Not Date.TryParseExact(valueString, {DateFormatString + " HH:mm:ss", DateFormatString}, Nothing, DateTimeStyles.None, CurrentDate) Then Continue For
             If Not IsDBNull(MessdatenDataGridView.Rows(rowposition).Cells(DataName).Value) Then
                 valueString = MessdatenDataGridView.Rows(rowposition).Cells(DataName).Value
             Else
                 ' An empty database cell is plotted as 0.
                 valueString = "0"
             End If
-            currentValue = CSng(valueString)
+            If Not Single.TryParse(valueString, currentValue) Then Continue For
             aSeries.Points.AddXY(CurrentDate, currentValue)
         Next
         aSeries.ChartType = System.Windows.Forms.DataVisualization.Charting.SeriesChartType.Line
@@ -204,6 +210,9 @@ Partial Public Class MainFrm
             ' Series names must be unique in the chart, so the old series and their checkboxes are
             ' removed before the chart is built again.
             MeasurementsChart.Series.Clear()
+            For Each alt As Control In PanelPoints.Controls.Cast(Of Control)().ToList()
+                alt.Dispose()
+            Next
             PanelPoints.Controls.Clear()
             ' In VB the bound is the upper index, so this array has ColumnCount + 1 slots, indexed
             ' by grid column. Column 0 is never plotted.
@@ -214,6 +223,8 @@ Partial Public Class MainFrm
             ' the loop. An index error here is caught by the outer Try, and the chart then stays
             ' partly built.
             Array.Resize(chkMessdata, 200)
+            ' One generator for all series, so each series gets colours of its own.
+            Dim Zufall As New Random(Now.Second)
             For Messreihe As Integer = 1 To MessdatenDataGridView.ColumnCount - 1
                 'Wenn die Spalte nicht sichtbar geschalten ist,
                 'dann nicht
@@ -233,8 +244,7 @@ Partial Public Class MainFrm
                 End If
                 If test Then
                     AktuelleSerie(Messreihe) = New System.Windows.Forms.DataVisualization.Charting.Series(MessdatenDataGridView.Columns(Messreihe).DataPropertyName)
-                    Dim Zufall As New Random(Now.Second)
-                    GenerateSeries(AktuelleSerie(Messreihe), System.Drawing.Color.FromArgb(255 / Zufall.Next * 255, 255 / Zufall.Next * 255, 255 / Zufall.Next * 255),
+                    GenerateSeries(AktuelleSerie(Messreihe), System.Drawing.Color.FromArgb(Zufall.Next(256), Zufall.Next(256), Zufall.Next(256)),
                                    System.Windows.Forms.DataVisualization.Charting.AxisType.Primary,
                                    MessdatenDataGridView.Columns(Messreihe).Name)
                     MeasurementsChart.Series.Add(AktuelleSerie(Messreihe))
@@ -369,6 +379,7 @@ Partial Public Class MainFrm
         Dim m As Rectangle = New Rectangle(50, 50, MessdatenDataGridView.Width, MessdatenDataGridView.Height)
         MessdatenDataGridView.DrawToBitmap(HGR, m)
         gg.DrawImage(HGR, 0, 0)
+        HGR.Dispose()
     End Sub
     Private Function SetupThePrinting(ByVal aGridView As DataGridView) As Boolean
         Dim MyPrintDialog As PrintDialog = New PrintDialog
@@ -495,7 +506,7 @@ Partial Public Class MainFrm
             My.Settings.DiagramCheckSettings.Add(SensorName)
 
         End If
-        Dim ZählerMax As Integer = 0
+        Dim ZählerMax As Double = 0
         For u = 0 To MeasurementsChart.Series.Count - 1 Step 1
             If (MeasurementsChart.Series(u).IsVisibleInLegend = True) Then
                 Dim RefMax As Double = MeasurementsChart.Series(u).Points.FindMaxByValue.YValues(0)

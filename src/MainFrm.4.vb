@@ -33,6 +33,7 @@ Partial Public Class MainFrm
 
                     ' Only shown values get a row, so a grid row index can differ from the index
                     ' in Data.
+                    Dim rnd As New Random(Date.Now.Second) 'Farben erzeugen, ein Generator für alle Reihen
                     For i As Integer = 0 To Data.Length - 1 'Erzeuge Grid Zeilen und Grafen
                         If Not Data(i).Shown Then Continue For 'wenn Wert nicht angezeigt werden soll
                         OnlineDataGrid.Rows.Add()
@@ -48,9 +49,7 @@ Partial Public Class MainFrm
                         s.LegendText = Data(i).Name + " [" + Data(i).Unit + "]"
 
 
-                        Dim rnd As New Random(Date.Now.Second) 'Farben erzeugen
-
-                        GenerateOnlineSeries(s, Color.FromArgb((255 / rnd.Next()) * 255, (255 / rnd.Next()) * 255, (255 / rnd.Next()) * 255), DataVisualization.Charting.AxisType.Primary, OnlineDataGrid.Rows.Count - 1)
+                        GenerateOnlineSeries(s, Color.FromArgb(rnd.Next(256), rnd.Next(256), rnd.Next(256)), DataVisualization.Charting.AxisType.Primary, OnlineDataGrid.Rows.Count - 1)
 
 
                         s.YValueType = DataVisualization.Charting.ChartValueType.Double
@@ -131,7 +130,7 @@ Partial Public Class MainFrm
                                 ' removed.
                                 OnlineChart.ResetAutoValues()
                             Loop
-                            For j As Integer = 0 To OnlineChart.Series(iGridRow).Points.Count - 2
+                            For j As Integer = 0 To OnlineChart.Series(iGridRow).Points.Count - 1
                                 OnlineChart.Series(iGridRow).Points.Item(j).XValue = j
                             Next
                         End If
@@ -172,9 +171,9 @@ Partial Public Class MainFrm
 
                 ' When the measured value in row 8 or 10 shows "---", the derived value in the row
                 ' after it is blanked too.
-                If OnlineDataGrid.RowCount > 10 Then 'HM-Standart hot fix
-                    If OnlineDataGrid.Rows(8).Cells(1).Value.ToString = "---" Then OnlineDataGrid.Rows(9).Cells(1).Value = "---"
-                    If OnlineDataGrid.Rows(10).Cells(1).Value.ToString = "---" Then OnlineDataGrid.Rows(11).Cells(1).Value = "---"
+                If OnlineDataGrid.RowCount > 11 Then 'HM-Standart hot fix
+                    If CStr(OnlineDataGrid.Rows(8).Cells(1).Value) = "---" Then OnlineDataGrid.Rows(9).Cells(1).Value = "---"
+                    If CStr(OnlineDataGrid.Rows(10).Cells(1).Value) = "---" Then OnlineDataGrid.Rows(11).Cells(1).Value = "---"
                 End If
             End If
 
@@ -367,7 +366,10 @@ Partial Public Class MainFrm
                                 OnlinePanel.RowStyles.RemoveAt(OnlinePanel.RowStyles.Count - 1)
                             End If
                             My.Settings.BigDisplaySettings.Remove(OnlinePanel.Controls(j).Name)
+                            Dim lbl As Control = OnlinePanel.Controls(j)
                             OnlinePanel.Controls.RemoveAt(j)
+                            lbl.Dispose()
+                            OnlinePanel.ColumnStyles.RemoveAt(OnlinePanel.ColumnStyles.Count - 1)
                             lblBigDisplays(iGridRow) = Nothing
                             ' Required because RemoveAt shifts the indexes and lowers the count
                             ' the loop was set up with.

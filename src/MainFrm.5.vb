@@ -298,6 +298,9 @@ Partial Public Class MainFrm
             x = width / 20
             y = height / 30
             e.Graphics.DrawString(newTime, MyFonthalfmax2, Brushes.Gray, x, y)
+            MyFonthalfmax.Dispose()
+            MyFonthalfmax2.Dispose()
+            MyFonthalfmax3.Dispose()
         End With
     End Sub
 End Class

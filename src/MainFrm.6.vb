@@ -137,8 +137,9 @@ Partial Public Class MainFrm
             End If
 
 
-            ' Rows are appended only when a measurement has several data rows. Count + 1 rows are
-            ' added each time, so the consecutive writes below stay inside the table.
+            ' Rows are inserted only when a measurement has several data rows. Count + 1 rows go in
+            ' right after its base index, so the consecutive writes below stay inside the table and
+            ' the rows of the selections already written move down, out of their way.
             If MessdatenBindingSource.Count > 1 Then
 
                 'Prüfung Zeilenanzahl 65536 nicht unterschreiten
@@ -153,7 +154,7 @@ Partial Public Class MainFrm
                     End If
 
                     DataTableZeile = Messungen.NewRow
-                    Messungen.Rows.Add(DataTableZeile)
+                    Messungen.Rows.InsertAt(DataTableZeile, iAnzahlAlleSelected + 1)
 
                 Next
 

@@ -155,7 +155,7 @@ Partial Public Class MainFrm
             Messungen.Rows(3).Item(anzMessungen) = tmpselMessung.Cells("O2DataGridViewTextBoxColumn").Value.ToString
 
             ' Row 4 is filled only for unit indices 4 and 5. For all others it stays blank.
-            If CBool((Not tmpselMessung.Cells("Einheit1_Index").Value.ToString() = "" AndAlso tmpselMessung.Cells("Einheit1_Index").Value = 4) Or tmpselMessung.Cells("Einheit1_Index").Value = 5) Then
+            If CBool(Not tmpselMessung.Cells("Einheit1_Index").Value.ToString() = "" AndAlso (tmpselMessung.Cells("Einheit1_Index").Value = 4 Or tmpselMessung.Cells("Einheit1_Index").Value = 5)) Then
                 Messungen.Rows(4).Item(anzMessungen) = tmpselMessung.Cells("DataGridViewTextBoxColumn51").Value.ToString
             Else
                 Messungen.Rows(4).Item(anzMessungen) = ""

@@ -208,8 +208,6 @@ Partial Public Class MainFrm
 
                     Exit For
                 Next
-            Else
-                Aktuellezahl = Aktuellezahl - 1
             End If
             Aktuellezahl = Aktuellezahl - 1
         Next
@@ -218,8 +216,8 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub PrepareExportPunktMessungOnline(ByRef Parameter() As ReportParameter)
-        ' Indices 32 to 56 are written below, so the array must reach 56.
-        Array.Resize(Parameter, 57)
+        ' Indices 32 to 57 are written below, so the array must reach 57.
+        Array.Resize(Parameter, 58)
 
         Dim Einheit As String
 
@@ -296,7 +294,7 @@ Partial Public Class MainFrm
         Parameter(53) = New ReportParameter("txtValueLuftdruck", OnlineDataGrid.Rows.Item(17).Cells(1).Value.ToString & My.Resources.HPa)
         Parameter(54) = New ReportParameter("txtValueTaupunkt", OnlineDataGrid.Rows.Item(22).Cells(1).Value.ToString & My.Resources.DegreesC)
         Parameter(55) = New ReportParameter("txtValueFlow", OnlineDataGrid.Rows.Item(24).Cells(1).Value.ToString & My.Resources.MS)
-        Parameter(56) = New ReportParameter("txtCxHyEinheit", "[ppm]")
+        Parameter(57) = New ReportParameter("txtCxHyEinheit", "[ppm]")
 
     End Sub
 
@@ -309,6 +307,7 @@ Partial Public Class MainFrm
         MeasurementsChart.DrawToBitmap(memoryImage, rec)
         ' Both diagram methods write to the same path, so each call overwrites the previous image.
         memoryImage.Save(IO.Path.Combine(Application.StartupPath, "Diagramm.Bmp"))
+        memoryImage.Dispose()
 
     End Sub
 
@@ -318,6 +317,7 @@ Partial Public Class MainFrm
         rec.Size = OnlineChart.Size
         OnlineChart.DrawToBitmap(memoryImage, rec)
         memoryImage.Save(IO.Path.Combine(Application.StartupPath, "Diagramm.Bmp"))
+        memoryImage.Dispose()
     End Sub
 
 End Class

@@ -79,9 +79,10 @@ Public Class NeueMessungFrm
         Dim sPart As String = ""
         Try
             If IndexCSVFeld < CSVFelder.Length Then
-                ' Every '.' becomes the current culture's decimal separator, so "20.9" is stored
-                ' as "20,9" under a German culture. This applies to text columns as well.
-                sPart = Replace(CSVFelder(IndexCSVFeld), ".", DecimalSeparator)
+                ' In a number column every '.' becomes the current culture's decimal separator, so
+                ' "20.9" is stored as "20,9" under a German culture. Text columns keep their dots.
+                sPart = CSVFelder(IndexCSVFeld)
+                If MainFrm.DAS5DatabaseDataSet.Messdaten.Columns(DBFeldname).DataType IsNot GetType(String) Then sPart = Replace(CSVFelder(IndexCSVFeld), ".", DecimalSeparator)
                 sPart = Trim(sPart)
             End If
             If sPart.Length > 0 Then
@@ -369,7 +370,12 @@ Public Class NeueMessungFrm
         If CloseDurchMessungBeendenButton = False And MessungLäuft = True Then
             Dim erg As DialogResult
             erg = MessageBox.Show(My.Resources.WindowCloseMeasurementStopQuestion, My.Resources.StopMeasurement, MessageBoxButtons.YesNo, MessageBoxIcon.Information)
-            If erg <> Windows.Forms.DialogResult.Yes Then e.Cancel = True
+            If erg <> Windows.Forms.DialogResult.Yes Then
+                e.Cancel = True
+            ElseIf NeueMessung = False Then
+                ' Yes ends the run as the stop button does, with its end time.
+                EndeMessung()
+            End If
         Else
             If NeueMessung = False Then EndeMessung()
             Messungstyp = TypComboBox.SelectedIndex
@@ -541,7 +547,7 @@ Public Class NeueMessungFrm
             aktWerte = CType(MainFrm.MessdatenBindingSource.Current, DataRowView).Row
             'Geändert wegen Suchtermin, sie setzen auf Sekundengenauigkeit
             'Hier Werte in einem Datenrow 
-            aktWerte("DatumUhrzeit") = dtGeschrieben.ToString("HH:mm:ss")
+            aktWerte("DatumUhrzeit") = dtGeschrieben.ToString("yyyy-MM-dd HH:mm:ss")
             aktWerte("KUNDENID") = MainFrm.KundenBindingSource.Current("KUNDENID")
             ' MESSORTID comes from the current Messungen row, so the Messungen row must be added
             ' before any Messdaten row.
@@ -653,6 +659,8 @@ Public Class NeueMessungFrm
             dtGeschrieben = Now
             WriteData()
 
+            ' Each row, the first too, waits for a tick of PrecisionTimer.
+            behandelt = True
             ' Start takes milliseconds, so a 30 s interval gives 30000.
             PrecisionTimer.Start(nIntervalls * 1000)
 
@@ -864,9 +872,8 @@ Public Class NeueMessungFrm
         If sr IsNot Nothing Then sr.Close()
 
         FortschrittFrm.Hide()
-        ' The count shown is the first-pass count of lines, not the rows written in the second
-        ' pass.
-        MessageBox.Show(My.Resources.ThereWere & AnzProgressBar.ToString & " " & My.Resources.DatarowsImported & ".", My.Resources.ImportFinished, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        ' The count shown is that of the rows written in the second pass.
+        MessageBox.Show(My.Resources.ThereWere & bdsq.Count.ToString & " " & My.Resources.DatarowsImported & ".", My.Resources.ImportFinished, MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
 
     ''' <summary>
@@ -953,8 +960,9 @@ Public Class NeueMessungFrm
             CSVHeader = sFelder.Split(CChar(","))
             '-> Kunde, Messort, Datenzeile und Endezeile bestimmen
             sKundenV = ""       'Kunde nicht vorgegeben
-            ' Each line needs at least 39 fields. A shorter one raises IndexOutOfRangeException
-            ' here, and this method does not catch it.
+            ' Each line needs at least 39 fields. A shorter one, such as an empty last line, is
+            ' skipped.
+            If CSVHeader.Count < 39 Then Continue While
             sKundennummer = Trim(CSVHeader(38))
 
             If CSVHeader.Count > 38 Then sKundenV = sKundennummer

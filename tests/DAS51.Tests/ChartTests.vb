@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports DAS51
 Imports System.Windows.Forms.DataVisualization.Charting
 
-''' <summary>The Messdaten graphic tab, on a measurement made here: CO 100, 250 and none; O2 4, 6 and 5.</summary>
+''' <summary>The Messdaten graphic tab, on a measurement made here: CO 100, 250 and none; O2 4, 6 and 5; NO 0.2, 0.4 and 0.3.</summary>
 Public Class ChartTests
 
     Private ReadOnly F As MainFrm = App.Main()
@@ -15,7 +15,7 @@ Public Class ChartTests
                    Dim m = Messung()
                    For i = 0 To 2
                        Zeile("Messdaten", "MESSUNGID", m("MESSUNGID"), "MESSORTID", m("MESSORTID"), "KUNDENID", m("KUNDENID"),
-                             "DatumUhrzeit", T0.AddMinutes(i), "CO", {100.0, 250.0, DBNull.Value}(i), "O2", {4.0, 6.0, 5.0}(i), "H2", 9.0, "Einheit1_Index", 0)
+                             "DatumUhrzeit", T0.AddMinutes(i), "CO", {100.0, 250.0, DBNull.Value}(i), "O2", {4.0, 6.0, 5.0}(i), "NO", {0.2, 0.4, 0.3}(i), "H2", 9.0, "Einheit1_Index", 0)
                    Next
                    Zeige(m)
                End Sub)
@@ -67,6 +67,12 @@ Public Class ChartTests
                    Assert.All(F.MeasurementsChart.Series, Sub(s) Assert.False(s.Enabled))
                    Assert.True(F.chkAllPoints.Visible)
 
+                   ' A row without a time is left out, not drawn at the time of the row before it.
+                   Dim m = CType(F.MessungenBindingSource.Current, DataRowView).Row
+                   Zeile("Messdaten", "MESSUNGID", m("MESSUNGID"), "MESSORTID", m("MESSORTID"), "KUNDENID", m("KUNDENID"), "CO", 300.0, "Einheit1_Index", 0)
+                   Zeige(m)
+                   Assert.Equal({100.0, 250.0, 0.0}, F.MeasurementsChart.Series("CO").Points.Select(Function(p) p.YValues(0)))
+
                    ' A measurement without data rows leaves the chart empty.
                    Zeige(Messung())
                    Assert.Equal(0, F.MeasurementsChart.Series.Count)
@@ -93,6 +99,11 @@ Public Class ChartTests
                    Assert.False(Box("CO").Checked)
                    Assert.True(F.MeasurementsChart.Series("O2").Enabled)
                    Assert.False(F.MeasurementsChart.Series("CO").Enabled)
+
+                   ' Values below 1 keep their fraction in the maximum.
+                   Box("O2").Checked = False
+                   Box("NO").Checked = True
+                   Assert.Equal(0.44, Area.AxisY.Maximum, 6)
                End Sub)
     End Sub
 

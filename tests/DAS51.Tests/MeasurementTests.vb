@@ -124,6 +124,7 @@ Public Class MeasurementTests
         Dim m = Messungen().Single()
         Dim rows = Messdaten(m)
         Assert.Equal(Res.ContinousMeasurement, m("TypMessung"))
+        Assert.IsType(Of Date)(m("EndeMessung"))
         Assert.InRange(rows.Length, 2, 4)
         Assert.Equal(TimeSpan.FromSeconds(1), CDate(rows(1)("DatumUhrzeit")) - CDate(rows(0)("DatumUhrzeit")))
 
@@ -133,8 +134,12 @@ Public Class MeasurementTests
                    d.TypComboBox.SelectedIndex = 1
                    d.INTERVAL_ComboBox.SelectedItem = "30 s"
                    d.DURATION_ComboBox.SelectedItem = "1 m"
+                   ' A poll of the dialog's timer is due as the run starts; only the timer's first tick writes a row.
+                   Threading.Thread.Sleep(200)
                    d.VerlaufOnlineStartButton.PerformClick()
                End Sub)
+        Threading.Thread.Sleep(2000)
+        Assert.Single(Messdaten(Messungen().Last()))
         App.WaitFor(Function() d.IsDisposed, 45)
         rows = Messdaten(Messungen().Last())
         Assert.Equal(2, rows.Length)
@@ -155,7 +160,7 @@ Public Class MeasurementTests
             Zeile("15.01.2024", "10:00:00", "3.1"), Zeile("15.01.2024", "10:00:10", "3.2"), Zeile("15.01.2024", "10:0x", "3.3"),
             "1,2,3", Zeile("15.01.2024", "10:00:40", "3.5")})
         Dim texts = App.Answering(Sub() F.VerlaufsmessungVonKarteEinlesenToolStripMenuItem.PerformClick(), datei, "OK")
-        Assert.Equal(Res.ThereWere & "5 " & Res.DatarowsImported & ".", texts(1))
+        Assert.Equal(Res.ThereWere & "3 " & Res.DatarowsImported & ".", texts(1))
         App.UI(Sub() F.MessdatenBindingSource.EndEdit())
         Dim m = Messungen().Single()
         Assert.Equal(Res.ContinousMeasurement, m("TypMessung"))
@@ -170,7 +175,7 @@ Public Class MeasurementTests
         KundeMitMessort()
         Dim neu = Nr & "N"
         File.WriteAllLines(Karte, {Zeile("15.01.2024", "09:30:00", "4.1", "Kessel 1", "A1", Nr),
-                                   Zeile("16.01.2024", "11:00:00", "5.2", "Neu", "B7", neu)})
+                                   Zeile("16.01.2024", "11:00:00", "5.2", "Neu", "B7", neu), ""})
         Dim texts = App.Answering(Sub() F.ImportToolStripMenuItem.PerformClick(), "OK")
         Assert.Equal(Res.ThereWere & "2" & Res.PointmeasurementReadAndAccounted, texts.Single())
         Dim m = Messungen().Single()
@@ -193,13 +198,13 @@ Public Class MeasurementTests
                    F.KundenDataGridView.ClearSelection()
                    F.KundenDataGridView.Rows(F.KundenBindingSource.Position).Selected = True
                End Sub)
-        App.Answering(Sub() F.ExportKundenToolStripMenuItem.PerformClick(), "2", "Messung", "OK")
+        App.Answering(Sub() F.ExportKundenToolStripMenuItem.PerformClick(), "2", "Mess,ung", "OK")
         Dim lines = File.ReadAllLines(datei, Text.Encoding.Default)
         Assert.Equal(2, lines.Length)
-        Assert.Equal({"Messung 2", "A1", Nr}, lines(1).Split(","c).Skip(36).Take(3))
+        Assert.Equal({"Mess;ung 2", "A1", Nr}, lines(1).Split(","c).Skip(36).Take(3))
         Assert.Equal(510, lines(1).Length)
 
-        Assert.Equal(2, App.Answering(Sub() F.ÜbertragenToolStripMenuItem.PerformClick(), "1", "No").Count)
+        Assert.Equal(2, App.Answering(Sub() F.ÜbertragenToolStripMenuItem.PerformClick(), "Cancel", "No").Count)
         Assert.Equal(2, File.ReadAllLines(datei).Length)
         App.Answering(Sub() F.ÜbertragenToolStripMenuItem.PerformClick(), "1", "Yes", "Messung", "OK")
         Assert.Single(File.ReadAllLines(datei))

@@ -88,6 +88,8 @@ Public Class ReportTests
         Messung(My.Resources.ContinousMeasurement, "Elf", 1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11)
         App.UI(Sub() Zeige(F.MessdatenDataGridView))
         Dim filter As New List(Of String)
+        ' One of the rows has no unit index.
+        App.UI(Sub() CType(F.MessdatenBindingSource(1), DataRowView)("Einheit1_Index") = DBNull.Value)
         Markiere(F.MessdatenDataGridView, 0, 1, 2)
         Dim pdf = Export(F.ButtonPdfExportPunkt, "pdf", filter)
         Assert.Equal("Report3", Bericht(pdf))
@@ -115,7 +117,29 @@ Public Class ReportTests
         Assert.Equal("Messung", Bericht(xls))
         Assert.Equal({My.Resources.PdfExcelAllFilesFilter, My.Resources.ExcelAllFilesFilter}, filter)
 
+        ' Each data row of two measurements with several reaches the Excel report; the export moves through them,
+        ' which shows the warning.
+        Markiere(F.MessungenDataGridView, Messung(My.Resources.PointMeasurement, "A", 101, 102, 103), Messung(My.Resources.PointMeasurement, "B", 201, 202))
+        Dim datei = Path.Combine(Dir, "mehrere.xls")
+        App.Answering(Sub() Klick(F.ButtonPdfExportPunktMessungen), datei, "OK", "OK")
+        Dim zeilen = File.ReadAllLines(datei)
+        For Each co In {101, 102, 103, 201, 202}
+            Assert.Contains(zeilen, Function(z) z.StartsWith(co & vbTab))
+        Next
+
         Dim verlauf = Messung(My.Resources.ContinousMeasurement, "V", 1, 2)
+        ' In the PDF report each point measurement keeps the column of its name (CO in row 5), beside a
+        ' continuous one, whose column stays empty.
+        App.UI(Sub() F.MessungenBindingSource.Position = punkte(1))
+        Markiere(F.MessungenDataGridView, punkte(0), punkte(1), verlauf)
+        datei = Path.Combine(Dir, "verlauf.pdf")
+        App.Answering(Sub() Klick(F.ButtonPdfExportPunktMessungen), datei, "OK", "OK")
+        zeilen = File.ReadAllLines(datei)
+        Dim tabelle = Array.IndexOf(zeilen, "DataSource Messungen")
+        For k = 1 To 3
+            Dim name = zeilen.First(Function(z) z.StartsWith("Parameter Messung" & k & "Name = ")).Split("="c)(1).Trim()
+            Assert.Equal(If(name = "V", "", name.Substring(1)), zeilen(tabelle + 2 + 5).Split(vbTab(0))(k - 1))
+        Next
         App.UI(Sub() F.MessungenBindingSource.Position = punkte(0))
         Markiere(F.MessungenDataGridView, punkte(0), verlauf)
         ' Ctrl+click on the continuous measurement: it becomes the current row, the selection stays.
@@ -145,10 +169,34 @@ Public Class ReportTests
                               "ETA = 31%", "Zug = 33" & My.Resources.HPa, "BezugO2proz = " & (3.0).ToString("F1") & "%", "COmg = " & (16.5).ToString & My.Resources.MgM3}
                 Assert.Contains("Parameter txtValue" & wert, punkt)
             Next
+            Assert.Contains("Parameter BerechneteEinheit = " & My.Resources.MgM3 & vbLf, punkt)
+            Assert.Contains("Parameter txtCxHyEinheit = [ppm]" & vbLf, punkt)
         Finally
             If App.UI(Function() F.Protocol.IsOpen) Then App.Trenne()
             analyzer.Kill()
             analyzer.WaitForExit()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FailedExportLetsTheSecondsTimerRunAgain()
+        Messung(My.Resources.PointMeasurement, "Fehler", 5)
+        Dim ticks = 0
+        Dim zählen As EventHandler = Sub(s, e) ticks += 1
+        App.UI(Sub()
+                   AddHandler F.SekundenTimer.Tick, zählen
+                   F.SekundenTimer.Enabled = False
+                   Zeige(F.MessungenDataGridView)
+               End Sub)
+        ' The report definition is missing.
+        Dim bericht = App.UI(Function() F.GetFormularFile_Report3())
+        File.Move(bericht, bericht & ".weg")
+        Try
+            Assert.ThrowsAny(Of Exception)(Sub() App.Answering(Sub() Klick(F.ButtonPdfExportPunktMessungen), Path.Combine(Dir, "x.pdf")))
+            App.WaitFor(Function() ticks > 0, 5)
+        Finally
+            File.Move(bericht & ".weg", bericht)
+            App.UI(Sub() RemoveHandler F.SekundenTimer.Tick, zählen)
         End Try
     End Sub
 
