@@ -141,7 +141,7 @@ Partial Public Class MainFrm
             Messungen.Rows(1).Item(anzMessungen) = tmpMessDatum.ToString("T")
 
             'Lambda-Ausbuchstabierung:
-            If tmpselMessung.Cells("DataGridViewTextBoxColumn52").Value = Nothing Then
+            If tmpselMessung.Cells("DataGridViewTextBoxColumn52").Value.ToString() = "" Then
                 Messungen.Rows(2).Item(anzMessungen) = ""
             Else
                 Messungen.Rows(2).Item(anzMessungen) = tmpselMessung.Cells("DataGridViewTextBoxColumn52").Value.ToString

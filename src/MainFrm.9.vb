@@ -134,7 +134,7 @@ Partial Public Class MainFrm
                     Messungen.Rows(0).Item(Aktuellezahl) = Messzeit.ToString("dd.MM.yy")
                     Messungen.Rows(1).Item(Aktuellezahl) = Messzeit.ToString("T") 'Date and Time is printed here
 
-                    Dim Brennstoff As String = oDBRow.Row.Item("Brennstoff_Text")
+                    Dim Brennstoff As String = oDBRow.Row.Item("Brennstoff_Text").ToString
                     ' Fuel text is cut to its first 9 characters so it fits the report column; a
                     ' 12-character name keeps 9.
                     If Brennstoff.Length > 9 Then
@@ -143,22 +143,22 @@ Partial Public Class MainFrm
 
                     ' Unit indices 1 and 5 both map to mg/m3. An index outside 0 to 5 keeps the
                     ' unit from the previous measurement, or the mg/m3 default.
-                    If oDBRow.Row.Item(My.Resources.Einheit1Index) = 0 Then
+                    If oDBRow.Row.Item(My.Resources.Einheit1Index).ToString = "0" Then
                         Einheit = My.Resources.Ppm
                     End If
-                    If oDBRow.Row.Item(My.Resources.Einheit1Index) = 1 Then
+                    If oDBRow.Row.Item(My.Resources.Einheit1Index).ToString = "1" Then
                         Einheit = My.Resources.MgM3
                     End If
-                    If oDBRow.Row.Item(My.Resources.Einheit1Index) = 2 Then
+                    If oDBRow.Row.Item(My.Resources.Einheit1Index).ToString = "2" Then
                         Einheit = My.Resources.MgKwh0
                     End If
-                    If oDBRow.Row.Item(My.Resources.Einheit1Index) = 3 Then
+                    If oDBRow.Row.Item(My.Resources.Einheit1Index).ToString = "3" Then
                         Einheit = My.Resources.MgMJ
                     End If
-                    If oDBRow.Row.Item(My.Resources.Einheit1Index) = 4 Then
+                    If oDBRow.Row.Item(My.Resources.Einheit1Index).ToString = "4" Then
                         Einheit = My.Resources.PpmN
                     End If
-                    If oDBRow.Row.Item(My.Resources.Einheit1Index) = 5 Then
+                    If oDBRow.Row.Item(My.Resources.Einheit1Index).ToString = "5" Then
                         Einheit = My.Resources.MgM3
                     End If
 
@@ -170,7 +170,7 @@ Partial Public Class MainFrm
                     Messungen.Rows(3).Item(Aktuellezahl) = oDBRow.Row.Item(My.Resources.O2)
                     ' The O2 reference value is shown only for unit indices 4 and 5; any other
                     ' unit leaves the cell empty.
-                    If oDBRow.Row.Item(My.Resources.Einheit1Index) = 4 Or oDBRow.Row.Item(My.Resources.Einheit1Index) = 5 Then
+                    If oDBRow.Row.Item(My.Resources.Einheit1Index).ToString = "4" Or oDBRow.Row.Item(My.Resources.Einheit1Index).ToString = "5" Then
                         Messungen.Rows(4).Item(Aktuellezahl) = oDBRow.Row.Item(My.Resources.O2Bezug)
                     Else
                         Messungen.Rows(4).Item(Aktuellezahl) = ""

@@ -88,12 +88,15 @@ Public Class ReportTests
         Messung(My.Resources.ContinousMeasurement, "Elf", 1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11)
         App.UI(Sub() Zeige(F.MessdatenDataGridView))
         Dim filter As New List(Of String)
-        ' One of the rows has no unit index.
-        App.UI(Sub() CType(F.MessdatenBindingSource(1), DataRowView)("Einheit1_Index") = DBNull.Value)
+        ' One of the rows has neither unit index nor fuel.
+        App.UI(Sub()
+                   CType(F.MessdatenBindingSource(1), DataRowView)("Einheit1_Index") = DBNull.Value
+                   CType(F.MessdatenBindingSource(1), DataRowView)("Brennstoff_Text") = DBNull.Value
+               End Sub)
         Markiere(F.MessdatenDataGridView, 0, 1, 2)
         Dim pdf = Export(F.ButtonPdfExportPunkt, "pdf", filter)
         Assert.Equal("Report3", Bericht(pdf))
-        Assert.Contains(vbLf & "Erdgas" & vbTab & "Erdgas" & vbTab & "Erdgas" & vbTab & vbTab, pdf)
+        Assert.Contains(vbLf & "Erdgas" & vbTab & vbTab & "Erdgas" & vbTab & vbTab, pdf)
         Dim xls = Export(F.ButtonPdfExportPunkt, "xls", filter)
         Assert.Equal("Messung", Bericht(xls))
         Assert.StartsWith("Format: " & My.Resources.EXCEL, xls)
@@ -130,7 +133,13 @@ Public Class ReportTests
         Dim verlauf = Messung(My.Resources.ContinousMeasurement, "V", 1, 2)
         ' In the PDF report each point measurement keeps the column of its name (CO in row 5), beside a
         ' continuous one, whose column stays empty.
-        App.UI(Sub() F.MessungenBindingSource.Position = punkte(1))
+        App.UI(Sub()
+                   F.MessungenBindingSource.Position = punkte(1)
+                   ' A data row with neither unit index nor fuel.
+                   Dim zeile = Ds.Tables("Messdaten").Select("MESSUNGID = " & CType(F.MessungenBindingSource.Current, DataRowView)("MESSUNGID"))(0)
+                   zeile("Einheit1_Index") = DBNull.Value
+                   zeile("Brennstoff_Text") = DBNull.Value
+               End Sub)
         Markiere(F.MessungenDataGridView, punkte(0), punkte(1), verlauf)
         datei = Path.Combine(Dir, "verlauf.pdf")
         App.Answering(Sub() Klick(F.ButtonPdfExportPunktMessungen), datei, "OK", "OK")
