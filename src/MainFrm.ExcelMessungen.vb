@@ -1,4 +1,3 @@
-Imports DAS51.SerialPortEventArgs
 Imports System.IO.Ports
 Imports System.Management
 Imports Microsoft.Reporting.WinForms

@@ -1,7 +1,5 @@
 Imports System.IO.Ports
-Imports PELTATIA.Messaging
 
-Imports PELTATIA.Win.IO.Ports
 Imports Microsoft.Reporting.WinForms
 
 Imports System.Data
