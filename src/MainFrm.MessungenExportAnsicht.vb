@@ -167,17 +167,17 @@ Partial Public Class MainFrm
         Dim Norm As Double
         Dim einheit1unit As String = ""
         If MessdatenDataGridView.Rows.Count > 0 Then
-            Dim tmp1 As String = MessdatenDataGridView.Rows(0).Cells(My.Resources.Einheit1Index).Value.ToString()
+            Dim einheit1Index As String = MessdatenDataGridView.Rows(0).Cells(My.Resources.Einheit1Index).Value.ToString()
             ' A DBNull reference value is taken as 0.
             Norm = If(IsDBNull(MessdatenDataGridView.Rows(0).Cells("DataGridViewTextBoxColumn51").Value), 0, MessdatenDataGridView.Rows(0).Cells("DataGridViewTextBoxColumn51").Value)
             ' Codes 0 and 4 both mean ppm and codes 1 and 5 both mean mg/m³; any other code leaves
             ' the brackets empty, e.g. "CO []".
-            If tmp1 = "0" Then einheit1unit = "ppm"
-            If tmp1 = "1" Then einheit1unit = My.Resources.MgM3
-            If tmp1 = "2" Then einheit1unit = My.Resources.MgKwh0
-            If tmp1 = "3" Then einheit1unit = My.Resources.MgMJ
-            If tmp1 = "4" Then einheit1unit = "ppm"
-            If tmp1 = "5" Then einheit1unit = My.Resources.MgM3
+            If einheit1Index = "0" Then einheit1unit = "ppm"
+            If einheit1Index = "1" Then einheit1unit = My.Resources.MgM3
+            If einheit1Index = "2" Then einheit1unit = My.Resources.MgKwh0
+            If einheit1Index = "3" Then einheit1unit = My.Resources.MgMJ
+            If einheit1Index = "4" Then einheit1unit = "ppm"
+            If einheit1Index = "5" Then einheit1unit = My.Resources.MgM3
             MessdatenDataGridView.Columns(My.Resources.COEinheit1).HeaderText = My.Resources.CO &
                 " [" & einheit1unit & "]"
             MessdatenDataGridView.Columns(My.Resources.NOEinheit1).HeaderText = My.Resources.NO &

@@ -238,10 +238,10 @@ Partial Public Class MainFrm
         Dim MyClockHandler = New clsDigitalClock(e.Graphics)
         Dim height As Integer = sender.ClientSize.Height
         Dim width As Integer = sender.ClientSize.Width
-        Dim MyFonthalfmax As Font
-        Dim MyFonthalfmax2 As Font
-        Dim MyFonthalfmax3 As Font
-        Dim halfsizeheight As Integer
+        Dim ValueFont As Font
+        Dim IndexFont As Font
+        Dim NameFont As Font
+        Dim fontHeight As Integer
         ' The tile's Tag holds the row index of the grid value it shows.
         Dim ndx = sender.Tag
         With OnlineDataGrid
@@ -259,48 +259,48 @@ Partial Public Class MainFrm
 
             ' The digit height is a third of the tile's smaller side. For example, a 300 x 180
             ' tile gives 60 px. The Double result is rounded when stored into the Integer.
-            halfsizeheight = height / 3
+            fontHeight = height / 3
             If width < height Then
-                halfsizeheight = width / 3
+                fontHeight = width / 3
             End If
 
-            MyFonthalfmax = New Font(Me.Font.FontFamily, halfsizeheight, FontStyle.Regular, GraphicsUnit.Pixel)
+            ValueFont = New Font(Me.Font.FontFamily, fontHeight, FontStyle.Regular, GraphicsUnit.Pixel)
 
 
-            Dim textSize = MyClockHandler.MeasureString(Value, MyFonthalfmax)
+            Dim textSize = MyClockHandler.MeasureString(Value, ValueFont)
             ' The value is right-aligned with a 10% margin. For example, width 300 and text
             ' 120 give x = 300 - 30 - 120 = 150.
             Dim x As Integer = width - width / 10 - textSize.Width
             Dim y As Integer = height / 10
 
-            Dim newTime As String = Value
-            MyClockHandler.DrawSegmentString(newTime, MyFonthalfmax, Brushes.Red, x, y)
+            Dim shownText As String = Value
+            MyClockHandler.DrawSegmentString(shownText, ValueFont, Brushes.Red, x, y)
 
-            newTime = Text & " " & Unit
-            halfsizeheight = height / 8
-            MyFonthalfmax3 = New Font(Me.Font.FontFamily, halfsizeheight, FontStyle.Regular, GraphicsUnit.Pixel)
+            shownText = Text & " " & Unit
+            fontHeight = height / 8
+            NameFont = New Font(Me.Font.FontFamily, fontHeight, FontStyle.Regular, GraphicsUnit.Pixel)
 
-            textSize = e.Graphics.MeasureString(newTime, MyFonthalfmax3)
+            textSize = e.Graphics.MeasureString(shownText, NameFont)
             x = width / 2 - (textSize.Width / 2)
             ' The name and unit sit in the bottom part of the tile. For example, height 180
             ' gives y = 180 - 40 = 140.
             y = height - height / 4.5
-            e.Graphics.DrawString(newTime, MyFonthalfmax3, Brushes.White, x, y)
+            e.Graphics.DrawString(shownText, NameFont, Brushes.White, x, y)
 
 
             ' The row index is drawn small in the top-left corner to identify the tile.
-            newTime = ndx.ToString
+            shownText = ndx.ToString
 
-            halfsizeheight = height / 12
-            MyFonthalfmax2 = New Font(Me.Font.FontFamily, halfsizeheight, FontStyle.Regular, GraphicsUnit.Pixel)
+            fontHeight = height / 12
+            IndexFont = New Font(Me.Font.FontFamily, fontHeight, FontStyle.Regular, GraphicsUnit.Pixel)
 
-            textSize = e.Graphics.MeasureString(newTime, MyFonthalfmax2)
+            textSize = e.Graphics.MeasureString(shownText, IndexFont)
             x = width / 20
             y = height / 30
-            e.Graphics.DrawString(newTime, MyFonthalfmax2, Brushes.Gray, x, y)
-            MyFonthalfmax.Dispose()
-            MyFonthalfmax2.Dispose()
-            MyFonthalfmax3.Dispose()
+            e.Graphics.DrawString(shownText, IndexFont, Brushes.Gray, x, y)
+            ValueFont.Dispose()
+            IndexFont.Dispose()
+            NameFont.Dispose()
         End With
     End Sub
 End Class

@@ -10,7 +10,7 @@ Partial Public Class MainFrm
     ' Code added 140203
     Private Sub ButtonPdfExport_Click(sender As System.Object, e As System.EventArgs)
 
-        Dim Byte1() As Byte
+        Dim bytes() As Byte
         Dim MeinReportViewer As New ReportViewer
         ' "Gasmessung" must match the dataset name inside the Report1 .rdlc files.
         Dim ReportDataQuelle As New ReportDataSource("Gasmessung", MessdatenBindingSource)
@@ -70,7 +70,7 @@ Partial Public Class MainFrm
                 MeinReportViewer.LocalReport.Refresh()
 
                 'export report to PDF
-                Byte1 = MeinReportViewer.LocalReport.Render(My.Resources.PdfExtension)
+                bytes = MeinReportViewer.LocalReport.Render(My.Resources.PdfExtension)
                 Dim mycount As Integer
                 Dim myDocsmapnode As Microsoft.Reporting.WinForms.DocumentMapNode
                 myDocsmapnode = MeinReportViewer.LocalReport.GetDocumentMap()
@@ -79,15 +79,15 @@ Partial Public Class MainFrm
                 ' Release the report sandbox only after Render and GetTotalPages, since both run the
                 ' report in it.
                 MeinReportViewer.LocalReport.ReleaseSandboxAppDomain()
-                Dim Stream1 As System.IO.Stream = Nothing
+                Dim stream As System.IO.Stream = Nothing
 
                 Try
-                    Stream1 = mySaveFileDialog.OpenFile
+                    stream = mySaveFileDialog.OpenFile
 
-                    If Not (Stream1 Is Nothing) Then
+                    If Not (stream Is Nothing) Then
 
-                        Stream1.Write(Byte1, 0, Byte1.Length)
-                        Stream1.Close()
+                        stream.Write(bytes, 0, bytes.Length)
+                        stream.Close()
 
                         ' Opens the saved file with the program Windows associates with its extension.
                         System.Diagnostics.Process.Start(mySaveFileDialog.FileName)
@@ -98,14 +98,14 @@ Partial Public Class MainFrm
                 Catch Exception As Exception
 
                     ' Any failure while creating, writing or opening the saved file shows its cause.
-                    If Stream1 IsNot Nothing Then Stream1.Close()
+                    If stream IsNot Nothing Then stream.Close()
                     MessageBox.Show(Exception.Message, My.Resources.ErrorString, System.Windows.Forms.MessageBoxButtons.OK, MessageBoxIcon.Error)
 
                 End Try
             End If
 
             ' Drop the rendered bytes so the buffer is not kept until the next export.
-            Byte1 = Nothing
+            bytes = Nothing
         Finally
             SekundenTimer.Enabled = True
             MeinReportViewer.Dispose()
@@ -174,7 +174,7 @@ Partial Public Class MainFrm
 
     Private Sub ButtonPdfExportPunkt_Click(sender As System.Object, e As System.EventArgs)
 
-        Dim Byte1() As Byte
+        Dim bytes() As Byte
         Dim MeinReportViewer As New ReportViewer
         Dim messungReportDataSource As ReportDataSource = Nothing
         Dim daten_ReportDataSource As ReportDataSource = Nothing
@@ -318,24 +318,24 @@ Partial Public Class MainFrm
                     ' Render takes the resource EXCEL format name here, not the file extension.
                     Export_FileFormat = My.Resources.EXCEL
                 End If
-                Byte1 = MeinReportViewer.LocalReport.Render(Export_FileFormat)
+                bytes = MeinReportViewer.LocalReport.Render(Export_FileFormat)
                 Dim mycount As Integer
                 Dim myDocsmapnode As Microsoft.Reporting.WinForms.DocumentMapNode
                 myDocsmapnode = MeinReportViewer.LocalReport.GetDocumentMap()
                 mycount = MeinReportViewer.LocalReport.GetTotalPages()
 
                 MeinReportViewer.LocalReport.ReleaseSandboxAppDomain()
-                Dim Stream1 As System.IO.Stream = Nothing
+                Dim stream As System.IO.Stream = Nothing
 
                 Try
                     ' OpenFile is inside the Try here, so a file that cannot be opened also ends in
                     ' the message below.
-                    Stream1 = mySaveFileDialog.OpenFile
+                    stream = mySaveFileDialog.OpenFile
 
-                    If Not (Stream1 Is Nothing) Then
+                    If Not (stream Is Nothing) Then
 
-                        Stream1.Write(Byte1, 0, Byte1.Length)
-                        Stream1.Close()
+                        stream.Write(bytes, 0, bytes.Length)
+                        stream.Close()
 
                         System.Diagnostics.Process.Start(mySaveFileDialog.FileName)
 
@@ -344,12 +344,12 @@ Partial Public Class MainFrm
 
                 Catch Exception As Exception
 
-                    If Stream1 IsNot Nothing Then Stream1.Close()
+                    If stream IsNot Nothing Then stream.Close()
                     MessageBox.Show(Exception.Message, My.Resources.ErrorString, System.Windows.Forms.MessageBoxButtons.OK, MessageBoxIcon.Error)
 
                 End Try
             End If
-            Byte1 = Nothing
+            bytes = Nothing
         Finally
             SekundenTimer.Enabled = True
             MeinReportViewer.Dispose()

@@ -287,7 +287,7 @@ Partial Public Class MediaTimer
     Private _startTime As Date
     Private TimerOneShotCallbackDelegate As NativeMethods.TimeProc
     Private TimerActive As Boolean
-    Private Warlock As Object
+    Private TimerLock As Object
     Private NextMilliseconds As Long
     Private PerformanceStartCount As Long
     Private SampleCount As Long
@@ -328,7 +328,7 @@ Partial Public Class MediaTimer
 #End Region
 
     Public Sub New()
-        Warlock = New Object
+        TimerLock = New Object
         'This delegate is asigned to an instance level private field
         'because if it is passed directly to the timeSetEvent function
         'garbage collection is not aware that the function pointer is
@@ -424,7 +424,7 @@ Partial Public Class MediaTimer
     End Sub
 
     Private Sub ActivateNativeTimer(ByVal millisecs As UInt32)
-        SyncLock Warlock
+        SyncLock TimerLock
             TimerActive = True
             ' Mode 0 matches TIME_ONESHOT, so each tick arms a fresh one-shot with 1 ms
             ' resolution. The lock keeps TimerActive and _timerId consistent with KillNativeTimer.
@@ -435,7 +435,7 @@ Partial Public Class MediaTimer
     Private Sub KillNativeTimer()
         'If stopping and Timer is not active, exit completely,
         'lock will be release on exit.
-        SyncLock Warlock
+        SyncLock TimerLock
             If Not TimerActive Then Exit Sub
             TimerActive = False
             Dim rval As UInt32 = NativeMethods.timeKillEvent(_timerId)

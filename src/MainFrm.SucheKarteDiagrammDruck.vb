@@ -73,15 +73,13 @@ Partial Public Class MainFrm
         Next
         ' The file dialog only opens when no transfer folder is known yet.
         If (My.Settings.CSVIOFolder = "" Or MMCKarteOK() = False) Then
-            Dim s3 As New SaveFileDialog
-            With s3
+            Dim saveDlg As New SaveFileDialog
+            With saveDlg
                 .InitialDirectory = ImportMessungPath
                 .FileName = J2KDVTXT
-                With s3
-                    .Filter = CSVFilter
-                    .AddExtension = True
-                    .Title = OpenMeasurementFile
-                End With
+                .Filter = CSVFilter
+                .AddExtension = True
+                .Title = OpenMeasurementFile
 
                 If .ShowDialog = System.Windows.Forms.DialogResult.OK Then
                     ImportMessungPath = .FileName
@@ -218,7 +216,7 @@ Partial Public Class MainFrm
             ' by grid column. Column 0 is never plotted.
             Dim AktuelleSerie(MessdatenDataGridView.ColumnCount) As System.Windows.Forms.DataVisualization.Charting.Series
             Dim yMax As Double = 0
-            Dim Herausgespart As Integer = 0
+            Dim AnzahlSerien As Integer = 0
             ' Allows up to 200 plottable columns. The array is cut down to the real count after
             ' the loop. An index error here is caught by the outer Try, and the chart then stays
             ' partly built.
@@ -228,7 +226,7 @@ Partial Public Class MainFrm
             For Messreihe As Integer = 1 To MessdatenDataGridView.ColumnCount - 1
                 'Wenn die Spalte nicht sichtbar geschalten ist,
                 'dann nicht
-                Dim test As Integer
+                Dim Zeichnen As Boolean
                 ' Pressure (Pascal), H2, comment, ID and serial-number columns are not drawn, nor
                 ' are hidden columns. Matching on "Kommentar", "ID" and "Seriennummer" hits any
                 ' property name containing that text.
@@ -238,11 +236,11 @@ Partial Public Class MainFrm
                     CInt(MessdatenDataGridView.Columns(Messreihe).DataPropertyName.LastIndexOf("Kommentar")) >= 0 OrElse _
                     CInt(MessdatenDataGridView.Columns(Messreihe).DataPropertyName.LastIndexOf("ID")) >= 0 OrElse _
                     CInt(MessdatenDataGridView.Columns(Messreihe).DataPropertyName.LastIndexOf("Seriennummer")) >= 0 Then
-                    test = 0
+                    Zeichnen = False
                 Else
-                    test = 1
+                    Zeichnen = True
                 End If
-                If test Then
+                If Zeichnen Then
                     AktuelleSerie(Messreihe) = New System.Windows.Forms.DataVisualization.Charting.Series(MessdatenDataGridView.Columns(Messreihe).DataPropertyName)
                     GenerateSeries(AktuelleSerie(Messreihe), System.Drawing.Color.FromArgb(Zufall.Next(256), Zufall.Next(256), Zufall.Next(256)),
                                    System.Windows.Forms.DataVisualization.Charting.AxisType.Primary,
@@ -259,20 +257,20 @@ Partial Public Class MainFrm
                     Catch
                     End Try
                     '***************** Erzeuge Liste mit Checkboxen
-                    chkMessdata(Herausgespart) = New System.Windows.Forms.CheckBox
-                    chkMessdata(Herausgespart).Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-                    chkMessdata(Herausgespart).AutoSize = True
+                    chkMessdata(AnzahlSerien) = New System.Windows.Forms.CheckBox
+                    chkMessdata(AnzahlSerien).Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+                    chkMessdata(AnzahlSerien).AutoSize = True
                     ' Boxes are stacked 17 pixels apart starting at y = 4. For example, the third
                     ' box (index 2) sits at y = 38.
-                    chkMessdata(Herausgespart).Location = New System.Drawing.Point(2, (2 + ((17 * Herausgespart) + 2)))
-                    chkMessdata(Herausgespart).Name = "chk" + MessdatenDataGridView.Columns(Messreihe).DataPropertyName
-                    chkMessdata(Herausgespart).Size = New System.Drawing.Size(78, 17)
-                    chkMessdata(Herausgespart).TabIndex = 1
-                    chkMessdata(Herausgespart).Text = MessdatenDataGridView.Columns(Messreihe).HeaderText
-                    chkMessdata(Herausgespart).UseVisualStyleBackColor = True
-                    chkMessdata(Herausgespart).Checked = False
+                    chkMessdata(AnzahlSerien).Location = New System.Drawing.Point(2, (2 + ((17 * AnzahlSerien) + 2)))
+                    chkMessdata(AnzahlSerien).Name = "chk" + MessdatenDataGridView.Columns(Messreihe).DataPropertyName
+                    chkMessdata(AnzahlSerien).Size = New System.Drawing.Size(78, 17)
+                    chkMessdata(AnzahlSerien).TabIndex = 1
+                    chkMessdata(AnzahlSerien).Text = MessdatenDataGridView.Columns(Messreihe).HeaderText
+                    chkMessdata(AnzahlSerien).UseVisualStyleBackColor = True
+                    chkMessdata(AnzahlSerien).Checked = False
 
-                    AddHandler chkMessdata(Herausgespart).CheckedChanged, New System.EventHandler(AddressOf CheckHandler)
+                    AddHandler chkMessdata(AnzahlSerien).CheckedChanged, New System.EventHandler(AddressOf CheckHandler)
 
                     'Deaktivieren da alles nur optischer Kram ist
                     MeasurementsChart.Series(MessdatenDataGridView.Columns(Messreihe).DataPropertyName).IsVisibleInLegend = False
@@ -281,16 +279,16 @@ Partial Public Class MainFrm
                     MeasurementsChart.Series(MessdatenDataGridView.Columns(Messreihe).DataPropertyName).Enabled = False
                     MeasurementsChart.Series(MessdatenDataGridView.Columns(Messreihe).DataPropertyName).LegendText = MessdatenDataGridView.Columns(Messreihe).HeaderText
                     If My.Settings.DiagramCheckSettings.IndexOf(MessdatenDataGridView.Columns(Messreihe).DataPropertyName) >= 0 Then
-                        chkMessdata(Herausgespart).Checked = True
+                        chkMessdata(AnzahlSerien).Checked = True
                         MeasurementsChart.Series(MessdatenDataGridView.Columns(Messreihe).DataPropertyName).IsVisibleInLegend = True
                         MeasurementsChart.Series(MessdatenDataGridView.Columns(Messreihe).DataPropertyName).Enabled = True
                     End If
-                    PanelPoints.Controls.Add(chkMessdata(Herausgespart))
+                    PanelPoints.Controls.Add(chkMessdata(AnzahlSerien))
 
-                    Herausgespart += 1
+                    AnzahlSerien += 1
                 End If
             Next
-            Array.Resize(chkMessdata, Herausgespart)
+            Array.Resize(chkMessdata, AnzahlSerien)
 
             ' Series and checkboxes are rebuilt even for the numeric tab. Axis, cursor and label
             ' setup only happen when the graphic tab is shown.
@@ -429,7 +427,7 @@ Partial Public Class MainFrm
     ''' <summary>
     ''' Erkennung des rechten Maustasten Klicks. 
     ''' </summary>
-    Private Sub Chart1_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MeasurementsChart.MouseClick
+    Private Sub MeasurementsChart_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MeasurementsChart.MouseClick
         If (e.Button = Windows.Forms.MouseButtons.Right) Then '		True wenn recht Taste
         End If
     End Sub
@@ -450,7 +448,7 @@ Partial Public Class MainFrm
     ''' <summary>
     ''' Den Zoom mit dem Mausrad
     ''' </summary>
-    Private Sub Chart1_MouseWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MeasurementsChart.MouseWheel
+    Private Sub MeasurementsChart_MouseWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MeasurementsChart.MouseWheel
         ' For time values the chart axis counts in days. One wheel step of 0.001 therefore moves
         ' an axis end by about 86 seconds.
         Dim granularity As Double = 0.001
@@ -536,7 +534,7 @@ Partial Public Class MainFrm
 
     End Sub
 
-    Private Sub Chart1_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles MeasurementsChart.Leave
+    Private Sub MeasurementsChart_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles MeasurementsChart.Leave
         ' Focus is taken back because only the focused control receives MouseWheel events. Without
         ' this, wheel zoom stops once another control gets focus.
         MeasurementsChart.Focus()
