@@ -124,7 +124,6 @@ Public Class EinstellungenDBFrm
         ' beliebigen SQL Befehl auf Datenbank anwenden
         Dim cmd As SqlCeCommand
         Dim returnvalue As Integer
-        Dim e As Exception
         Try
             cmd = New SqlCeCommand(strSQL, con)
 
@@ -132,8 +131,7 @@ Public Class EinstellungenDBFrm
             Meldung("Rows affected by SQL Command " & returnvalue.ToString)
 
         Catch ex As Exception
-            e = ex
-            Meldung("Fehlermeldung: " & e.Message)
+            Meldung("Fehlermeldung: " & ex.Message)
         End Try
     End Sub
 
@@ -611,11 +609,11 @@ Public Class EinstellungenDBFrm
 
         If success Then
             ' sichern durchführen
-            MessageBox.Show(My.Resources.DatabaseSavedTo & Chr(13) & sDateiname, My.Resources.SaveDatabase, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(My.Resources.DatabaseSavedTo & vbCr & sDateiname, My.Resources.SaveDatabase, MessageBoxButtons.OK, MessageBoxIcon.Information)
             ' dtLetzteSicherung changes only after a successful write.
             dtLetzteSicherung = Now
         Else
-            MessageBox.Show(My.Resources.DatabaseCouldntBeSaved & Chr(13) & sDateiname, My.Resources.SaveDatabase, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show(My.Resources.DatabaseCouldntBeSaved & vbCr & sDateiname, My.Resources.SaveDatabase, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
 
     End Sub

@@ -9,7 +9,7 @@ Public Class KundenZumGerätFrm
         sFilename = My.Settings.CSVIOFolder & My.Resources.J2KDVTXT
         If (System.IO.File.Exists(sFilename)) Then
             ' Only Yes continues. No and Cancel both leave the existing file untouched.
-            If MessageBox.Show(My.Resources.TheFile & sFilename & My.Resources.Exists & Chr(10) & My.Resources.OverwriteFileQuestion, My.Resources.TransferCustomer, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question) <> DialogResult.Yes Then
+            If MessageBox.Show(My.Resources.TheFile & sFilename & My.Resources.Exists & vbLf & My.Resources.OverwriteFileQuestion, My.Resources.TransferCustomer, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question) <> DialogResult.Yes Then
                 Exit Sub
             End If
         End If
@@ -57,8 +57,6 @@ Public Class KundenZumGerätFrm
         Dim Messungenname As String = My.Resources.Measurement
         Dim writer As StreamWriter = Nothing
         Dim mDataGrid As DataGridView = MainFrm.KundenDataGridView
-        Dim mMessorteta As DAS5DatabaseDataSetTableAdapters.MessorteTableAdapter = MainFrm.MessorteTableAdapter
-        Dim mKundenta As DAS5DatabaseDataSetTableAdapters.KundenTableAdapter = MainFrm.KundenTableAdapter
 
         Dim anz As Int32 = 0
 

@@ -170,10 +170,8 @@ Partial Public Class MainFrm
             Messungen.Rows(c2).Item("Messung38") = row.Cells("SeriennummerDataGridViewTextBoxColumn").Value.ToString
             ' The oil type is stored as text produced from its index cell.
             Messungen.Rows(c2).Item("Messung39") = OilDerivateToString(row.Cells("Ölderivat_Index").Value.ToString)
-            Dim RussString As String = ""
             ' The three soot-number cells are combined into one string in Messung40.
-            RussString = RussZahlToString(row.Cells("DGV_Russzahl_1").Value.ToString, row.Cells("DGV_Russzahl_2").Value.ToString, row.Cells("DGV_Russzahl_3").Value.ToString)
-            Messungen.Rows(c2).Item("Messung40") = RussString
+            Messungen.Rows(c2).Item("Messung40") = RussZahlToString(row.Cells("DGV_Russzahl_1").Value.ToString, row.Cells("DGV_Russzahl_2").Value.ToString, row.Cells("DGV_Russzahl_3").Value.ToString)
         Next
 
     End Sub

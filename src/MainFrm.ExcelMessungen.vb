@@ -23,13 +23,10 @@ Partial Public Class MainFrm
         Messungen = New DataTable("Messungen")
         Kunde = New DataTable("Daten")
         Messort = New DataTable("Messorte")
-        Dim ReportZeile As Integer = 1
 
-        ' Creates Messung1 to Messung55. ReportZeile runs in step with iSpalte, so the numbering
-        ' starts at 1.
+        ' Creates Messung1 to Messung55.
         For iSpalte = 1 To 55
-            Messungen.Columns.Add("Messung" & ReportZeile.ToString)
-            ReportZeile += 1
+            Messungen.Columns.Add("Messung" & iSpalte.ToString)
         Next
 
         Messungen.Columns.Add("BerEinheit")
@@ -113,7 +110,6 @@ Partial Public Class MainFrm
 
 
         Dim Zeit As DateTime
-        Dim DatumUhrzeit As String
 
 
 
@@ -256,13 +252,7 @@ ResultList:
                 Messungen.Rows(iAnzahlAlleSelected)("Messung38") = Datenzeile.Row("Seriennummer")
                 Messungen.Rows(iAnzahlAlleSelected)("Messung39") = OilDerivateToString(Datenzeile.Row("Ölderivat_Index").ToString)
 
-                DatumUhrzeit = ""
-                ' This variable holds the soot text built from the three Russzahl fields, not a
-                ' date.
-                DatumUhrzeit = RussZahlToString(Datenzeile.Row("Russzahl_1").ToString, Datenzeile.Row("Russzahl_2").ToString, Datenzeile.Row("Russzahl_3").ToString)
-
-
-                Messungen.Rows(iAnzahlAlleSelected)("Messung40") = DatumUhrzeit
+                Messungen.Rows(iAnzahlAlleSelected)("Messung40") = RussZahlToString(Datenzeile.Row("Russzahl_1").ToString, Datenzeile.Row("Russzahl_2").ToString, Datenzeile.Row("Russzahl_3").ToString)
 
                 ' With more than one data row, the index advances for each row. A measurement's
                 ' rows then land in consecutive table rows starting at its base index. With one

@@ -106,8 +106,8 @@ Partial Public Class MainFrm
                     bytes = viewer.LocalReport.Render(My.Resources.PdfExtension)
                 End If
 
-                Dim documentMap As DocumentMapNode = viewer.LocalReport.GetDocumentMap()
-                Dim pages As Integer = viewer.LocalReport.GetTotalPages()
+                viewer.LocalReport.GetDocumentMap()
+                viewer.LocalReport.GetTotalPages()
                 viewer.LocalReport.ReleaseSandboxAppDomain()
                 Dim stream As Stream = Nothing
                 Try

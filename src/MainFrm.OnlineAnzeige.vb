@@ -69,7 +69,6 @@ Partial Public Class MainFrm
                     Null.ChartType = DataVisualization.Charting.SeriesChartType.Line
                     Null.BorderWidth = 1
                     Null.XValueType = DataVisualization.Charting.ChartValueType.Time
-                    Null.YValueType = DataVisualization.Charting.ChartValueType.Single
                     Null.YValueType = DataVisualization.Charting.ChartValueType.Double
                     Null.YValuesPerPoint = 2
                     Null.Color = Color.Black
@@ -183,7 +182,7 @@ Partial Public Class MainFrm
             HM_O2_Value = OnlineDataGrid.Rows(0).Cells(1).Value
             HM_O2_Unit = OnlineDataGrid.Rows(0).Cells(2).Value
 
-            HM_O2_Bezug_Value = Protocol.GetValueByIndex("C3").Value / (10.0).ToString
+            HM_O2_Bezug_Value = Protocol.GetValueByIndex("C3").Value / 10.0
             HM_O2_Bezug_Unit = "%"
 
             HM_CO_Value = OnlineDataGrid.Rows(1).Cells(1).Value

@@ -47,13 +47,11 @@ Partial Public Class MainFrm
             UnitValue = 0 ' ppm
             ValueFaktor = 0
 
-            Dim TempStruct = Protocol.GetValueByIndex("C3")
             ' The factor is in tenths of a percent. For example, 105 gives "10.5%", with the
             ' decimal separator taken from the thread's CurrentCulture.
-            ValueFaktor = TempStruct.Value
+            ValueFaktor = Protocol.GetValueByIndex("C3").Value
 
-            TempStruct = Protocol.GetValueByIndex("C4")
-            UnitValue = TempStruct.Value
+            UnitValue = Protocol.GetValueByIndex("C4").Value
 
             If UnitValue = 0 Then
                 EinheitString = "ppm"
@@ -156,7 +154,7 @@ Partial Public Class MainFrm
 
         ' Forces the tiles to repaint with the values now in the grid.
         For i = 0 To OnlinePanel.Controls.Count - 1
-            DirectCast(OnlinePanel.Controls(i), Control).Invalidate()
+            OnlinePanel.Controls(i).Invalidate()
         Next
 
         ' The timer is restarted only after a read has completed, and not while paused.

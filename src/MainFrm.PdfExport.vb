@@ -71,10 +71,8 @@ Partial Public Class MainFrm
 
                 'export report to PDF
                 bytes = MeinReportViewer.LocalReport.Render(My.Resources.PdfExtension)
-                Dim mycount As Integer
-                Dim myDocsmapnode As Microsoft.Reporting.WinForms.DocumentMapNode
-                myDocsmapnode = MeinReportViewer.LocalReport.GetDocumentMap()
-                mycount = MeinReportViewer.LocalReport.GetTotalPages()
+                MeinReportViewer.LocalReport.GetDocumentMap()
+                MeinReportViewer.LocalReport.GetTotalPages()
 
                 ' Release the report sandbox only after Render and GetTotalPages, since both run the
                 ' report in it.
@@ -319,10 +317,8 @@ Partial Public Class MainFrm
                     Export_FileFormat = My.Resources.EXCEL
                 End If
                 bytes = MeinReportViewer.LocalReport.Render(Export_FileFormat)
-                Dim mycount As Integer
-                Dim myDocsmapnode As Microsoft.Reporting.WinForms.DocumentMapNode
-                myDocsmapnode = MeinReportViewer.LocalReport.GetDocumentMap()
-                mycount = MeinReportViewer.LocalReport.GetTotalPages()
+                MeinReportViewer.LocalReport.GetDocumentMap()
+                MeinReportViewer.LocalReport.GetTotalPages()
 
                 MeinReportViewer.LocalReport.ReleaseSandboxAppDomain()
                 Dim stream As System.IO.Stream = Nothing

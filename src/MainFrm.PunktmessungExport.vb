@@ -123,9 +123,7 @@ Partial Public Class MainFrm
                     Messungen.Rows(35).Item(Aktuellezahl) = oDBRow.Item("Reserved_N1")
                     Messungen.Rows(36).Item(Aktuellezahl) = oDBRow.Item("Reserved_N2")
                     Messungen.Rows(37).Item(Aktuellezahl) = OilDerivateToString(oDBRow.Row.Item("Ölderivat_Index").ToString)
-                    Dim Russzahl As String = ""
-                    Russzahl = RussZahlToString(oDBRow.Row.Item("Russzahl_1").ToString, oDBRow.Row.Item("Russzahl_2").ToString, oDBRow.Row.Item("Russzahl_3").ToString)
-                    Messungen.Rows(38).Item(Aktuellezahl) = Russzahl
+                    Messungen.Rows(38).Item(Aktuellezahl) = RussZahlToString(oDBRow.Row.Item("Russzahl_1").ToString, oDBRow.Row.Item("Russzahl_2").ToString, oDBRow.Row.Item("Russzahl_3").ToString)
 
                     ' A two-digit year is used to fit the column; "T" gives the long time pattern
                     ' of the current culture.

@@ -21,13 +21,12 @@ Partial Public Class MainFrm
     ''' </summary>
     Private Sub PrepareExportPunktMessungTabelle(ByRef Parameter() As ReportParameter, ByRef Messungen As DataTable)
         Dim anzMessungen As Integer
-        Dim i, j, k As Integer
+        Dim i, j As Integer
         Dim tmpRow As DataRow
         Dim MessungEinheit As String
         Dim isAtLeastOneParameterValid As Boolean
         Dim tmpselMessung As DataGridViewRow
         Dim tmpMessDatum As Date
-        Dim tmpRusszahlString As String
 
 
         'Mittendrangehängt da kein bock auf renummerieren
@@ -155,7 +154,7 @@ Partial Public Class MainFrm
             Messungen.Rows(3).Item(anzMessungen) = tmpselMessung.Cells("O2DataGridViewTextBoxColumn").Value.ToString
 
             ' Row 4 is filled only for unit indices 4 and 5. For all others it stays blank.
-            If CBool(Not tmpselMessung.Cells("Einheit1_Index").Value.ToString() = "" AndAlso (tmpselMessung.Cells("Einheit1_Index").Value = 4 Or tmpselMessung.Cells("Einheit1_Index").Value = 5)) Then
+            If Not tmpselMessung.Cells("Einheit1_Index").Value.ToString() = "" AndAlso (tmpselMessung.Cells("Einheit1_Index").Value = 4 Or tmpselMessung.Cells("Einheit1_Index").Value = 5) Then
                 Messungen.Rows(4).Item(anzMessungen) = tmpselMessung.Cells("DataGridViewTextBoxColumn51").Value.ToString
             Else
                 Messungen.Rows(4).Item(anzMessungen) = ""
@@ -203,10 +202,8 @@ Partial Public Class MainFrm
             ' Row 37 holds the text form of the oil derivative index, not the index itself.
             Messungen.Rows(37).Item(anzMessungen) = OilDerivateToString(tmpselMessung.Cells("Ölderivat_Index").Value.ToString)
 
-            tmpRusszahlString = ""
             ' The three smoke numbers are combined into one cell in row 38.
-            tmpRusszahlString = RussZahlToString(tmpselMessung.Cells("DGV_Russzahl_1").Value.ToString, tmpselMessung.Cells("DGV_Russzahl_2").Value.ToString, tmpselMessung.Cells("DGV_Russzahl_3").Value.ToString)
-            Messungen.Rows(38).Item(anzMessungen) = tmpRusszahlString
+            Messungen.Rows(38).Item(anzMessungen) = RussZahlToString(tmpselMessung.Cells("DGV_Russzahl_1").Value.ToString, tmpselMessung.Cells("DGV_Russzahl_2").Value.ToString, tmpselMessung.Cells("DGV_Russzahl_3").Value.ToString)
 
 
         Next

@@ -180,25 +180,25 @@ Partial Public Class MainFrm
     Private Sub MessdatenDataGridView_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles MessdatenDataGridView.KeyDown
         ' Marking this key handled keeps the grid from acting on it. The same rule is applied to
         ' all four grids.
-        If e.KeyValue = 46 Then
+        If e.KeyValue = Keys.Delete Then
             e.Handled = True
         End If
     End Sub
 
     Private Sub MessungenDataGridView_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles MessungenDataGridView.KeyDown
-        If e.KeyValue = 46 Then
+        If e.KeyValue = Keys.Delete Then
             e.Handled = True
         End If
     End Sub
 
     Private Sub MessorteDataGridView_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles MessorteDataGridView.KeyDown
-        If e.KeyValue = 46 Then
+        If e.KeyValue = Keys.Delete Then
             e.Handled = True
         End If
     End Sub
 
     Private Sub KundenDataGridView_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles KundenDataGridView.KeyDown
-        If e.KeyValue = 46 Then
+        If e.KeyValue = Keys.Delete Then
             e.Handled = True
         End If
     End Sub
@@ -426,9 +426,9 @@ Partial Public Class MediaTimer
     Private Sub ActivateNativeTimer(ByVal millisecs As UInt32)
         SyncLock TimerLock
             TimerActive = True
-            ' Mode 0 matches TIME_ONESHOT, so each tick arms a fresh one-shot with 1 ms
-            ' resolution. The lock keeps TimerActive and _timerId consistent with KillNativeTimer.
-            _timerId = NativeMethods.timeSetEvent(millisecs, CUInt(1), TimerOneShotCallbackDelegate, IntPtr.Zero, CUInt(0))
+            ' Each tick arms a fresh one-shot with 1 ms resolution. The lock keeps TimerActive and
+            ' _timerId consistent with KillNativeTimer.
+            _timerId = NativeMethods.timeSetEvent(millisecs, CUInt(1), TimerOneShotCallbackDelegate, IntPtr.Zero, NativeMethods.TIME_ONESHOT)
         End SyncLock
     End Sub
 
@@ -438,7 +438,7 @@ Partial Public Class MediaTimer
         SyncLock TimerLock
             If Not TimerActive Then Exit Sub
             TimerActive = False
-            Dim rval As UInt32 = NativeMethods.timeKillEvent(_timerId)
+            NativeMethods.timeKillEvent(_timerId)
         End SyncLock
     End Sub
 

@@ -233,9 +233,9 @@ Partial Public Class MainFrm
                 If Not (MessdatenDataGridView.Columns(Messreihe).Visible) OrElse _
                    (MessdatenDataGridView.Columns(Messreihe).DataPropertyName = "Pascal") OrElse _
                    (MessdatenDataGridView.Columns(Messreihe).DataPropertyName = "H2") OrElse _
-                    CInt(MessdatenDataGridView.Columns(Messreihe).DataPropertyName.LastIndexOf("Kommentar")) >= 0 OrElse _
-                    CInt(MessdatenDataGridView.Columns(Messreihe).DataPropertyName.LastIndexOf("ID")) >= 0 OrElse _
-                    CInt(MessdatenDataGridView.Columns(Messreihe).DataPropertyName.LastIndexOf("Seriennummer")) >= 0 Then
+                    MessdatenDataGridView.Columns(Messreihe).DataPropertyName.LastIndexOf("Kommentar") >= 0 OrElse _
+                    MessdatenDataGridView.Columns(Messreihe).DataPropertyName.LastIndexOf("ID") >= 0 OrElse _
+                    MessdatenDataGridView.Columns(Messreihe).DataPropertyName.LastIndexOf("Seriennummer") >= 0 Then
                     Zeichnen = False
                 Else
                     Zeichnen = True

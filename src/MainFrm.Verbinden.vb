@@ -66,7 +66,7 @@ Partial Public Class MainFrm
                 btnVerbinden.Text = My.Resources.Resources.Disconnect
                 EnableTCPIPSettings(False)
                 ToolStripStatusLabel1.Text = My.Resources.Resources.ConnectedOn
-                lblSetup.Text = My.Resources.Resources.SerialNumberString & CInt(Protocol.Serialnumber)
+                lblSetup.Text = My.Resources.Resources.SerialNumberString & Protocol.Serialnumber
                 IsOpen = True
                 ' The serial paths only call Start, so they keep whatever interval was last set
                 ' here or in the designer.
@@ -88,18 +88,16 @@ Partial Public Class MainFrm
 
             ToolStripStatusLabel1.Text = My.Resources.Resources.ConnectingToDeviceOn & Port & My.Resources.Resources.WithString & Baud.ToString & My.Resources.Resources.Baud
             Application.DoEvents()
-            Dim iBaud As Integer = Baud
-            Dim sPort As String = Port
 
             ' Each attempt first blocks the UI thread for one second, so the form does not respond
             ' during that time; the scan in TryConnect repeats this for every port and baud rate.
             System.Threading.Thread.Sleep(1000)
-            Dim Success = Protocol.ConnectToJ2KNOn(sPort, iBaud)
+            Dim Success = Protocol.ConnectToJ2KNOn(Port, Baud)
             If Success Then
                 btnVerbinden.Text = My.Resources.Resources.Disconnect
                 EnableTCPIPSettings(False)
                 ToolStripStatusLabel1.Text = My.Resources.Resources.ConnectedOn & Port & My.Resources.Resources.WithString & Baud.ToString & My.Resources.Resources.Baud
-                lblSetup.Text = My.Resources.Resources.SerialNumberString & CInt(Protocol.Serialnumber)
+                lblSetup.Text = My.Resources.Resources.SerialNumberString & Protocol.Serialnumber
                 IsOpen = True
                 SekundenTimer.Start()
 
@@ -182,7 +180,7 @@ Partial Public Class MainFrm
                     btnVerbinden.Text = My.Resources.Resources.Disconnect
                     EnableTCPIPSettings(False)
                     ToolStripStatusLabel1.Text = My.Resources.Resources.ConnectedOn & ComPorts(i) & My.Resources.Resources.WithString & BaudRates(j).ToString & My.Resources.Resources.Baud
-                    lblSetup.Text = My.Resources.Resources.SerialNumberString & CInt(Protocol.Serialnumber)
+                    lblSetup.Text = My.Resources.Resources.SerialNumberString & Protocol.Serialnumber
                     ' The working port and rate are stored so the next connect tries them directly
                     ' before scanning.
                     My.Settings.MessgeraetCOM = strPort

@@ -541,7 +541,6 @@ Public Class NeueMessungFrm
 
     Public Sub AddWerte()       'Diese Routine wird alle Zeit aufgerufen
         Dim aktWerte As DataRow
-        Dim dtGuid As Date = Now
         With MainFrm.MessdatenBindingSource
             .AddNew()
             aktWerte = CType(MainFrm.MessdatenBindingSource.Current, DataRowView).Row
@@ -616,9 +615,6 @@ Public Class NeueMessungFrm
             StatuszeileAnzeigen()
             'Das Messgerät synchronisieren
             MainFrm.WantsToRead = False
-
-            Dim dtTest As Date = Now
-            Dim tTest As Integer = (dtTest - Now).Milliseconds
         End With
     End Sub
 
@@ -708,9 +704,6 @@ Public Class NeueMessungFrm
         Dim diff As TimeSpan = Now.Subtract(dtMessungStart)
         Dim dt As DateTime = New DateTime
         dt = dt.Add(diff)
-        Dim sT1 As String = My.Resources.ContinuousMeasurementActive
-        Dim sT2 As String = " " & My.Resources.MeasurementsStarttime & " "
-        Dim sT3 As String = ", " & My.Resources.MeasurementLength & " "
         Dim sT4 As String = My.Resources.MeasurementPoints
         Dim sT5 As String = My.Resources.PointMeasurementActive
 
@@ -881,7 +874,6 @@ Public Class NeueMessungFrm
     ''' Current("KUNDENID") reads depend on this move.
     ''' </summary>
     Private Function KundeVorhanden(sKundennummer As String) As Boolean
-        Dim aIndex As Integer = 0
         Dim iIndex = MainFrm.KundenBindingSource.Find("Kundennummer", sKundennummer)
         If (iIndex) > (-1) Then
             MainFrm.KundenBindingSource.Position = iIndex
@@ -897,7 +889,6 @@ Public Class NeueMessungFrm
     ''' must be showing that customer's measuring sites.
     ''' </summary>
     Private Function MessortVorhandenBeiKunde(sKundennummer As String) As Boolean
-        Dim aIndex As Integer = 0
         Dim iIndex = MainFrm.KundenBindingSource.Find("Kundennummer", sKundennummer)
         If (iIndex) > (-1) Then
             MainFrm.KundenBindingSource.Position = iIndex
