@@ -268,45 +268,43 @@ Partial Public Class MainFrm
             HM_ANALOG2_Value = OnlineDataGrid.Rows(26).Cells(1).Value
             HM_ANALOG2_Unit = OnlineDataGrid.Rows(26).Cells(2).Value
 
-            If (True) Then
-                ' C4 holds the reference unit code 0 to 5. Any other code leaves the unit text
-                ' empty.
-                Dim Bezugseinheit As Integer = Protocol.GetValueByIndex("C4").Value
-                HM_EINHEIT1_INDEX_VALUE = Bezugseinheit.ToString
+            ' C4 holds the reference unit code 0 to 5. Any other code leaves the unit text
+            ' empty.
+            Dim Bezugseinheit As Integer = Protocol.GetValueByIndex("C4").Value
+            HM_EINHEIT1_INDEX_VALUE = Bezugseinheit.ToString
 
-                HM_BEZUGSEINHEIT_VALUE = String.Empty
-                If Bezugseinheit = 0 Then
-                    HM_BEZUGSEINHEIT_VALUE = "ppm"
-                End If
-                If Bezugseinheit = 1 Then
-                    HM_BEZUGSEINHEIT_VALUE = My.Resources.MgM3
-                End If
-                If Bezugseinheit = 2 Then
-                    HM_BEZUGSEINHEIT_VALUE = "mg/kWh"
-                End If
-                If Bezugseinheit = 3 Then
-                    HM_BEZUGSEINHEIT_VALUE = "mg/MJ"
-                End If
-                If Bezugseinheit = 4 Then
-                    HM_BEZUGSEINHEIT_VALUE = "ppm/N"
-                End If
-                If Bezugseinheit = 5 Then
-                    HM_BEZUGSEINHEIT_VALUE = My.Resources.MgM3String
-                End If
-
-                HM_NORMIERT_VALUE = String.Empty
-                ' Codes 4 and 5 are the normalised units and get the "N" marker.
-                If Bezugseinheit >= 4 Then
-                    HM_NORMIERT_VALUE = "N"
-                End If
-
-                ' The O2 reference value is exported only for the normalised units.
-                If Bezugseinheit < 4 Then
-                    HM_O2_Bezug_Value = String.Empty
-                End If
-
-                HM_SERIENNNUMMER_VALUE = Protocol.Serialnumber.ToString
+            HM_BEZUGSEINHEIT_VALUE = String.Empty
+            If Bezugseinheit = 0 Then
+                HM_BEZUGSEINHEIT_VALUE = "ppm"
             End If
+            If Bezugseinheit = 1 Then
+                HM_BEZUGSEINHEIT_VALUE = My.Resources.MgM3
+            End If
+            If Bezugseinheit = 2 Then
+                HM_BEZUGSEINHEIT_VALUE = "mg/kWh"
+            End If
+            If Bezugseinheit = 3 Then
+                HM_BEZUGSEINHEIT_VALUE = "mg/MJ"
+            End If
+            If Bezugseinheit = 4 Then
+                HM_BEZUGSEINHEIT_VALUE = "ppm/N"
+            End If
+            If Bezugseinheit = 5 Then
+                HM_BEZUGSEINHEIT_VALUE = My.Resources.MgM3String
+            End If
+
+            HM_NORMIERT_VALUE = String.Empty
+            ' Codes 4 and 5 are the normalised units and get the "N" marker.
+            If Bezugseinheit >= 4 Then
+                HM_NORMIERT_VALUE = "N"
+            End If
+
+            ' The O2 reference value is exported only for the normalised units.
+            If Bezugseinheit < 4 Then
+                HM_O2_Bezug_Value = String.Empty
+            End If
+
+            HM_SERIENNNUMMER_VALUE = Protocol.Serialnumber.ToString
 
         Catch ex As Exception
 
